@@ -395,6 +395,76 @@ Public Class Form_Informe
     End Sub
 #End Region
 
+#Region " Generación de informe doc "
+    ''' <summary>
+    ''' Writes the report as a Word document, one paragraph for each line set by parametros_Doc:
+    ''' title and date, geodesy, grid dimensions, origin and azimuth, then the header and one line
+    ''' per drop of the ASC report. The values are those that rut_cargar_informacion has put in the
+    ''' dialog's boxes and in gridVertidos, with the formats of rut_generaInforme_ASC.
+    ''' </summary>
+    Private Sub rut_generaInforme_DOC(ByVal nomInformetot As String)
+        Dim estado, fila, col As Integer
+        Dim listas As String
+        Dim oWord As Microsoft.Office.Interop.Word.Application
+        Dim oDoc As Microsoft.Office.Interop.Word.Document
+
+        If comprobar_fichero_abierto(nomInformetot) = True Then
+            Cursor.Current = Cursors.Default
+            mensaje(frase37, "A", frase0, estado)
+            Exit Sub
+        End If
+
+        labInforme.Text = frase3
+        labInforme.BackColor = Color.SandyBrown
+
+        Cursor.Current = Cursors.WaitCursor
+        oWord = CreateObject("Word.Application")
+        oDoc = oWord.Documents.Add
+
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase4, "Arial", 16, "", "negritasi", "subrayadosi", "azul", 12)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase5 & " " & Format(Now, "dd/MM/yyyy HH:mm:ss"), "Arial", 10, "Italic", "", "", "negro", 12)
+        ' Geodesia
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase6, "Arial", 12, "", "negritasi", "", "azul", 6)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase7 & " " & txtPais.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase8 & " " & txtProyeccion.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase9 & " " & txtDatum.Text, "Arial", 10, "", "", "", "negro", 12)
+        ' Dimensiones de la cuadrícula
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase10, "Arial", 12, "", "negritasi", "", "azul", 6)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase11 & " " & txtTotalCeldas.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase12 & " " & txtNfilas.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase13 & " " & txtNcolumnas.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase14 & " " & txtLargocelda.Text & " x " & txtAnchocelda.Text, "Arial", 10, "", "", "", "negro", 12)
+        ' Posición y orientación
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase15, "Arial", 12, "", "negritasi", "", "azul", 6)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase16 & " " & txtOrigenX.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase17 & " " & txtOrigenY.Text, "Arial", 10, "", "", "", "negro", 0)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase18 & " " & txtOrigenAcimut.Text, "Arial", 10, "", "", "", "negro", 12)
+        ' Vertidos: la cabecera y una línea por vertido, como en el informe asc
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase19, "Arial", 12, "", "negritasi", "", "azul", 6)
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, frase35 & " " & txtCeldasconvertido.Text, "Arial", 10, "", "", "", "negro", 6)
+        listas = frase20 & "," & frase21 & "," & frase22 & "," & frase23 & "," & frase24 & "," & frase25 & "," & frase26 & "," & frase27 & "," & frase28 & "," & frase29 & "," & frase30 & "," & frase31 & "," & frase32
+        parametros_Doc(oDoc.Paragraphs.Add, oDoc, listas, "Courier New", 9, "", "negritasi", "", "negro", 0)
+        For fila = 0 To gridVertidos.RowCount - 1
+            listas = Trim(gridVertidos(0, fila).Value)
+            For col = 1 To 12
+                listas = listas & "," & Trim(gridVertidos(col, fila).Value)
+            Next
+            parametros_Doc(oDoc.Paragraphs.Add, oDoc, listas, "Courier New", 9, "", "", "", "negro", 0)
+        Next
+
+        oDoc.SaveAs(nomInformetot)
+        oDoc.Close()
+        oWord.Quit()
+
+        Cursor.Current = Cursors.Default
+        MsgBox(frase33, MsgBoxStyle.Information, frase0)
+
+        labInforme.Text = ""
+        labInforme.BackColor = Color.WhiteSmoke
+
+    End Sub
+#End Region
+
 #Region " Generación de informe dxf "
     ''' <summary>
     ''' Writes the grid as a DXF: a copy of the base template plus twelve layers. Every cell gets an
@@ -898,6 +968,8 @@ Public Class Form_Informe
                 Next i ' bucle del numero de capas del titulo por cada celda
 
                 '************************************
+                ' The ENTITIES pair was written before the entities, so it is not written again.
+                Continue Do
 
             End If
 siguientedat:
