@@ -135,7 +135,7 @@ Partial Public Class Form1
 
         '           cargamos las variables de la aplicacion
         '**************************************************************
-        idiomado = miniArray.IniGet((oProyecto.direccionbase & "\BoatCFG.ini"), "Config", "idioma", "")
+        idiomado = miniArray.IniGet((oProyecto.direccionbase & "\BoatCFG.ini"), "Config", "idioma", oProyecto.idioma)
 
         '           colocamos el check en el idioma correspondiente
         '*************************************************************
@@ -167,9 +167,9 @@ Partial Public Class Form1
         archivo = oProyecto.archivoini
 
         ' These values come back from the file, so they reflect whatever GuardarConfiguracion last
-        ' wrote.
-        oProyecto.idioma = miniarray.IniGet(archivo, "Config", "idioma", "")
-        oProyecto.Fichidioma = miniarray.IniGet(archivo, "Config", "Fichidioma", "")
+        ' wrote; a file without them keeps the values that LeerConfiguracion set.
+        oProyecto.idioma = miniarray.IniGet(archivo, "Config", "idioma", oProyecto.idioma)
+        oProyecto.Fichidioma = miniarray.IniGet(archivo, "Config", "Fichidioma", oProyecto.Fichidioma)
 
         '           Cambio en cada texto del formulario principal
         '*************************************************************************

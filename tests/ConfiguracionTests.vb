@@ -1,11 +1,94 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The start, the settings file, the language file and the import check.
+''' </summary>
 Public Class ConfiguracionTests
 
+    Private ReadOnly carpeta As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>
+    ''' The program started as a user starts it, from the folder that holds it and its Idiomas: its
+    ''' main window comes up titled with the version and [DEMO].
+    ''' </summary>
     <Fact>
-    Public Sub IniArray_lee_y_escribe()
-        Dim f As String = Path.GetTempFileName()
+    Public Sub Arranque_muestra_la_ventana_principal_en_demo()
+        Dim programa As Process = Process.Start(New ProcessStartInfo("mono", "ColocacinBloques1.exe") With {
+            .WorkingDirectory = carpeta, .UseShellExecute = False})
+        Try
+            Dim titulo As String = ""
+            For i As Integer = 1 To 60
+                Threading.Thread.Sleep(500)
+                titulo = Ejecutar("xdotool", "search --name ""DEMO"" getwindowname")
+                If titulo <> "" Or programa.HasExited Then Exit For
+            Next
+            Assert.Matches("v\d+\.\d+\.\d+\.\d+ \[DEMO\]", titulo)
+        Finally
+            If Not programa.HasExited Then programa.Kill()
+        End Try
+    End Sub
+
+    Private Function Ejecutar(ByVal orden As String, ByVal argumentos As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo(orden, argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim salida As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return Trim(salida)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Configuracion_vuelve_igual_con_las_claves_de_blancos()
+        Dim fichero As String = Path.GetTempFileName()
+        Dim p As New cProyecto
+        p.LeerConfiguracion(fichero)
+        p.ultimoFich_cuadricula = "c:\obra\malla.cds"
+        p.ultimoFich_fondosDXF1 = "c:\obra\fondo.dxf"
+        p.ultimoFich_LOG = "c:\obra\dia1.log"
+        p.fondo_visibilidad1 = 77
+        p.GuardarConfiguracion(fichero)
+
+        Dim q As New cProyecto
+        q.LeerConfiguracion(fichero)
+        Assert.Equal("c:\obra\malla.cds", q.ultimoFich_cuadricula)
+        Assert.Equal("c:\obra\fondo.dxf", q.ultimoFich_fondosDXF1)
+        Assert.Equal("c:\obra\dia1.log", q.ultimoFich_LOG)
+        Assert.Equal(77, q.fondo_visibilidad1)
+    End Sub
+
+    <Fact>
+    Public Sub IniWrite_cambia_solo_su_valor_e_IniGet_da_el_defecto_si_falta()
+        Dim fichero As String = Path.GetTempFileName()
+        File.WriteAllLines(fichero, {"; notas", "[Config]", "idioma=Español", "", "[Malla]", "malla_Nfilas=10"})
         Dim ini As New CIniArray
-        ini.IniWrite(f, "Ficheros", "ultimoFich_LOG", "a.log")
-        Assert.Equal("a.log", ini.IniGet(f, "ficheros", " ultimoFich_LOG", ""))
+        ini.IniWrite(fichero, "CONFIG", "Idioma", "Catalán")
+        ini.IniWrite(fichero, "Config", "programa", "x")
+        Assert.Equal({"; notas", "[Config]", "Idioma=Catalán", "programa=x", "", "[Malla]", "malla_Nfilas=10"}, File.ReadAllLines(fichero))
+        Assert.Equal("d", ini.IniGet(fichero, "Malla", "malla_Ncolumnas", "d"))
+        Assert.Equal("d", ini.IniGet(fichero, "Ganguil", "malla_Nfilas", "d"))
+        Assert.Equal("d", ini.IniGet(fichero & ".no", "Malla", "malla_Nfilas", "d"))
+    End Sub
+
+    <Fact>
+    Public Sub Etiqueta_del_idioma_activo()
+        oProyecto = New cProyecto
+        oProyecto.direccionbase = carpeta
+        oProyecto.Fichidioma = "ES.ini"
+        Assert.Equal("Archivo", leeretiqueta("Form1", "ts0Archivo"))
+        Assert.Equal("", leeretiqueta("Form1", "no_existe"))
+    End Sub
+
+    <Fact>
+    Public Sub Importar_acepta_un_cfg_exportado_y_rechaza_otro_fichero()
+        Dim cfg As String = Path.GetTempFileName()
+        Dim p As New cProyecto
+        p.LeerConfiguracion(cfg)
+        p.GuardarConfiguracion(cfg)
+        Dim correcto As Boolean
+        comprobación_fichero_importado(cfg, correcto)
+        Assert.True(correcto)
+
+        comprobación_fichero_importado(Path.Combine(carpeta, "Idiomas", "ES.ini"), correcto)
+        Assert.False(correcto)
     End Sub
 
 End Class
