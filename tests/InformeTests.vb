@@ -1,0 +1,174 @@
+''' <summary>
+''' A drop in the grid file, and the report dialog's ASC, DOC and DXF reports written from it.
+''' </summary>
+Public Class InformeTests
+
+    Private ReadOnly carpeta As String = AppDomain.CurrentDomain.BaseDirectory
+    Private ReadOnly mensajes As New List(Of String)
+
+    ''' <summary>
+    ''' A 2 x 3 grid at (430000, 4580000), azimuth 0, cells 5 wide and 10 long, with one drop
+    ''' recorded as the main window records it: in cell 4, 1.5 m east and 2 m north of its centre.
+    ''' </summary>
+    Private Sub GrabarVertido(ByVal fichero As String)
+        oProyecto = New cProyecto
+        oProyecto.direccionbase = carpeta
+        oProyecto.Fichidioma = "ES.ini"
+        oProyecto.geo_txtPais = "UTM" : oProyecto.geo_txtProyeccion = "UTM" : oProyecto.geo_txtDatum = "31/WGS84"
+        oProyecto.malla_Nfilas = 2 : oProyecto.malla_Ncolumnas = 3
+        oProyecto.malla_anchocelda = 5 : oProyecto.malla_largocelda = 10
+        oProyecto.malla_origencoordenadaX = 430000 : oProyecto.malla_origencoordenadaY = 4580000 : oProyecto.malla_origenacimut = 0
+        oProyecto.nomASC_cuadricula = fichero
+        oMalla = New cMalla
+        oMalla.CrearMalla(2, 3, 5, 10, 0, 1, 1, -65281, 430000, 4580000, 0, -128, -8323200, -16711872, -16744320, -8323073, -16744193, -16776961, -32576, -65281, -65536)
+        Dim x As Double = oMalla.m_Celdas(4).XCentro + 1.5, y As Double = oMalla.m_Celdas(4).YCentro + 2
+        Assert.Equal(4, oMalla.CeldaVertido(x, y))
+        oMalla.GuardarVertido(4, "14/12/2026", "10:20:30", 0, 95.25, x, y, x + 0.5, y - 1.25, "41.40000012", "2.20000034", "4", "12", "0.9", "Escollera", 87.5)
+        oMalla.GuardarMalla(fichero)
+    End Sub
+
+    <Fact>
+    Public Sub Vertido_vuelve_igual_del_fichero_de_cuadricula()
+        Dim fichero As String = Path.GetTempFileName()
+        GrabarVertido(fichero)
+        Dim grabado As String = oMalla.m_Celdas(4).InfoVertido(1)
+
+        Dim leida As New cMalla
+        Assert.True(leida.LeerMalla(fichero))
+        Assert.Equal(1, leida.m_Celdas(4).TotalVertidos)
+        Assert.Equal(1, leida.m_Celdas(4).m_Vertidos.Count)
+        Assert.Equal(0, leida.m_Celdas(3).m_Vertidos.Count)
+        Assert.Equal(grabado, leida.m_Celdas(4).InfoVertido(1))
+        Dim v As cVertido = leida.m_Celdas(4).m_Vertidos(1)
+        Assert.Equal("14/12/2026", v.m_fecha)
+        Assert.Equal(2.5, v.m_distancia, 9)
+        Assert.Equal(oMalla.m_Celdas(4).XCentro + 1.5, v.m_xcantara_utm, 6)
+        Assert.Equal(oMalla.m_Celdas(4).YCentro + 2 - 1.25, v.m_y_UTM, 6)
+        Assert.Equal("41.40000012", v.m_Lat_WGS84)
+        Assert.Equal("Escollera", v.m_tipocarga)
+        Assert.Equal(87.5, v.m_Cobertura)
+    End Sub
+
+    ''' <summary>
+    ''' On a system that writes numbers with a decimal comma, a drop's line still has its 15 values
+    ''' with points, so that the "v" record keeps its fields.
+    ''' </summary>
+    <Fact>
+    Public Sub Vertido_con_coma_decimal_escribe_punto()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Dim celda As New cCelda(1, 1, 5, 10, 100, 200, 95, 195, 95, 205, 105, 205, 105, 195)
+            celda.GuardarVertido("14/12/2026", "10:20:30", 0, 95.25, 103, 204, 103.5, 202.75, CStr(41.4), "2,2", "4", "12", CStr(0.9), "Escollera", 87.5)
+            Assert.Equal("14/12/2026,10:20:30,5,95.25,103,204,103.5,202.75,41.4,2.2,4,12,0.9,Escollera,87.5", celda.InfoVertido(1))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The report dialog opened on the grid: its table lists the drop, and the ASC report writes the
+    ''' header and the drop's line.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_ASC()
+        GrabarVertido(Path.GetTempFileName())
+        Dim informe As String = Path.GetTempFileName()
+        Using frm As New Form_Informe
+            frm.Show()
+            Assert.Equal(1, frm.gridVertidos.RowCount)
+            Generar(frm, "rut_generaInforme_ASC", informe)
+        End Using
+        Assert.Equal({"Celda,Vertido,Fecha,Hora,Rumbo,Dif.Rumbo,Distancia,Dif.X,Dif.Y,Estado,Satélites,Sup.vertido(%),Carga",
+                      "4,1,14/12/2026,10:20:30,95.250,5.250,2.500,1.500,2.000,RTK,12,87.500,Escollera"}, File.ReadAllLines(informe))
+        Assert.Equal({"Atención"}, mensajes)
+    End Sub
+
+    ''' <summary>
+    ''' The DOC report goes through CreateObject("Word.Application"); the stand-in saves its
+    ''' paragraphs as text: title, geodesy, grid, and the same drop line as the ASC report.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_DOC()
+        GrabarVertido(Path.GetTempFileName())
+        Dim informe As String = Path.GetTempFileName()
+        Using frm As New Form_Informe
+            frm.Show()
+            Generar(frm, "rut_generaInforme_DOC", informe)
+        End Using
+        Dim lineas() As String = File.ReadAllLines(informe)
+        Assert.Equal("INFORME DE VERTIDOS", lineas(0))
+        Assert.Contains("Región/País: UTM", lineas)
+        Assert.Contains("Filas: 2", lineas)
+        Assert.Contains("Largo x ancho de celda (m): 10.000 x 5.000", lineas)
+        Assert.Contains("Origen X: 430000.000", lineas)
+        Assert.Contains("Nº de celdas con vertido: 1", lineas)
+        Assert.Equal("4,1,14/12/2026,10:20:30,95.250,5.250,2.500,1.500,2.000,RTK,12,87.500,Escollera", lineas(lineas.Length - 1))
+        Assert.Equal({"Atención"}, mensajes)
+    End Sub
+
+    ''' <summary>
+    ''' A report file held open elsewhere is left alone, with the notice that says so.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_DOC_no_escribe_un_fichero_abierto()
+        GrabarVertido(Path.GetTempFileName())
+        Dim informe As String = Path.GetTempFileName()
+        File.WriteAllText(informe, "abierto")
+        Using frm As New Form_Informe, abierto As New FileStream(informe, FileMode.Open, FileAccess.Read, FileShare.None)
+            frm.Show()
+            Generar(frm, "rut_generaInforme_DOC", informe)
+        End Using
+        Assert.Equal("abierto", File.ReadAllText(informe))
+        Assert.Equal({"Atención"}, mensajes)
+    End Sub
+
+    ''' <summary>
+    ''' The DXF report, built on the shipped template, loaded back by the program's own background
+    ''' loader: the grid layers with the colours of the LAYER table, every cell outline and number,
+    ''' and the legend.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_DXF_se_carga_como_fondo()
+        GrabarVertido(Path.GetTempFileName())
+        Dim informe As String = Path.GetTempFileName()
+        Using frm As New Form_Informe
+            frm.Show()
+            Generar(frm, "rut_generaCuadricula_DXF", informe)
+        End Using
+        Assert.Equal({"Atención"}, mensajes)
+
+        ' The cell with the drop and the ten legend boxes are filled squares; the loader draws no
+        ' SOLID, so they are counted in the file.
+        Assert.Equal(11, File.ReadAllLines(informe).Count(Function(l) l = "SOLID"))
+        Dim alist As New ArrayList, totcapas As Integer, matcapas(100) As String
+        cargar_fondoDXF_matcapas(informe, alist, totcapas, matcapas)
+        Assert.Equal({"TEXTO", "MALLA"}, matcapas.Skip(1).Take(totcapas))
+        Dim elementos = alist.Cast(Of regisfondo)()
+        ' 4 sides for each of the 6 cells and each of the 10 legend boxes, in MALLA's colour.
+        Assert.Equal(64, elementos.Count(Function(e) e.fcapa = "MALLA" And e.ftipo = "recta" And e.fnumcolor = 92))
+        ' The 6 cell numbers, the legend's title and its 10 numbers.
+        Assert.Equal(17, elementos.Count(Function(e) e.fcapa = "TEXTO" And e.ftipo = "texto"))
+        Assert.Contains(elementos, Function(e) e.ftipo = "texto" And e.ftexto = "4" And Math.Abs(e.fx1 - oMalla.m_Celdas(4).XCentro) < 0.001)
+        ' The drawing starts at the grid's origin; the legend lies to its right.
+        Dim xmin, ymin, xmax, ymax As Double
+        hallar_minmaxDXF(alist, xmin, ymin, xmax, ymax)
+        Assert.Equal(430000.0, xmin, 3)
+    End Sub
+
+    ''' <summary>
+    ''' Runs one of the dialog's report routines on fichero, answering the notice that it shows.
+    ''' </summary>
+    Private Sub Generar(ByVal frm As Form_Informe, ByVal rutina As String, ByVal fichero As String)
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If f IsNot frm Then mensajes.Add(f.Text) : f.Close()
+                                   Next
+                               End Sub
+        reloj.Start()
+        GetType(Form_Informe).GetMethod(rutina, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {fichero})
+        reloj.Stop()
+    End Sub
+
+End Class
