@@ -53,9 +53,7 @@ Partial Class Form_configComunicaciones
         Me.grupGPS1.SuspendLayout()
         Me.grupGPS2.SuspendLayout()
         Me.SuspendLayout()
-        '
         'grupGPS1
-        '
         Me.grupGPS1.Controls.Add(Me.optTCP1)
         Me.grupGPS1.Controls.Add(Me.optSerie1)
         Me.grupGPS1.Controls.Add(Me.lab5)
@@ -74,112 +72,84 @@ Partial Class Form_configComunicaciones
         Me.grupGPS1.TabIndex = 0
         Me.grupGPS1.TabStop = False
         Me.grupGPS1.Text = "GPS 1"
-        '
         'optTCP1
-        '
         Me.optTCP1.Location = New System.Drawing.Point(15, 20)
         Me.optTCP1.Name = "optTCP1"
         Me.optTCP1.Size = New System.Drawing.Size(90, 20)
         Me.optTCP1.TabIndex = 0
         Me.optTCP1.AutoSize = True
         Me.optTCP1.Text = "TCP/IP"
-        Me.optTCP1.UseVisualStyleBackColor = True
-        '
         'optSerie1
-        '
         Me.optSerie1.Location = New System.Drawing.Point(110, 20)
         Me.optSerie1.Name = "optSerie1"
         Me.optSerie1.Size = New System.Drawing.Size(100, 20)
         Me.optSerie1.TabIndex = 1
         Me.optSerie1.AutoSize = True
         Me.optSerie1.Text = "Puerto serie"
-        Me.optSerie1.UseVisualStyleBackColor = True
-        '
         'lab5
-        '
         Me.lab5.Location = New System.Drawing.Point(215, 20)
         Me.lab5.Name = "lab5"
         Me.lab5.Size = New System.Drawing.Size(110, 21)
         Me.lab5.TabIndex = 2
         Me.lab5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab5.Text = "Modo mínimo:"
-        '
         'comboModo1
-        '
         Me.comboModo1.Location = New System.Drawing.Point(330, 20)
         Me.comboModo1.Name = "comboModo1"
         Me.comboModo1.Size = New System.Drawing.Size(130, 21)
         Me.comboModo1.TabIndex = 3
         Me.comboModo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'lab1
-        '
         Me.lab1.Location = New System.Drawing.Point(6, 50)
         Me.lab1.Name = "lab1"
         Me.lab1.Size = New System.Drawing.Size(80, 21)
         Me.lab1.TabIndex = 4
         Me.lab1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab1.Text = "IP:"
-        '
         'txtIP1
-        '
         Me.txtIP1.Location = New System.Drawing.Point(90, 50)
         Me.txtIP1.Name = "txtIP1"
         Me.txtIP1.Size = New System.Drawing.Size(120, 20)
         Me.txtIP1.TabIndex = 5
-        '
         'lab2
-        '
         Me.lab2.Location = New System.Drawing.Point(215, 50)
         Me.lab2.Name = "lab2"
         Me.lab2.Size = New System.Drawing.Size(110, 21)
         Me.lab2.TabIndex = 6
         Me.lab2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab2.Text = "Puerto TCP:"
-        '
         'txtPuertoTCP1
-        '
         Me.txtPuertoTCP1.Location = New System.Drawing.Point(330, 50)
         Me.txtPuertoTCP1.Name = "txtPuertoTCP1"
         Me.txtPuertoTCP1.Size = New System.Drawing.Size(70, 20)
         Me.txtPuertoTCP1.TabIndex = 7
-        '
         'lab3
-        '
         Me.lab3.Location = New System.Drawing.Point(6, 80)
         Me.lab3.Name = "lab3"
         Me.lab3.Size = New System.Drawing.Size(80, 21)
         Me.lab3.TabIndex = 8
         Me.lab3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab3.Text = "Puerto serie:"
-        '
         'comboPuertoSerie1
-        '
         Me.comboPuertoSerie1.Location = New System.Drawing.Point(90, 80)
         Me.comboPuertoSerie1.Name = "comboPuertoSerie1"
         Me.comboPuertoSerie1.Size = New System.Drawing.Size(120, 21)
         Me.comboPuertoSerie1.TabIndex = 9
         Me.comboPuertoSerie1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'lab4
-        '
         Me.lab4.Location = New System.Drawing.Point(215, 80)
         Me.lab4.Name = "lab4"
         Me.lab4.Size = New System.Drawing.Size(110, 21)
         Me.lab4.TabIndex = 10
         Me.lab4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab4.Text = "Baudios:"
-        '
         'comboBaudios1
-        '
         Me.comboBaudios1.Location = New System.Drawing.Point(330, 80)
         Me.comboBaudios1.Name = "comboBaudios1"
         Me.comboBaudios1.Size = New System.Drawing.Size(90, 21)
         Me.comboBaudios1.TabIndex = 11
         Me.comboBaudios1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'grupGPS2
-        '
         Me.grupGPS2.Controls.Add(Me.optTCP2)
         Me.grupGPS2.Controls.Add(Me.optSerie2)
         Me.grupGPS2.Controls.Add(Me.lab10)
@@ -198,134 +168,100 @@ Partial Class Form_configComunicaciones
         Me.grupGPS2.TabIndex = 1
         Me.grupGPS2.TabStop = False
         Me.grupGPS2.Text = "GPS 2"
-        '
         'optTCP2
-        '
         Me.optTCP2.Location = New System.Drawing.Point(15, 20)
         Me.optTCP2.Name = "optTCP2"
         Me.optTCP2.Size = New System.Drawing.Size(90, 20)
         Me.optTCP2.TabIndex = 0
         Me.optTCP2.AutoSize = True
         Me.optTCP2.Text = "TCP/IP"
-        Me.optTCP2.UseVisualStyleBackColor = True
-        '
         'optSerie2
-        '
         Me.optSerie2.Location = New System.Drawing.Point(110, 20)
         Me.optSerie2.Name = "optSerie2"
         Me.optSerie2.Size = New System.Drawing.Size(100, 20)
         Me.optSerie2.TabIndex = 1
         Me.optSerie2.AutoSize = True
         Me.optSerie2.Text = "Puerto serie"
-        Me.optSerie2.UseVisualStyleBackColor = True
-        '
         'lab10
-        '
         Me.lab10.Location = New System.Drawing.Point(215, 20)
         Me.lab10.Name = "lab10"
         Me.lab10.Size = New System.Drawing.Size(110, 21)
         Me.lab10.TabIndex = 2
         Me.lab10.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab10.Text = "Modo mínimo:"
-        '
         'comboModo2
-        '
         Me.comboModo2.Location = New System.Drawing.Point(330, 20)
         Me.comboModo2.Name = "comboModo2"
         Me.comboModo2.Size = New System.Drawing.Size(130, 21)
         Me.comboModo2.TabIndex = 3
         Me.comboModo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'lab6
-        '
         Me.lab6.Location = New System.Drawing.Point(6, 50)
         Me.lab6.Name = "lab6"
         Me.lab6.Size = New System.Drawing.Size(80, 21)
         Me.lab6.TabIndex = 4
         Me.lab6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab6.Text = "IP:"
-        '
         'txtIP2
-        '
         Me.txtIP2.Location = New System.Drawing.Point(90, 50)
         Me.txtIP2.Name = "txtIP2"
         Me.txtIP2.Size = New System.Drawing.Size(120, 20)
         Me.txtIP2.TabIndex = 5
-        '
         'lab7
-        '
         Me.lab7.Location = New System.Drawing.Point(215, 50)
         Me.lab7.Name = "lab7"
         Me.lab7.Size = New System.Drawing.Size(110, 21)
         Me.lab7.TabIndex = 6
         Me.lab7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab7.Text = "Puerto TCP:"
-        '
         'txtPuertoTCP2
-        '
         Me.txtPuertoTCP2.Location = New System.Drawing.Point(330, 50)
         Me.txtPuertoTCP2.Name = "txtPuertoTCP2"
         Me.txtPuertoTCP2.Size = New System.Drawing.Size(70, 20)
         Me.txtPuertoTCP2.TabIndex = 7
-        '
         'lab8
-        '
         Me.lab8.Location = New System.Drawing.Point(6, 80)
         Me.lab8.Name = "lab8"
         Me.lab8.Size = New System.Drawing.Size(80, 21)
         Me.lab8.TabIndex = 8
         Me.lab8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab8.Text = "Puerto serie:"
-        '
         'comboPuertoSerie2
-        '
         Me.comboPuertoSerie2.Location = New System.Drawing.Point(90, 80)
         Me.comboPuertoSerie2.Name = "comboPuertoSerie2"
         Me.comboPuertoSerie2.Size = New System.Drawing.Size(120, 21)
         Me.comboPuertoSerie2.TabIndex = 9
         Me.comboPuertoSerie2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'lab9
-        '
         Me.lab9.Location = New System.Drawing.Point(215, 80)
         Me.lab9.Name = "lab9"
         Me.lab9.Size = New System.Drawing.Size(110, 21)
         Me.lab9.TabIndex = 10
         Me.lab9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lab9.Text = "Baudios:"
-        '
         'comboBaudios2
-        '
         Me.comboBaudios2.Location = New System.Drawing.Point(330, 80)
         Me.comboBaudios2.Name = "comboBaudios2"
         Me.comboBaudios2.Size = New System.Drawing.Size(90, 21)
         Me.comboBaudios2.TabIndex = 11
         Me.comboBaudios2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        '
         'Button_Aceptar
-        '
         Me.Button_Aceptar.Location = New System.Drawing.Point(328, 254)
         Me.Button_Aceptar.Name = "Button_Aceptar"
         Me.Button_Aceptar.Size = New System.Drawing.Size(79, 22)
         Me.Button_Aceptar.TabIndex = 2
         Me.Button_Aceptar.Text = "Aceptar"
-        Me.Button_Aceptar.UseVisualStyleBackColor = True
-        '
         'Button_Cancelar
-        '
         Me.Button_Cancelar.Location = New System.Drawing.Point(413, 254)
         Me.Button_Cancelar.Name = "Button_Cancelar"
         Me.Button_Cancelar.Size = New System.Drawing.Size(75, 22)
         Me.Button_Cancelar.TabIndex = 3
         Me.Button_Cancelar.Text = "Cancelar"
-        Me.Button_Cancelar.UseVisualStyleBackColor = True
-        '
         'Form_configComunicaciones
-        '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(500, 286)
+        Me.ClientSize = New System.Drawing.Size(500, 306)
         Me.ControlBox = False
         Me.Controls.Add(Me.grupGPS1)
         Me.Controls.Add(Me.grupGPS2)

@@ -111,7 +111,7 @@ Partial Module Modul_graficos
         If oProyecto.fondo1_mostrar = "true" And modo = "tot" Then
             If alist1.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad1
-                If oProyecto.fondo_modocolor1 = "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
+                If oProyecto.fondo_modocolor1 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
                     Grosor = 0 'grosor=0 significa ColorVarios
                 Else
                     Grosor = 1 'grosor=1 significa ColorUnico
@@ -133,7 +133,7 @@ Partial Module Modul_graficos
         If oProyecto.fondo2_mostrar = "true" And modo = "tot" Then
             If alist2.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad2
-                If oProyecto.fondo_modocolor2 = "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
+                If oProyecto.fondo_modocolor2 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
                     Grosor = 0 'grosor=0 significa ColorVarios
                 Else
                     Grosor = 1 'grosor=1 significa ColorUnico

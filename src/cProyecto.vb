@@ -51,10 +51,6 @@ Public Class cProyecto
     Public orientacion_opcion As Integer 'Cardinal, graus, sentido de la marcha
     Public orientacion_valorfijo As Double 'Guarda el azimut de la vision en una orientacion fija
     Public orientacion_modalidad As Integer 'Imagen fija (centrada) o Movil (imagen se desplaza con el navio)
-    ''' <summary>
-    ''' Not read from this field's key in GuardarConfiguracion, so its value is not saved by that
-    ''' routine.
-    ''' </summary>
     Public orientacion_margen As Single 'en %,  0-99. Es entera pero se guarda como single
     'colores
     Public color_fondo As Double 'Color del fondo
@@ -370,6 +366,7 @@ Public Class cProyecto
         mINI.IniWrite(iniFile, "Graficos", "orientacion_opcion", orientacion_opcion)
         mINI.IniWrite(iniFile, "Graficos", "orientacion_valorfijo", orientacion_valorfijo)
         mINI.IniWrite(iniFile, "Graficos", "orientacion_modalidad", orientacion_modalidad)
+        mINI.IniWrite(iniFile, "Graficos", "orientacion_margen", orientacion_margen)
 
         'Colores
         mINI.IniWrite(iniFile, "Graficos", "color_fondo", color_fondo)

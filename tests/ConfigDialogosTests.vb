@@ -1,0 +1,163 @@
+''' <summary>
+''' The Communications and Display dialogs, opened on a project with the default settings: each
+''' stores what is entered in oProyecto and BoatCFG.ini, and refuses a wrong entry with its message.
+''' </summary>
+Public Class ConfigDialogosTests
+
+    Private ReadOnly carpeta As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>
+    ''' The main window that the dialogs set and redraw: the program's default instance of Form1.
+    ''' </summary>
+    Private ReadOnly Property principal As Form1
+        Get
+            Return Global.Colocación_Bloques_1.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' A project with the defaults, its settings file not yet written, texts from Idiomas\ES.ini.
+    ''' </summary>
+    Private Sub NuevoProyecto()
+        oProyecto = New cProyecto
+        oProyecto.direccionbase = carpeta
+        oProyecto.archivoini = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".ini")
+        oProyecto.LeerConfiguracion(oProyecto.archivoini)
+        oGanguil = New cGanguil
+        oMalla = New cMalla
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Aceptar and closes the warning it opens; gives the warning's title and, as the dialog
+    ''' puts the focus back on the field to mend, the name of that field ("" when no warning came).
+    ''' </summary>
+    Private Function AceptarConAviso(ByVal f As System.Windows.Forms.Form, ByVal aceptar As System.Windows.Forms.Button) As String
+        Dim titulo As String = ""
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each abierta As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+                                   If abierta IsNot f And abierta IsNot principal Then
+                                       titulo = abierta.Text
+                                       abierta.Close()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        aceptar.PerformClick()
+        t.Stop()
+        If titulo = "" Then Return ""
+        Return titulo & "|" & f.ActiveControl.Name
+    End Function
+
+    <Fact>
+    Public Sub Comunicaciones_guarda_los_dos_receptores()
+        NuevoProyecto()
+        oProyecto.ganguil_Modalidad = 2
+        Dim f As New Form_configComunicaciones
+        f.Show()
+        Assert.Equal("20000", f.txtPuertoTCP1.Text)
+        Assert.Equal("Autónomo", f.comboModo1.Text)
+        Assert.True(f.grupGPS2.Enabled)
+
+        f.txtIP1.Text = "127.0.0.1"
+        f.txtPuertoTCP1.Text = "5017"
+        f.comboModo1.SelectedItem = "RTK fijo"
+        f.comboBaudios1.SelectedItem = "9600"
+        f.txtIP2.Text = "192.168.1.20"
+        f.comboModo2.SelectedItem = "DGPS"
+        f.Button_Aceptar.PerformClick()
+
+        Assert.False(f.Visible)
+        Assert.Equal("127.0.0.1", oProyecto.GPS1_IP)
+        Assert.Equal("RTK fijo", oProyecto.GPS1_modo)
+        Dim leido As New cProyecto
+        leido.LeerConfiguracion(oProyecto.archivoini)
+        Assert.Equal("0", leido.GPS1_tipoConexion)
+        Assert.Equal("127.0.0.1", leido.GPS1_IP)
+        Assert.Equal("5017", leido.GPS1_PuertoTCP)
+        Assert.Equal("9600", leido.GPS1_Baudios)
+        Assert.Equal("RTK fijo", leido.GPS1_modo)
+        Assert.Equal("192.168.1.20", leido.GPS2_IP)
+        Assert.Equal("DGPS", leido.GPS2_modo)
+    End Sub
+
+    <Fact>
+    Public Sub Comunicaciones_rechaza_un_puerto_no_numerico()
+        NuevoProyecto()
+        Dim f As New Form_configComunicaciones
+        f.Show()
+        f.txtIP1.Text = "127.0.0.1"
+        f.txtPuertoTCP1.Text = "50a"
+
+        Assert.Equal("Atención|txtPuertoTCP1", AceptarConAviso(f, f.Button_Aceptar))
+        Assert.True(f.Visible)
+        Assert.Equal("", oProyecto.GPS1_IP)
+        Assert.False(File.Exists(oProyecto.archivoini))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Graficos_guarda_y_redibuja_con_lo_elegido()
+        NuevoProyecto()
+        Dim f As New Form_configGraficos
+        f.Show()
+        Assert.True(f.optFija.Checked)
+        Assert.Equal("132", f.txtVisibilidad1.Text)
+        Assert.Equal(System.Drawing.Color.FromArgb(-16777216), f.colFondo.BackColor)
+
+        f.txtValorFijo.Text = "90"
+        f.numericMargen.Value = 8
+        f.colFondo.BackColor = System.Drawing.Color.Navy
+        f.colRejilla.BackColor = System.Drawing.Color.Gray
+        f.checkGrid.Checked = True
+        f.optIntervalo.Checked = True
+        f.numericIntervalo.Value = 25
+        f.txtVisibilidad1.Text = "200"
+        f.checkTexto1.Checked = True
+        f.checkColor1.Checked = True
+        f.colTrazo1.BackColor = System.Drawing.Color.Red
+        DibujaFondoActivado = True
+        Try
+            f.Button_Aceptar.PerformClick()
+        Finally
+            DibujaFondoActivado = False
+        End Try
+
+        Assert.False(f.Visible)
+        Assert.Equal(-Math.PI / 2, angulogiroRad, 9)
+        Assert.Equal(System.Drawing.Color.Navy.ToArgb, principal.ventaplan.BackColor.ToArgb)
+        Assert.True(principal.tlp5checkGrid.Checked)
+        Dim leido As New cProyecto
+        leido.LeerConfiguracion(oProyecto.archivoini)
+        Assert.Equal(0, leido.orientacion_opcion)
+        Assert.Equal(90.0, leido.orientacion_valorfijo)
+        Assert.Equal(8.0F, leido.orientacion_margen)
+        Assert.Equal(System.Drawing.Color.Navy.ToArgb, CInt(leido.color_fondo))
+        Assert.Equal(System.Drawing.Color.Gray.ToArgb, CInt(leido.color_rejilla))
+        Assert.Equal("true", leido.grid_mostrar)
+        Assert.Equal("false", leido.grid_modo)
+        Assert.Equal(25, leido.grid_lineasintervalo)
+        Assert.Equal(200, leido.fondo_visibilidad1)
+        Assert.Equal("true", leido.fondo_vertexto1)
+        Assert.Equal("true", leido.fondo_modocolor1)
+        Assert.Equal(System.Drawing.Color.Red.ToArgb, CInt(leido.color_trazofijo1))
+    End Sub
+
+    <Fact>
+    Public Sub Graficos_rechaza_una_visibilidad_mayor_de_255()
+        NuevoProyecto()
+        Dim f As New Form_configGraficos
+        f.Show()
+        f.colFondo.BackColor = System.Drawing.Color.Navy
+        f.txtVisibilidad2.Text = "300"
+
+        Assert.Equal("Atención|txtVisibilidad2", AceptarConAviso(f, f.Button_Aceptar))
+        Assert.True(f.Visible)
+        Assert.Equal(138, oProyecto.fondo_visibilidad2)
+        Assert.Equal(-16777216.0, oProyecto.color_fondo)
+        Assert.False(File.Exists(oProyecto.archivoini))
+        f.Close()
+    End Sub
+
+End Class
