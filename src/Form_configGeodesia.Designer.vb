@@ -179,7 +179,7 @@ Partial Class Form_configGeodesia
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.CancelButton = Me.Button_Cancelar
-        Me.ClientSize = New System.Drawing.Size(374, 256)
+        Me.ClientSize = New System.Drawing.Size(374, 266)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button_Cancelar)
         Me.Controls.Add(Me.Button_Aceptar)
