@@ -19,7 +19,7 @@ Public Class ConfiguracionTests
             Dim titulo As String = ""
             For i As Integer = 1 To 60
                 Threading.Thread.Sleep(500)
-                titulo = Ejecutar("xdotool", "search --name ""DEMO"" getwindowname")
+                titulo = Ejecutar("xdotool", "search --name ""\[DEMO\]"" getwindowname")
                 If titulo <> "" Or programa.HasExited Then Exit For
             Next
             Assert.Matches("v\d+\.\d+\.\d+\.\d+ \[DEMO\]", titulo)
