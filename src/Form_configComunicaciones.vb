@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Settings dialog for the links to the receivers. The Load handler fills both groups from
 ''' oProyecto; Button_Aceptar_Click checks them, writes oProyecto and saves. GPS2 is used only in
-''' barge mode 2, so its group is checked and stored only then.
+''' barge mode 2, so its group is checked only then; it is stored always, as Conectar asks for its
+''' IP and port in every mode.
 ''' </summary>
 Public Class Form_configComunicaciones
 
@@ -17,7 +18,6 @@ Public Class Form_configComunicaciones
                        optTCP1, optSerie1, txtIP1, txtPuertoTCP1, comboPuertoSerie1, comboBaudios1, comboModo1)
         rut_mostrarGPS(oProyecto.GPS2_tipoConexion, oProyecto.GPS2_IP, oProyecto.GPS2_PuertoTCP, oProyecto.GPS2_PuertoSerie, oProyecto.GPS2_Baudios, oProyecto.GPS2_modo, _
                        optTCP2, optSerie2, txtIP2, txtPuertoTCP2, comboPuertoSerie2, comboBaudios2, comboModo2)
-        grupGPS2.Enabled = (oProyecto.ganguil_Modalidad = 2)
     End Sub
 
     ''' <summary>
@@ -63,10 +63,8 @@ Public Class Form_configComunicaciones
 
         rut_guardarGPS(oProyecto.GPS1_tipoConexion, oProyecto.GPS1_IP, oProyecto.GPS1_PuertoTCP, oProyecto.GPS1_PuertoSerie, oProyecto.GPS1_Baudios, oProyecto.GPS1_modo, _
                        optSerie1, txtIP1, txtPuertoTCP1, comboPuertoSerie1, comboBaudios1, comboModo1)
-        If oProyecto.ganguil_Modalidad = 2 Then
-            rut_guardarGPS(oProyecto.GPS2_tipoConexion, oProyecto.GPS2_IP, oProyecto.GPS2_PuertoTCP, oProyecto.GPS2_PuertoSerie, oProyecto.GPS2_Baudios, oProyecto.GPS2_modo, _
-                           optSerie2, txtIP2, txtPuertoTCP2, comboPuertoSerie2, comboBaudios2, comboModo2)
-        End If
+        rut_guardarGPS(oProyecto.GPS2_tipoConexion, oProyecto.GPS2_IP, oProyecto.GPS2_PuertoTCP, oProyecto.GPS2_PuertoSerie, oProyecto.GPS2_Baudios, oProyecto.GPS2_modo, _
+                       optSerie2, txtIP2, txtPuertoTCP2, comboPuertoSerie2, comboBaudios2, comboModo2)
 
         oProyecto.GuardarConfiguracion(oProyecto.archivoini)
 
