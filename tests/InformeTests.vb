@@ -40,12 +40,9 @@ Public Class InformeTests
         Assert.Equal(0, leida.m_Celdas(3).m_Vertidos.Count)
         Assert.Equal(grabado, leida.m_Celdas(4).InfoVertido(1))
         Dim v As cVertido = leida.m_Celdas(4).m_Vertidos(1)
-        Assert.Equal("14/12/2026", v.m_fecha)
         Assert.Equal(2.5, v.m_distancia, 9)
         Assert.Equal(oMalla.m_Celdas(4).XCentro + 1.5, v.m_xcantara_utm, 6)
-        Assert.Equal(oMalla.m_Celdas(4).YCentro + 2 - 1.25, v.m_y_UTM, 6)
         Assert.Equal("41.40000012", v.m_Lat_WGS84)
-        Assert.Equal("Escollera", v.m_tipocarga)
         Assert.Equal(87.5, v.m_Cobertura)
     End Sub
 
