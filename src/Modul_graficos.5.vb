@@ -384,7 +384,6 @@ Partial Module Modul_graficos
 28:                     Do Until EOF(pos)
 
                             io = LineInput(pos) : codigo = LineInput(pos)
-                            If Trim(io) = "0" And codigo = "ENDSEC" Then FileClose(pos) : GoTo 1000
                             If Trim(io) = "62" Then r = Val(codigo)
                             If Trim(io) = "8" Then
                                 capao = Trim(codigo)
@@ -429,7 +428,6 @@ Partial Module Modul_graficos
                     If Trim(io) = "0" And codigo = "MTEXT" Then
 528:                    Do Until EOF(pos)
                             io = LineInput(pos) : codigo = LineInput(pos)
-                            If Trim(io) = "0" And codigo = "ENDSEC" Then FileClose(pos) : GoTo 1000
                             If Trim(io) = "62" Then r = Val(codigo)
                             If Trim(io) = "8" Then
                                 capao = Trim(codigo)
@@ -469,7 +467,6 @@ Partial Module Modul_graficos
                     If Trim(io) = "0" And codigo = "LINE" Then
 38:                     Do Until EOF(pos)
                             io = LineInput(pos) : codigo = LineInput(pos)
-                            If Trim(io) = "0" And codigo = "ENDSEC" Then FileClose(pos) : GoTo 1000
                             If Trim(io) = "62" Then r = Val(codigo)
                             If Trim(io) = "8" Then
                                 capao = Trim(codigo)
@@ -507,7 +504,6 @@ Partial Module Modul_graficos
                     If Trim(io) = "0" And codigo = "CIRCLE" Then
 48:                     Do Until EOF(pos)
                             io = LineInput(pos) : codigo = LineInput(pos)
-                            If Trim(io) = "0" And codigo = "ENDSEC" Then FileClose(pos) : GoTo 1000
                             If Trim(io) = "62" Then r = Val(codigo)
                             If Trim(io) = "8" Then
                                 capao = Trim(codigo)

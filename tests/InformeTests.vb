@@ -168,4 +168,14 @@ Public Class InformeTests
         reloj.Stop()
     End Sub
 
+    <Fact>
+    Public Sub Fondo_DXF_carga_tambien_la_ultima_entidad_de_la_seccion()
+        Dim fondo As String = Path.GetTempFileName()
+        File.WriteAllLines(fondo, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "A", "10", "1", "20", "2", "11", "3", "21", "4",
+                                   "0", "LINE", "8", "B", "10", "5", "20", "6", "11", "7", "21", "8", "0", "ENDSEC", "0", "EOF"})
+        Dim alist As New ArrayList, totcapas As Integer, matcapas(100) As String
+        cargar_fondoDXF_matcapas(fondo, alist, totcapas, matcapas)
+        Assert.Equal({"A", "B"}, alist.Cast(Of regisfondo)().Select(Function(e) e.fcapa))
+    End Sub
+
 End Class
