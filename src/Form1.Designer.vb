@@ -1138,7 +1138,7 @@ Partial Class Form1
         Me.tlp9_diferencialRumbo.BackColor = System.Drawing.Color.WhiteSmoke
         Me.TableLayout1.SetColumnSpan(Me.tlp9_diferencialRumbo, 2)
         Me.tlp9_diferencialRumbo.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tlp9_diferencialRumbo.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tlp9_diferencialRumbo.Font = New System.Drawing.Font("Microsoft Sans Serif", 28.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tlp9_diferencialRumbo.Location = New System.Drawing.Point(0, 751)
         Me.tlp9_diferencialRumbo.Margin = New System.Windows.Forms.Padding(0)
         Me.tlp9_diferencialRumbo.Name = "tlp9_diferencialRumbo"
@@ -1153,7 +1153,7 @@ Partial Class Form1
         Me.tlp8_distanciaCelda.BackColor = System.Drawing.Color.WhiteSmoke
         Me.TableLayout1.SetColumnSpan(Me.tlp8_distanciaCelda, 2)
         Me.tlp8_distanciaCelda.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tlp8_distanciaCelda.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tlp8_distanciaCelda.Font = New System.Drawing.Font("Microsoft Sans Serif", 28.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tlp8_distanciaCelda.Location = New System.Drawing.Point(0, 680)
         Me.tlp8_distanciaCelda.Margin = New System.Windows.Forms.Padding(0)
         Me.tlp8_distanciaCelda.Name = "tlp8_distanciaCelda"
@@ -1183,7 +1183,7 @@ Partial Class Form1
         '
         Me.tlp7_velocidad.AutoSize = True
         Me.tlp7_velocidad.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tlp7_velocidad.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tlp7_velocidad.Font = New System.Drawing.Font("Microsoft Sans Serif", 28.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tlp7_velocidad.Location = New System.Drawing.Point(0, 0)
         Me.tlp7_velocidad.Margin = New System.Windows.Forms.Padding(0)
         Me.tlp7_velocidad.Name = "tlp7_velocidad"
@@ -1774,7 +1774,7 @@ Partial Class Form1
         '
         Me.tlp6_rumbo.AutoSize = True
         Me.tlp6_rumbo.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tlp6_rumbo.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tlp6_rumbo.Font = New System.Drawing.Font("Microsoft Sans Serif", 28.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tlp6_rumbo.Location = New System.Drawing.Point(0, 0)
         Me.tlp6_rumbo.Margin = New System.Windows.Forms.Padding(0)
         Me.tlp6_rumbo.Name = "tlp6_rumbo"
