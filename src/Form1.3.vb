@@ -60,6 +60,8 @@ Partial Public Class Form1
         ventaplan.Width = Me.Width - 18 - ventaplan.Left
         ventaplan.Height = Me.Height - 68 - 69
         ventaplan.BackColor = Color.FromArgb(oProyecto.color_fondo)
+        ' Mono sizes a ToolStripTextBox to its text; the cell box keeps the designer's width.
+        txtNumCelda.TextBox.MinimumSize = New Size(60, 0)
         Application.DoEvents()
 
         Application.DoEvents()

@@ -103,12 +103,12 @@ Partial Public Class Form1
             color_10descargamalla = oProyecto.color_10descargamalla
 
             ' Only the colours, line widths and current-cell highlight are passed to the grid
-            ' here. The grid is then written back to nomASC_cuadricula.
+            ' here. The grid is then written back to nomASC_cuadricula, when there is one.
             oMalla.ActualizarMalla(color_malla, grosorlinea_malla, malla_RemarcarCeldaActual, malla_colorRemarcarCeldaActual, _
             color_1descargamalla, color_2descargamalla, color_3descargamalla, color_4descargamalla, color_5descargamalla, color_6descargamalla, color_7descargamalla, _
             color_8descargamalla, color_9descargamalla, color_10descargamalla)
 
-            oMalla.GuardarMalla(oProyecto.nomASC_cuadricula)
+            If oProyecto.nomASC_cuadricula <> "" Then oMalla.GuardarMalla(oProyecto.nomASC_cuadricula)
 
             ' The fixed rotation is applied only when orientacion_opcion is 0. Otherwise
             ' angulogiroRad, Angrota and ToolIncrementGiro keep whatever state they had.

@@ -144,12 +144,13 @@ Public Class Form_Informe
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
                     ' The heading difference is taken against the nearer of the two opposite
-                    ' reference headings, as in the ASC export.
+                    ' reference headings, across north as well, as in the ASC export.
                     If Math.Abs(y_vertido - valor1) < Math.Abs(y_vertido - valor2) Then
                         difrumbo = y_vertido - valor1
                     Else
                         difrumbo = y_vertido - valor2
                     End If
+                    difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' estadoGPSt is text compared with numbers, so it must be numeric text.
                     If estadoGPSt = 0 Then tipoGPS1 = "INVALID"
                     If estadoGPSt = 1 Then tipoGPS1 = "AUTONOMOUS"
@@ -340,13 +341,15 @@ Public Class Form_Informe
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
                     ' The difference is taken against whichever of the two opposite reference
-                    ' headings is nearer by plain subtraction. For example, with references 30 and
-                    ' 210, a heading of 200 gives 200 - 210 = -10.
+                    ' headings is nearer, across north as well. For example, with references 30
+                    ' and 210, a heading of 200 gives 200 - 210 = -10, and a heading of 5 with
+                    ' references 120 and 300 gives 65.
                     If Math.Abs(ValYin - valor1) < Math.Abs(ValYin - valor2) Then
                         difrumbo = ValYin - valor1
                     Else
                         difrumbo = ValYin - valor2
                     End If
+                    difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' The status is held as text and compared with numbers. It must therefore be
                     ' numeric text, or the comparison raises an InvalidCastException.
                     If estadoGPS = 0 Then tipoGPS = "INVALID"

@@ -45,8 +45,10 @@ Public Class Form_configGanguil
         ' Loads the captions and frase0 to frase2 before any check can show them.
         rut_cargarIdioma()
 
-        Me.Height = 466
-        Me.Width = 728
+        ' The designer's fixed size, scaled as the form's font scaled its controls (by 1 on a
+        ' system with the designer's 6 x 13 font), so Aceptar and Cancelar stay inside.
+        Me.Height = 466 * CurrentAutoScaleDimensions.Height / 13
+        Me.Width = 728 * CurrentAutoScaleDimensions.Width / 6
 
 
         comboModalidad.Items.Clear()

@@ -400,7 +400,7 @@ Partial Module Modul_graficos
                             If Trim(io) = "10" Then x1 = Val(codigo) : GoTo 28
                             If Trim(io) = "20" Then y1 = Val(codigo) : GoTo 28
                             If Trim(io) = "30" Then z1 = Val(codigo) : GoTo 28
-                            If Trim(io) = "1" Then ncapa = Val(codigo) : GoTo 28
+                            If Trim(io) = "1" Then ncapa = codigo : GoTo 28
                             If Trim(io) = "50" Then angulo = Val(codigo) : GoTo 28
                             If Trim(io) = "11" Then x2 = Val(codigo) : GoTo 28
                             If Trim(io) = "21" Then y2 = Val(codigo) : GoTo 28
@@ -443,7 +443,7 @@ Partial Module Modul_graficos
                             If Trim(io) = "10" Then x1 = Val(codigo) : GoTo 528
                             If Trim(io) = "20" Then y1 = Val(codigo) : GoTo 528
                             If Trim(io) = "30" Then z1 = Val(codigo) : GoTo 528
-                            If Trim(io) = "1" Then ncapa = Val(codigo) : GoTo 528
+                            If Trim(io) = "1" Then ncapa = codigo : GoTo 528
                             If Trim(io) = "11" Then x2 = Val(codigo) : GoTo 528
                             If Trim(io) = "21" Then y2 = Val(codigo) : GoTo 528
                             If Trim(io) = "31" Then z2 = Val(codigo) : GoTo 528

@@ -34,7 +34,8 @@ Module Modul_utilidades
     ''' Turns a decimal comma into a point, so that Val reads the number back.
     ''' </summary>
     Public Sub rutpunto(ByRef texto As String)
-        texto = Replace(texto, ",", ".")
+        ' Only a changed text is written back: Replace gives Nothing for an empty text.
+        If InStr(texto, ",") > 0 Then texto = Replace(texto, ",", ".")
     End Sub
 
     ''' <summary>

@@ -511,15 +511,10 @@ Public Class cGanguil
             If azimutReferenciaPerfil > 360 Then _
             azimutReferenciaPerfil = azimutReferenciaPerfil - 360
             diferenciaRumbo = azimutReferenciaPerfil - RumboGanguil
-            ' A heading more than 90 degrees off is compared reversed, so pointing either way
-            ' along the reference counts alike. Example: reference 100 and heading 250 give -150,
-            ' then 30.
-            If Math.Abs(diferenciaRumbo) > 90 Then
-                diferenciaRumbo = diferenciaRumbo + 180
-                If diferenciaRumbo > 360 Then
-                    diferenciaRumbo = diferenciaRumbo - 360
-                End If
-            End If
+            ' A heading more than 90 degrees off, on either side and across north, is compared
+            ' reversed, so pointing either way along the reference counts alike and the result
+            ' lies between -90 and 90. Example: reference 100 and heading 250 give -150, then 30.
+            diferenciaRumbo = diferenciaRumbo - 180 * Math.Round(diferenciaRumbo / 180)
 
         End If
     End Sub

@@ -97,6 +97,44 @@ Public Class ConfigDialogosTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' The barge dialog as the toolbar opens it: both buttons lie inside it, an emptied length
+    ''' can be typed again, and Aceptar saves mode 2 with what was typed and shows the GPS 2 panel.
+    ''' </summary>
+    <Fact>
+    Public Sub Ganguil_guarda_lo_escrito()
+        NuevoProyecto()
+        Dim botonesDentro As Boolean
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form_configGanguil In System.Windows.Forms.Application.OpenForms.OfType(Of Form_configGanguil)().ToList()
+                                   t.Stop()
+                                   botonesDentro = f.ClientRectangle.Contains(f.Button_Aceptar.Bounds) And f.ClientRectangle.Contains(f.Button_Cancelar.Bounds)
+                                   f.comboModalidad.SelectedIndex = 2
+                                   f.txtSloraGanguil.Text = ""
+                                   f.txtSloraGanguil.Text = "45"
+                                   f.txtMangaGanguil.Text = "12"
+                                   f.txtAnchoCantara.Text = "8"
+                                   f.txtLargoCantara.Text = "20"
+                                   f.txtDistFrontalGPS1.Text = "10"
+                                   f.txtDistLateralGPS1.Text = "1,5"
+                                   f.txtDistFrontalGPS2.Text = "3"
+                                   f.txtDistLateralGPS2.Text = "-1"
+                                   f.Button_Aceptar.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        principal.ToolconfigGanguil.PerformClick()
+
+        Assert.True(botonesDentro)
+        Assert.Equal(154.0F, principal.TableLayout1.RowStyles(4).Height)
+        Dim leido As New cProyecto
+        leido.LeerConfiguracion(oProyecto.archivoini)
+        Assert.Equal(2, leido.ganguil_Modalidad)
+        Assert.Equal({45.0, 12.0, 8.0, 20.0, 10.0, 1.5, 3.0, -1.0}, {leido.ganguil_slora, leido.ganguil_manga, leido.cantara_ancho, leido.cantara_largo,
+                     leido.ganguil_distfrontalGPS1, leido.ganguil_distlateralGPS1, leido.ganguil_distfrontalGPS2, leido.ganguil_distlateralGPS2})
+    End Sub
+
     <Fact>
     Public Sub Graficos_guarda_y_redibuja_con_lo_elegido()
         NuevoProyecto()

@@ -78,6 +78,15 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub Rutpunto_cambia_la_coma_y_deja_vacio_un_texto_vacio()
+        Dim coma As String = "1,5", vacio As String = ""
+        rutpunto(coma)
+        rutpunto(vacio)
+        Assert.Equal("1.5", coma)
+        Assert.Equal("", vacio)
+    End Sub
+
+    <Fact>
     Public Sub Importar_acepta_un_cfg_exportado_y_rechaza_otro_fichero()
         Dim cfg As String = Path.GetTempFileName()
         Dim p As New cProyecto
@@ -89,6 +98,37 @@ Public Class ConfiguracionTests
 
         comprobación_fichero_importado(Path.Combine(carpeta, "Idiomas", "ES.ini"), correcto)
         Assert.False(correcto)
+
+        ' Through the main window's menu, the shipped settings with no grid loaded: they are
+        ' taken in, and the import ends in its message.
+        oProyecto = New cProyecto With {.direccionbase = carpeta, .Fichidioma = "ES.ini", .archivoini = Path.GetTempFileName()}
+        oMalla = New cMalla
+        cargar_tabla()
+        cargar_tabla_elipsoides()
+        File.Copy(Path.Combine(carpeta, "BoatCFG.ini"), cfg, True)
+        p.LeerConfiguracion(cfg)
+        p.color_fondo = -16777088
+        p.GuardarConfiguracion(cfg)
+        Dim principal As Form1 = Global.Colocación_Bloques_1.My.MyProject.Forms.Form1
+        Dim avisos As Integer
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(v) v IsNot principal).ToList()
+                                       If TypeOf f.ActiveControl Is ComboBox Then
+                                           f.ActiveControl.Text = cfg
+                                           CType(f.AcceptButton, Button).PerformClick()
+                                       Else
+                                           avisos += 1 : f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+        principal.ImportarConfiguraciónToolStripMenuItem.PerformClick()
+        reloj.Stop()
+        Dim leido As New cProyecto
+        leido.LeerConfiguracion(oProyecto.archivoini)
+        Assert.Equal(-16777088.0, leido.color_fondo)
+        Assert.Equal(1, avisos)
     End Sub
 
 End Class

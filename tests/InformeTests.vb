@@ -105,6 +105,48 @@ Public Class InformeTests
     End Sub
 
     ''' <summary>
+    ''' With the grid turned to 30 degrees the references are 120 and 300: the table and the ASC
+    ''' report give a drop at heading 5 the difference across north, 65.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_Dif_Rumbo_a_traves_del_norte()
+        GrabarVertido(Path.GetTempFileName())
+        oMalla.m_AzOrigen = 30
+        CType(oMalla.m_Celdas(4).m_Vertidos(1), cVertido).m_rumbo = 5
+        Dim informe As String = Path.GetTempFileName()
+        Using frm As New Form_Informe
+            frm.Show()
+            Assert.Equal("65.000", frm.gridVertidos(5, 0).Value)
+            Generar(frm, "rut_generaInforme_ASC", informe)
+        End Using
+        Assert.StartsWith("4,1,14/12/2026,10:20:30,5.000,65.000,", File.ReadAllLines(informe)(1))
+    End Sub
+
+    ''' <summary>
+    ''' Steering to cell 4 of the grid turned to 30 degrees (reference 120): the distance from the
+    ''' hold to the cell centre, and the heading difference between -90 and 90 for a heading on
+    ''' either side of the reference.
+    ''' </summary>
+    <Fact>
+    Public Sub Orientar_a_celda_da_distancia_y_diferencia_de_rumbo()
+        GrabarVertido(Path.GetTempFileName())
+        oMalla.m_AzOrigen = 30
+        oMalla.m_Activa = True
+        oMalla.m_numCeldaDestino = 4
+        oProyecto.orientandoAcelda = True
+        oProyecto.ganguil_Modalidad = 1
+        oGanguil = New cGanguil With {.coordenadaX_centroCantara = oMalla.m_Celdas(4).XCentro + 3, .coordenadaY_centroCantara = oMalla.m_Celdas(4).YCentro + 4}
+        Dim eq As New cEquipo, distancia, diferencia As Double
+        eq.Heading = 5
+        oGanguil.calculos_adicionales(oProyecto, eq, oMalla, distancia, diferencia)
+        Assert.Equal(5.0, distancia, 9)
+        Assert.Equal(-65.0, diferencia, 9)
+        eq.Heading = 250
+        oGanguil.calculos_adicionales(oProyecto, eq, oMalla, distancia, diferencia)
+        Assert.Equal(50.0, diferencia, 9)
+    End Sub
+
+    ''' <summary>
     ''' A report file held open elsewhere is left alone, with the notice that says so.
     ''' </summary>
     <Fact>
@@ -169,13 +211,15 @@ Public Class InformeTests
     End Sub
 
     <Fact>
-    Public Sub Fondo_DXF_carga_tambien_la_ultima_entidad_de_la_seccion()
+    Public Sub Fondo_DXF_carga_la_ultima_entidad_de_la_seccion_y_los_textos()
         Dim fondo As String = Path.GetTempFileName()
         File.WriteAllLines(fondo, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "A", "10", "1", "20", "2", "11", "3", "21", "4",
+                                   "0", "TEXT", "8", "T", "10", "1", "20", "2", "1", "MUELLE A", "0", "MTEXT", "8", "T", "10", "3", "20", "4", "1", "ZONA B",
                                    "0", "LINE", "8", "B", "10", "5", "20", "6", "11", "7", "21", "8", "0", "ENDSEC", "0", "EOF"})
         Dim alist As New ArrayList, totcapas As Integer, matcapas(100) As String
         cargar_fondoDXF_matcapas(fondo, alist, totcapas, matcapas)
-        Assert.Equal({"A", "B"}, alist.Cast(Of regisfondo)().Select(Function(e) e.fcapa))
+        Assert.Equal({"A", "T", "T", "B"}, alist.Cast(Of regisfondo)().Select(Function(e) e.fcapa))
+        Assert.Equal({"MUELLE A", "ZONA B"}, alist.Cast(Of regisfondo)().Where(Function(e) e.fcapa = "T").Select(Function(e) e.ftexto))
     End Sub
 
 End Class
