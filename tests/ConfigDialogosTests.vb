@@ -144,6 +144,37 @@ Public Class ConfigDialogosTests
         Assert.Equal(System.Drawing.Color.Red.ToArgb, CInt(leido.color_trazofijo1))
     End Sub
 
+    ''' <summary>
+    ''' The zoom buttons on a plan with a 400 x 300 m background, loaded by the Files dialog: zoom
+    ''' in doubles the scale, zoom out halves it, and zoom total fits the plan again.
+    ''' </summary>
+    <Fact>
+    Public Sub Zoom_cambia_la_escala_y_el_total_la_devuelve()
+        Dim ventana As Form1 = Preparar()
+        oProyecto.ultimoFich_fondosDXF1 = Path.GetTempFileName()
+        File.WriteAllLines(oProyecto.ultimoFich_fondosDXF1, {"0", "SECTION", "2", "ENTITIES", "0", "LINE", "8", "A", "10", "430000", "20", "4580000",
+                                                             "11", "430400", "21", "4580300", "0", "ENDSEC", "0", "EOF"})
+        Dim ficheros As New Form_configArchivos
+        ficheros.Show()
+        ficheros.Button_Aceptar.PerformClick()
+        DibujaFondoActivado = True
+        Try
+            ventana.Toolzoomtot.PerformClick()
+            Dim total As Double = escala
+            Assert.True(total > 0)
+            ventana.Toolzoommas.PerformClick()
+            Assert.Equal(2 * total, escala, 6)
+            ventana.Toolzoommas.PerformClick()
+            Assert.Equal(4 * total, escala, 6)
+            ventana.Toolzoommenos.PerformClick()
+            Assert.Equal(2 * total, escala, 6)
+            ventana.Toolzoomtot.PerformClick()
+            Assert.Equal(total, escala, 6)
+        Finally
+            DibujaFondoActivado = False : fondo1cargado = False : alist1.Clear()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Graficos_rechaza_una_visibilidad_mayor_de_255()
         NuevoProyecto()

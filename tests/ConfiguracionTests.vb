@@ -77,6 +77,63 @@ Public Class ConfiguracionTests
         Assert.Equal("", leeretiqueta("Form1", "no_existe"))
     End Sub
 
+    ''' <summary>
+    ''' A second language file beside ES.ini: chosen in the Idioma menu, it relabels the main window
+    ''' and is kept in BoatCFG.ini; Español brings the Spanish labels back.
+    ''' </summary>
+    <Fact>
+    Public Sub Idioma_elegido_en_el_menu_cambia_los_textos()
+        Dim otro As String = Path.Combine(carpeta, "Idiomas", "EN.ini")
+        File.WriteAllLines(otro, {"[idioma]", "lenguaje=English", "[Form1]", "ts0Archivo=File", "ts0Configuracion=Settings"})
+        Try
+            Dim ventana As Form1 = Preparar()
+            ' As Load builds the menu.
+            GetType(Form1).GetMethod("cargar_listaIdiomas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventana, Nothing)
+            Dim ini As New CIniArray
+            ventana.ToolStripIdioma.DropDownItems("English").PerformClick()
+            Assert.Equal("File|Settings", ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text)
+            Assert.Equal("English|EN.ini", ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", ""))
+
+            ventana.ToolStripIdioma.DropDownItems("Español").PerformClick()
+            Assert.Equal("Archivo|Configuración", ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text)
+            Assert.Equal("Español|ES.ini", ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", ""))
+        Finally
+            File.Delete(otro)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Without a key the licence dialog shows none, its extension dialog refuses the code and stays
+    ''' open, and Conectar still finds the program in demo mode.
+    ''' </summary>
+    <Fact>
+    Public Sub Licencia_sin_llave_rechaza_la_ampliacion()
+        Dim ventana As Form1 = Preparar()
+        Dim vistos As New List(Of String)
+        Responder(Sub() ventana.InformaciónLicenciasToolStripMenuItem.PerformClick(),
+                  Sub(f)
+                      If TypeOf f Is Form_Licencias Then
+                          Dim l As Form_Licencias = f
+                          vistos.Add(l.txtNdongle.Text & "|" & l.txtFechaCrane.Text & "|" & l.txtFechaBoat.Text & "|" & l.txtFechaCase.Text)
+                          If vistos.Count = 1 Then l.BeginInvoke(Sub() l.Button_Ampliar.PerformClick()) Else l.Button_Aceptar.PerformClick()
+                      ElseIf TypeOf f Is Form_ampliaciónLicencias Then
+                          Dim a As Form_ampliaciónLicencias = f
+                          vistos.Add(a.Text)
+                          a.txtCodigo.Text = "1234-5678-9ABC"
+                          If vistos.Count = 2 Then a.BeginInvoke(Sub() a.Button_Aceptar.PerformClick()) Else a.Close()
+                      Else
+                          vistos.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) : f.Close()
+                      End If
+                  End Sub)
+        Dim ninguna As String = "|   ver.|   ver.|   ver."
+        Dim titulo As String = leeretiqueta("ampliacion_Licencias", "me")
+        Assert.Equal({ninguna, titulo, leeretiqueta("ampliacion_Licencias", "frase2"), titulo, ninguna}, vistos)
+
+        Responder(Sub() ventana.Toolconectar.PerformClick(), Sub(f) f.Close())
+        Assert.EndsWith("[DEMO]", ventana.Text)
+        Assert.False(ventana.Timer1.Enabled)
+    End Sub
+
     <Fact>
     Public Sub Importar_acepta_un_cfg_exportado_y_rechaza_otro_fichero()
         Dim cfg As String = Path.GetTempFileName()

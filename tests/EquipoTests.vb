@@ -51,6 +51,50 @@ Public Class EquipoTests
         Assert.Equal(5.0, eq.Velocidad_Nudos)
     End Sub
 
+    ''' <summary>
+    ''' A log recorded from the main window while it replays one: "Guardar fichero LOG" writes the
+    ''' header, then each tick a START block with the sentences played, which Importar gives back.
+    ''' </summary>
+    <Fact>
+    Public Sub Grabacion_durante_la_reproduccion()
+        Dim ventana As Form1 = Preparar()
+        Dim reproducido As String = Path.GetTempFileName(), grabado As String = reproducido & ".log"
+        File.WriteAllLines(reproducido, {"10:00:00,START,DATA", "10:00:00,RAWDATA,GPS1," & GGA, "10:00:00,RAWDATA,GPS1," & VTG,
+                                         "10:00:00,RAWDATA,GPS1," & GST, "10:00:00,RAWDATA,GPS1," & HDT})
+        Dim ficheros As New Form_configArchivos
+        ficheros.Show()
+        ficheros.txtFicheroLog.Text = reproducido
+        ficheros.CheckReproducirLog.Checked = True
+        ficheros.Button_Aceptar.PerformClick()
+        ' The save dialog gets the file name and its Save button.
+        Responder(Sub() ventana.ToolStripGuardarFicheroLOG.PerformClick(),
+                  Sub(d)
+                      Dim campo = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ventana.dialogoguardaLog)
+                      campo("fileNameComboBox").Text = grabado
+                      campo("openSaveButton").PerformClick()
+                  End Sub)
+        ventana.Toolconectar.PerformClick()
+        For i As Integer = 1 To 40
+            If File.Exists(grabado) AndAlso File.ReadAllLines(grabado).Count(Function(l) l.EndsWith(",START,DATA")) > 2 Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+        ventana.Toolconectar.PerformClick()
+        ' The fix played is now the plan's GPS position; the tests that draw expect none.
+        Modul_graficos.coordenadaX_UTM = 0 : Modul_graficos.coordenadaY_UTM = 0
+
+        Dim lineas() As String = File.ReadAllLines(grabado)
+        Assert.Equal({"SOH", "SOFTWARE", "VERSION", "MODO", "OFF_GPS1", "GANGUIL", "CANTARA", "OFF_RUMBO", "GEODESIA", "GEOIDE", "DXF1", "DXF2", "CUADRICULA", "EOH"},
+                     lineas.Take(14).Select(Function(l) Split(l, ",")(0)))
+        Assert.Matches("^\d\d:\d\d:\d\d,START,DATA$", lineas.ElementAtOrDefault(14))
+        Dim oSim As New cSimula
+        oSim.Importar(grabado)
+        Assert.InRange(oSim.Lista.Count, 3, 40)
+        For Each r As cElemSimulacion In oSim.Lista
+            Assert.Equal({GGA, VTG, GST, HDT}, {r.GPS1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA})
+        Next
+    End Sub
+
     <Fact>
     Public Sub CopiarDatos_sur_oeste_sin_GST()
         Dim eq As New cEquipo
