@@ -88,15 +88,14 @@ Public Class ConfiguracionTests
         Try
             Dim ventana As Form1 = Preparar()
             ' As Load builds the menu.
-            GetType(Form1).GetMethod("cargar_listaIdiomas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventana, Nothing)
+            GetType(Form1).GetMethod("cargar_listaIdiomas", Privado).Invoke(ventana, Nothing)
             Dim ini As New CIniArray
+            Dim estado = Function() ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text & "|" &
+                             ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", "")
             ventana.ToolStripIdioma.DropDownItems("English").PerformClick()
-            Assert.Equal("File|Settings", ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text)
-            Assert.Equal("English|EN.ini", ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", ""))
-
+            Assert.Equal("File|Settings|English|EN.ini", estado())
             ventana.ToolStripIdioma.DropDownItems("Español").PerformClick()
-            Assert.Equal("Archivo|Configuración", ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text)
-            Assert.Equal("Español|ES.ini", ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", ""))
+            Assert.Equal("Archivo|Configuración|Español|ES.ini", estado())
         Finally
             File.Delete(otro)
         End Try
@@ -122,7 +121,7 @@ Public Class ConfiguracionTests
                           a.txtCodigo.Text = "1234-5678-9ABC"
                           If vistos.Count = 2 Then a.BeginInvoke(Sub() a.Button_Aceptar.PerformClick()) Else a.Close()
                       Else
-                          vistos.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) : f.Close()
+                          vistos.Add(f.GetType().GetField("msgbox_text", Privado).GetValue(f)) : f.Close()
                       End If
                   End Sub)
         Dim ninguna As String = "|   ver.|   ver.|   ver."

@@ -69,7 +69,7 @@ Public Class EquipoTests
         ' The save dialog gets the file name and its Save button.
         Responder(Sub() ventana.ToolStripGuardarFicheroLOG.PerformClick(),
                   Sub(d)
-                      Dim campo = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(ventana.dialogoguardaLog)
+                      Dim campo = Function(n As String) GetType(FileDialog).GetField(n, Privado).GetValue(ventana.dialogoguardaLog)
                       campo("fileNameComboBox").Text = grabado
                       campo("openSaveButton").PerformClick()
                   End Sub)
