@@ -77,6 +77,62 @@ Public Class ConfiguracionTests
         Assert.Equal("", leeretiqueta("Form1", "no_existe"))
     End Sub
 
+    ''' <summary>
+    ''' A second language file beside ES.ini: chosen in the Idioma menu, it relabels the main window
+    ''' and is kept in BoatCFG.ini; Español brings the Spanish labels back.
+    ''' </summary>
+    <Fact>
+    Public Sub Idioma_elegido_en_el_menu_cambia_los_textos()
+        Dim otro As String = Path.Combine(carpeta, "Idiomas", "EN.ini")
+        File.WriteAllLines(otro, {"[idioma]", "lenguaje=English", "[Form1]", "ts0Archivo=File", "ts0Configuracion=Settings"})
+        Try
+            Dim ventana As Form1 = Preparar()
+            ' As Load builds the menu.
+            GetType(Form1).GetMethod("cargar_listaIdiomas", Privado).Invoke(ventana, Nothing)
+            Dim ini As New CIniArray
+            Dim estado = Function() ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text & "|" &
+                             ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", "")
+            ventana.ToolStripIdioma.DropDownItems("English").PerformClick()
+            Assert.Equal("File|Settings|English|EN.ini", estado())
+            ventana.ToolStripIdioma.DropDownItems("Español").PerformClick()
+            Assert.Equal("Archivo|Configuración|Español|ES.ini", estado())
+        Finally
+            File.Delete(otro)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Without a key the licence dialog shows none, its extension dialog refuses the code and stays
+    ''' open, and Conectar still finds the program in demo mode.
+    ''' </summary>
+    <Fact>
+    Public Sub Licencia_sin_llave_rechaza_la_ampliacion()
+        Dim ventana As Form1 = Preparar()
+        Dim vistos As New List(Of String)
+        Responder(Sub() ventana.InformaciónLicenciasToolStripMenuItem.PerformClick(),
+                  Sub(f)
+                      If TypeOf f Is Form_Licencias Then
+                          Dim l As Form_Licencias = f
+                          vistos.Add(l.txtNdongle.Text & "|" & l.txtFechaCrane.Text & "|" & l.txtFechaBoat.Text & "|" & l.txtFechaCase.Text)
+                          If vistos.Count = 1 Then l.BeginInvoke(Sub() l.Button_Ampliar.PerformClick()) Else l.Button_Aceptar.PerformClick()
+                      ElseIf TypeOf f Is Form_ampliaciónLicencias Then
+                          Dim a As Form_ampliaciónLicencias = f
+                          vistos.Add(a.Text)
+                          a.txtCodigo.Text = "1234-5678-9ABC"
+                          If vistos.Count = 2 Then a.BeginInvoke(Sub() a.Button_Aceptar.PerformClick()) Else a.Close()
+                      Else
+                          vistos.Add(f.GetType().GetField("msgbox_text", Privado).GetValue(f)) : f.Close()
+                      End If
+                  End Sub)
+        Dim ninguna As String = "|   ver.|   ver.|   ver."
+        Dim titulo As String = leeretiqueta("ampliacion_Licencias", "me")
+        Assert.Equal({ninguna, titulo, leeretiqueta("ampliacion_Licencias", "frase2"), titulo, ninguna}, vistos)
+
+        Responder(Sub() ventana.Toolconectar.PerformClick(), Sub(f) f.Close())
+        Assert.EndsWith("[DEMO]", ventana.Text)
+        Assert.False(ventana.Timer1.Enabled)
+    End Sub
+
     <Fact>
     Public Sub Rutpunto_cambia_la_coma_y_deja_vacio_un_texto_vacio()
         Dim coma As String = "1,5", vacio As String = ""
