@@ -33,19 +33,7 @@ Public Class ConfigDialogosTests
     ''' </summary>
     Private Function AceptarConAviso(ByVal f As System.Windows.Forms.Form, ByVal aceptar As System.Windows.Forms.Button) As String
         Dim titulo As String = ""
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each abierta As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
-                                   If abierta IsNot f And abierta IsNot principal Then
-                                       titulo = abierta.Text
-                                       abierta.Close()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        aceptar.PerformClick()
-        t.Stop()
+        Responder(Sub() aceptar.PerformClick(), Sub(abierta) If abierta IsNot f Then titulo = abierta.Text : abierta.Close())
         If titulo = "" Then Return ""
         Return titulo & "|" & f.ActiveControl.Name
     End Function
@@ -105,26 +93,23 @@ Public Class ConfigDialogosTests
     Public Sub Ganguil_guarda_lo_escrito()
         NuevoProyecto()
         Dim botonesDentro As Boolean
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form_configGanguil In System.Windows.Forms.Application.OpenForms.OfType(Of Form_configGanguil)().ToList()
-                                   t.Stop()
-                                   botonesDentro = f.ClientRectangle.Contains(f.Button_Aceptar.Bounds) And f.ClientRectangle.Contains(f.Button_Cancelar.Bounds)
-                                   f.comboModalidad.SelectedIndex = 2
-                                   f.txtSloraGanguil.Text = ""
-                                   f.txtSloraGanguil.Text = "45"
-                                   f.txtMangaGanguil.Text = "12"
-                                   f.txtAnchoCantara.Text = "8"
-                                   f.txtLargoCantara.Text = "20"
-                                   f.txtDistFrontalGPS1.Text = "10"
-                                   f.txtDistLateralGPS1.Text = "1,5"
-                                   f.txtDistFrontalGPS2.Text = "3"
-                                   f.txtDistLateralGPS2.Text = "-1"
-                                   f.Button_Aceptar.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        principal.ToolconfigGanguil.PerformClick()
+        Responder(Sub() principal.ToolconfigGanguil.PerformClick(),
+                  Sub(d)
+                      Dim f As Form_configGanguil = TryCast(d, Form_configGanguil)
+                      If f Is Nothing Then Exit Sub
+                      botonesDentro = f.ClientRectangle.Contains(f.Button_Aceptar.Bounds) And f.ClientRectangle.Contains(f.Button_Cancelar.Bounds)
+                      f.comboModalidad.SelectedIndex = 2
+                      f.txtSloraGanguil.Text = ""
+                      f.txtSloraGanguil.Text = "45"
+                      f.txtMangaGanguil.Text = "12"
+                      f.txtAnchoCantara.Text = "8"
+                      f.txtLargoCantara.Text = "20"
+                      f.txtDistFrontalGPS1.Text = "10"
+                      f.txtDistLateralGPS1.Text = "1,5"
+                      f.txtDistFrontalGPS2.Text = "3"
+                      f.txtDistLateralGPS2.Text = "-1"
+                      f.Button_Aceptar.PerformClick()
+                  End Sub)
 
         Assert.True(botonesDentro)
         Assert.Equal(154.0F, principal.TableLayout1.RowStyles(4).Height)

@@ -167,20 +167,15 @@ Public Class ConfiguracionTests
         p.GuardarConfiguracion(cfg)
         Dim principal As Form1 = Global.Colocación_Bloques_1.My.MyProject.Forms.Form1
         Dim avisos As Integer
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(v) v IsNot principal).ToList()
-                                       If TypeOf f.ActiveControl Is ComboBox Then
-                                           f.ActiveControl.Text = cfg
-                                           CType(f.AcceptButton, Button).PerformClick()
-                                       Else
-                                           avisos += 1 : f.Close()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        principal.ImportarConfiguraciónToolStripMenuItem.PerformClick()
-        reloj.Stop()
+        Responder(Sub() principal.ImportarConfiguraciónToolStripMenuItem.PerformClick(),
+                  Sub(f)
+                      If TypeOf f.ActiveControl Is ComboBox Then
+                          f.ActiveControl.Text = cfg
+                          CType(f.AcceptButton, Button).PerformClick()
+                      Else
+                          avisos += 1 : f.Close()
+                      End If
+                  End Sub)
         Dim leido As New cProyecto
         leido.LeerConfiguracion(oProyecto.archivoini)
         Assert.Equal(-16777088.0, leido.color_fondo)

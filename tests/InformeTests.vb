@@ -199,15 +199,8 @@ Public Class InformeTests
     ''' Runs one of the dialog's report routines on fichero, answering the notice that it shows.
     ''' </summary>
     Private Sub Generar(ByVal frm As Form_Informe, ByVal rutina As String, ByVal fichero As String)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f IsNot frm Then mensajes.Add(f.Text) : f.Close()
-                                   Next
-                               End Sub
-        reloj.Start()
-        GetType(Form_Informe).GetMethod(rutina, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {fichero})
-        reloj.Stop()
+        Responder(Sub() GetType(Form_Informe).GetMethod(rutina, Privado).Invoke(frm, {fichero}),
+                  Sub(f) If f IsNot frm Then mensajes.Add(f.Text) : f.Close())
     End Sub
 
     <Fact>
