@@ -205,7 +205,7 @@ Partial Public Class Form1
         Dim Hora As String
 
         ' The time comes from the local clock when the data arrives, not from the NMEA sentence.
-        Hora = DateTime.Now.ToString("hh:mm:ss")
+        Hora = DateTime.Now.ToString("HH:mm:ss")
         Retorno = Hora & ",RAWDATA,"
         oLogElement = New cLogElement
         oLogElement.Tipus = Retorno

@@ -233,7 +233,7 @@ Partial Public Class Form1
                 ToolStripLabel_GPS1.Text = "CONNECT"
                 ToolStripLabel_GPS1.BackColor = Color.Orange
             End If
-            If (oProyecto.GPS2_IP = "" Or oProyecto.GPS2_PuertoTCP = "") And oProyecto.Simulacion_Activada = False Then
+            If (oProyecto.GPS2_IP = "" Or oProyecto.GPS2_PuertoTCP = "") And oProyecto.Simulacion_Activada = False And oProyecto.ganguil_Modalidad = 2 Then
                 mensaje("GPS2: " & frase6, "A", frase0, resp)
                 Exit Sub
             Else
@@ -259,9 +259,8 @@ Partial Public Class Form1
                 oEquipo.nombreSensor = "GPS1"
                 oEquipo.tipoSensor = "GPS"
                 oEquipo.IP = oProyecto.GPS1_IP
-                ' In simulation this conversion is outside any Try, so a non-numeric port raises
-                ' here.
-                oEquipo.Puerto = CType(oProyecto.GPS1_PuertoTCP, Integer)
+                ' A replay uses no port, so an empty or non-numeric one is taken as 0.
+                oEquipo.Puerto = CInt(Val(oProyecto.GPS1_PuertoTCP))
                 oEquipo.ComPort = oProyecto.GPS1_PuertoSerie
                 oEquipo.Baudrate = oProyecto.GPS1_Baudios
                 oEquipo.TipoComunicacion = CInt(oProyecto.GPS1_tipoConexion)
@@ -272,7 +271,7 @@ Partial Public Class Form1
                     oEquipo2.nombreSensor = "GPS2"
                     oEquipo2.tipoSensor = "GPS"
                     oEquipo2.IP = oProyecto.GPS2_IP
-                    oEquipo2.Puerto = CType(oProyecto.GPS2_PuertoTCP, Integer)
+                    oEquipo2.Puerto = CInt(Val(oProyecto.GPS2_PuertoTCP))
                     oEquipo2.ComPort = oProyecto.GPS2_PuertoSerie
                     oEquipo2.Baudrate = oProyecto.GPS2_Baudios
                     oEquipo2.TipoComunicacion = CInt(oProyecto.GPS2_tipoConexion)

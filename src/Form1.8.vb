@@ -113,7 +113,7 @@ Partial Public Class Form1
         Next
         '           cargamos los submenus en toolstripidioma
         '***********************************************************
-        For j = 1 To N
+        For j = 1 To M
 
             ' The language name is both the text and the Name of the new item. The click handler
             ' and the saved idioma value both match on this name.

@@ -1,8 +1,7 @@
 ''' <summary>
 ''' Settings dialog for the links to the receivers. The Load handler fills both groups from
 ''' oProyecto; Button_Aceptar_Click checks them, writes oProyecto and saves. GPS2 is used only in
-''' barge mode 2, so its group is checked only then; it is stored always, as Conectar asks for its
-''' IP and port in every mode.
+''' barge mode 2, so its group is checked only then; it is stored always.
 ''' </summary>
 Public Class Form_configComunicaciones
 

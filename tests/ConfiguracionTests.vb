@@ -79,16 +79,19 @@ Public Class ConfiguracionTests
 
     ''' <summary>
     ''' A second language file beside ES.ini: chosen in the Idioma menu, it relabels the main window
-    ''' and is kept in BoatCFG.ini; Español brings the Spanish labels back.
+    ''' and is kept in BoatCFG.ini; Español brings the Spanish labels back. An .ini with no language
+    ''' in it gets no item.
     ''' </summary>
     <Fact>
     Public Sub Idioma_elegido_en_el_menu_cambia_los_textos()
-        Dim otro As String = Path.Combine(carpeta, "Idiomas", "EN.ini")
+        Dim otro As String = Path.Combine(carpeta, "Idiomas", "EN.ini"), notas As String = Path.Combine(carpeta, "Idiomas", "Notas.ini")
         File.WriteAllLines(otro, {"[idioma]", "lenguaje=English", "[Form1]", "ts0Archivo=File", "ts0Configuracion=Settings"})
+        File.WriteAllLines(notas, {"[notas]", "autor=x"})
         Try
             Dim ventana As Form1 = Preparar()
             ' As Load builds the menu.
             GetType(Form1).GetMethod("cargar_listaIdiomas", Privado).Invoke(ventana, Nothing)
+            Assert.Equal({"English", "Español"}, ventana.ToolStripIdioma.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
             Dim ini As New CIniArray
             Dim estado = Function() ventana.ToolStripDropArchivo.Text & "|" & ventana.ToolStripDropConfiguracion.Text & "|" &
                              ini.IniGet(oProyecto.archivoini, "Config", "idioma", "") & "|" & ini.IniGet(oProyecto.archivoini, "Config", "Fichidioma", "")
@@ -97,7 +100,7 @@ Public Class ConfiguracionTests
             ventana.ToolStripIdioma.DropDownItems("Español").PerformClick()
             Assert.Equal("Archivo|Configuración|Español|ES.ini", estado())
         Finally
-            File.Delete(otro)
+            File.Delete(otro) : File.Delete(notas)
         End Try
     End Sub
 

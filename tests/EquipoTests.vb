@@ -66,6 +66,8 @@ Public Class EquipoTests
         ficheros.txtFicheroLog.Text = reproducido
         ficheros.CheckReproducirLog.Checked = True
         ficheros.Button_Aceptar.PerformClick()
+        ' A replay needs no port: an empty one is no hindrance.
+        oProyecto.GPS1_PuertoTCP = ""
         ' The save dialog gets the file name and its Save button.
         Responder(Sub() ventana.ToolStripGuardarFicheroLOG.PerformClick(),
                   Sub(d)
@@ -93,6 +95,30 @@ Public Class EquipoTests
         For Each r As cElemSimulacion In oSim.Lista
             Assert.Equal({GGA, VTG, GST, HDT}, {r.GPS1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA})
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A sentence that arrives in the afternoon is logged at 15 h, not 03 h.
+    ''' </summary>
+    <Fact>
+    Public Sub Sentencia_de_la_tarde_con_hora_de_24()
+        Dim ventana As Form1 = Preparar(), zona As String = Environment.GetEnvironmentVariable("TZ")
+        ' The clock's time zone set so that it is 15 h there: Etc/GMT-N is N hours ahead of UTC.
+        Dim adelanto As Integer = (15 - DateTime.UtcNow.Hour + 24) Mod 24
+        Environment.SetEnvironmentVariable("TZ", "Etc/GMT" & If(adelanto > 14, "+" & 24 - adelanto, "-" & adelanto))
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Dim oLog As cLog = GetType(Form1).GetField("oLog", Privado).GetValue(ventana)
+            oLog.Filename = Path.GetTempFileName()
+            oProyecto.grabar = True
+            GetType(Form1).GetMethod("Datos_NMEA_Recibidos", Privado).Invoke(ventana, {GGA})
+            oLog.SaveLog()
+            oProyecto.grabar = False
+            Assert.StartsWith("15:", File.ReadAllText(oLog.Filename))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zona)
+            TimeZoneInfo.ClearCachedData()
+        End Try
     End Sub
 
     <Fact>
