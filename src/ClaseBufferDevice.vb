@@ -138,7 +138,7 @@ Public Class ClaseBufferDevice
             Return RAW_GGA
         End Get
         Set(ByVal Value As String)
-            MessageGGA = Value
+            RAW_GGA = Value
         End Set
     End Property
 
@@ -154,7 +154,7 @@ Public Class ClaseBufferDevice
             Return RAW_VTG
         End Get
         Set(ByVal Value As String)
-            MessageVTG = Value
+            RAW_VTG = Value
         End Set
     End Property
 
@@ -170,7 +170,7 @@ Public Class ClaseBufferDevice
             Return RAW_GST
         End Get
         Set(ByVal Value As String)
-            MessageGST = Value
+            RAW_GST = Value
         End Set
     End Property
 
@@ -186,7 +186,7 @@ Public Class ClaseBufferDevice
             Return RAW_HDT
         End Get
         Set(ByVal Value As String)
-            MessageHDT = Value
+            RAW_HDT = Value
         End Set
     End Property
 
@@ -202,7 +202,7 @@ Public Class ClaseBufferDevice
             Return RAW_VGK
         End Get
         Set(ByVal Value As String)
-            MessageVGK = Value
+            RAW_VGK = Value
         End Set
     End Property
 
@@ -997,7 +997,7 @@ Public Class ClaseBufferDevice
     Private Function GetUnixTimestamp(ByVal currDate As DateTime) As Double
         ' Result is fractional seconds as a Double. All five stamps come from this same function,
         ' so they can be compared with each other.
-        Return (currDate - (New DateTime(1970, 1, 1, 0, 0, 0, 0).ToLocalTime)).TotalSeconds
+        Return (currDate - (New DateTime(1970, 1, 1, 0, 0, 0, 0, DateTimeKind.Utc))).TotalSeconds
     End Function
 
 End Class

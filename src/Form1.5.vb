@@ -87,6 +87,7 @@ Partial Public Class Form1
         ' Toolconectar is disabled only while the modal settings dialog is open.
         Toolconectar.Enabled = False
         objeto.ShowDialog()
+        objeto.Dispose()
         Toolconectar.Enabled = True
 
     End Sub

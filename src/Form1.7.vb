@@ -153,6 +153,7 @@ Partial Public Class Form1
                 Dim oConfigCuadricula As New Form_configCuadricula
                 ' Cancelling clears the grid file name and deactivates the grid before leaving.
                 If oConfigCuadricula.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                    oConfigCuadricula.Dispose()
                     Malla_activaDefinicionGrafica = False
                     oProyecto.nomASC_cuadricula = ""
                     cuadriculacargado = False
@@ -160,6 +161,7 @@ Partial Public Class Form1
                     Toolconectar.Enabled = True
                     Exit Sub
                 End If
+                oConfigCuadricula.Dispose()
 
                 ' Creamos y leemos el objeto Malla del fichero
                 oMalla = New cMalla
@@ -696,6 +698,7 @@ Partial Public Class Form1
         Dim Frm_informe As New Form_Informe
 
         Frm_informe.ShowDialog()
+        Frm_informe.Dispose()
 
     End Sub
 

@@ -190,7 +190,7 @@ Public Class cEquipo
     Public Sub CopiarDatos()
         SyncLock oBloqueo
             ' Same clock as the buffer's stamps, so the window can show their age.
-            TimeStamp_Current = (DateTime.UtcNow - New DateTime(1970, 1, 1, 0, 0, 0, 0).ToLocalTime).TotalSeconds
+            TimeStamp_Current = (DateTime.UtcNow - New DateTime(1970, 1, 1, 0, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds
             TimeStamp_GGA = oBuffer.Time_Stamp_GGA
             TimeStamp_VTG = oBuffer.Time_Stamp_VTG
             TimeStamp_GST = oBuffer.Time_Stamp_GST

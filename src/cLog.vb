@@ -22,9 +22,12 @@ Public Class cLog
         version = "1.0"
         nfl = FreeFile()
         FileOpen(nfl, Filename, OpenMode.Append)
-        Print(nfl, "SOH")
-        Print(nfl, "VERSION," + version)
-        FileClose(nfl)
+        Try
+            Print(nfl, "SOH")
+            Print(nfl, "VERSION," + version)
+        Finally
+            FileClose(nfl)
+        End Try
     End Sub
 
     Public Sub SaveLog()
