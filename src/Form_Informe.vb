@@ -152,10 +152,11 @@ Public Class Form_Informe
                     End If
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' estadoGPSt is text compared with numbers, so it must be numeric text.
+                    tipoGPS1 = ""
                     If estadoGPSt = 0 Then tipoGPS1 = "INVALID"
                     If estadoGPSt = 1 Then tipoGPS1 = "AUTONOMOUS"
                     If estadoGPSt = 2 Then tipoGPS1 = "DGPS"
-                    If estadoGPSt = 3 Then tipoGPS1 = "RTK_FLOAT"
+                    If estadoGPSt = 5 Then tipoGPS1 = "RTK_FLOAT"
                     If estadoGPSt = 4 Then tipoGPS1 = "RTK"
                     numlinea = numlinea + 1
                     numfil = numlinea
@@ -352,10 +353,11 @@ Public Class Form_Informe
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' The status is held as text and compared with numbers. It must therefore be
                     ' numeric text, or the comparison raises an InvalidCastException.
+                    tipoGPS = ""
                     If estadoGPS = 0 Then tipoGPS = "INVALID"
                     If estadoGPS = 1 Then tipoGPS = "AUTONOMOUS"
                     If estadoGPS = 2 Then tipoGPS = "DGPS"
-                    If estadoGPS = 3 Then tipoGPS = "RTK_FLOAT"
+                    If estadoGPS = 5 Then tipoGPS = "RTK_FLOAT"
                     If estadoGPS = 4 Then tipoGPS = "RTK"
 
                     'se preparan las listas

@@ -207,8 +207,8 @@ Partial Module Modul_graficos
                             ' Group 43 is the constant width, scaled by 10 for fgrosor: a width of
                             ' 0.5 gives 5.
                             If Trim(io) = "43" Then grosor = Val(codigo) * 10  'grosor de la polilinea
-                            ' Only a flag value of exactly 1 adds the closing segment, so a value
-                            ' combining it with other bits, such as 129, does not.
+                            ' Bit 1 of the flag adds the closing segment, also when combined with
+                            ' other bits, such as 129.
                             If Trim(io) = "70" Then typo = Val(codigo)
                             ' Group 38 is the elevation, used as both end heights of every segment
                             ' of this polyline.
@@ -256,17 +256,17 @@ Partial Module Modul_graficos
 
                                         poli = True : GoTo 15
                                     End If
-                                    ' A 10 pair only stores x; the segment is emitted when the
-                                    ' following pair is processed, normally the 20.
+                                    ' A 10 pair only stores x; the segment is emitted at the
+                                    ' following 20 pair.
                                     If Trim(io) = "10" Then
                                         x2 = Val(codigo) : GoTo 525
                                     End If
                                     If Trim(io) = "20" Then
                                         y2 = Val(codigo)
                                     End If
-                                    ' Bulge pairs are passed over, so arc segments become straight
-                                    ' chords.
-                                    If Trim(io) = "42" Then 'buscamos bultos
+                                    ' Bulge, width and vertex id pairs are passed over, so arc
+                                    ' segments become straight chords.
+                                    If Trim(io) <> "20" Then 'buscamos bultos
                                         GoTo 525
                                     End If
                                     com = com + 1
@@ -284,12 +284,12 @@ Partial Module Modul_graficos
                                     x1 = x2 : y1 = y2
                                     ' com counts vertices reached, starting at 1 for the first, so
                                     ' nv vertices give nv - 1 segments. Example: nv = 4 emits
-                                    ' three segments, plus a fourth back to (Ix1, Iy1) when typo =
-                                    ' 1.
+                                    ' three segments, plus a fourth back to (Ix1, Iy1) when typo has
+                                    ' bit 1.
                                     If com <> nv Then
                                         GoTo 525
                                     Else
-                                        If typo = 1 Then
+                                        If (typo And 1) = 1 Then
                                             'nos falta cerrar la polilinea
                                             i.factivado = True
                                             i.ftipo = "recta"
@@ -544,7 +544,8 @@ Partial Module Modul_graficos
         ' Keeps the normal path out of the error handler below.
         Exit Sub
         '*********************************************************************************
-9000:   t = Err.Number
+9000:   FileClose(pos)
+        t = Err.Number
         resp = (Err.Description)
         mensaje(resp, "A", "", x)
         Exit Sub

@@ -37,7 +37,7 @@ Public Sub cargar_Cuadricula_Descargas(ByVal nomficherocuadricula As String, ByR
     FileOpen(ifile1, oProyecto.nomASC_cuadricula, OpenMode.Input, OpenAccess.Default, OpenShare.Default)
     nombrecapa = 0
     '
-    Do
+    Do Until EOF(ifile1)
         linea = LineInput(ifile1)
         '
         'quita primero espacios en blanco
@@ -128,7 +128,7 @@ continuar:
             vcampos(j) = " "
         Next j
         '
-    Loop Until EOF(ifile1)
+    Loop
     FileClose(ifile1)
 End Sub
 

@@ -178,8 +178,9 @@ Public Class InformeTests
         Assert.Equal({"Atención"}, mensajes)
 
         ' The cell with the drop and the ten legend boxes are filled squares; the loader draws no
-        ' SOLID, so they are counted in the file.
+        ' SOLID, so they are counted in the file; the section name ENTITIES is written once.
         Assert.Equal(11, File.ReadAllLines(informe).Count(Function(l) l = "SOLID"))
+        Assert.Equal(1, File.ReadAllLines(informe).Count(Function(l) l = "ENTITIES"))
         Dim alist As New ArrayList, totcapas As Integer, matcapas(100) As String
         cargar_fondoDXF_matcapas(informe, alist, totcapas, matcapas)
         Assert.Equal({"TEXTO", "MALLA"}, matcapas.Skip(1).Take(totcapas))
@@ -213,6 +214,23 @@ Public Class InformeTests
         cargar_fondoDXF_matcapas(fondo, alist, totcapas, matcapas)
         Assert.Equal({"A", "T", "T", "B"}, alist.Cast(Of regisfondo)().Select(Function(e) e.fcapa))
         Assert.Equal({"MUELLE A", "ZONA B"}, alist.Cast(Of regisfondo)().Where(Function(e) e.fcapa = "T").Select(Function(e) e.ftexto))
+    End Sub
+
+    ''' <summary>
+    ''' A closed LWPOLYLINE whose vertices carry start and end widths gives its four sides, the last
+    ''' one back to the first vertex.
+    ''' </summary>
+    <Fact>
+    Public Sub Fondo_DXF_polilinea_con_anchos_da_sus_lados()
+        Dim fondo As String = Path.GetTempFileName(), lineas As New List(Of String) From {"0", "SECTION", "2", "ENTITIES", "0", "LWPOLYLINE", "8", "P", "90", "4", "70", "1"}
+        For Each v In {"0,0", "5,0", "5,5", "0,5"}
+            lineas.AddRange({"10", v.Split(","c)(0), "20", v.Split(","c)(1), "40", "1", "41", "1"})
+        Next
+        lineas.AddRange({"0", "ENDSEC", "0", "EOF"})
+        File.WriteAllLines(fondo, lineas)
+        Dim alist As New ArrayList, totcapas As Integer, matcapas(100) As String
+        cargar_fondoDXF_matcapas(fondo, alist, totcapas, matcapas)
+        Assert.Equal({"0,0-5,0", "5,0-5,5", "5,5-0,5", "0,5-0,0"}, alist.Cast(Of regisfondo)().Select(Function(e) e.fx1 & "," & e.fy1 & "-" & e.fx2 & "," & e.fy2))
     End Sub
 
 End Class
