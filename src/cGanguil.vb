@@ -198,13 +198,13 @@ Public Class cGanguil
             Modul_variables.oGanguil.coordenadaX_centroPopa = centroPopaX_Ganguil
             Modul_variables.oGanguil.coordenadaY_centroPopa = centroPopaY_Ganguil
             ' Stern corners sit half the manga to each side of the stern centre, a quarter turn
-            ' either way from the axis, in radians here.
-            angulo_aux1 = angulo_eje - pi / 2
-            If angulo_aux1 < 0 Then angulo_aux1 = angulo_aux1 + 2 * pi
+            ' either way from the axis, in radians here: the right one to starboard, as in mode 2.
+            angulo_aux1 = angulo_eje + pi / 2
+            If angulo_aux1 > (2 * pi) Then angulo_aux1 = angulo_aux1 - 2 * pi
             manga_Ganguil_aux1 = manga / 2 * Math.Sin(angulo_aux1)
             slora_Ganguil_aux1 = manga / 2 * Math.Cos(angulo_aux1)
-            angulo_aux2 = angulo_eje + pi / 2
-            If angulo_aux1 > (2 * pi) Then angulo_aux1 = angulo_aux1 - 2 * pi
+            angulo_aux2 = angulo_eje - pi / 2
+            If angulo_aux2 < 0 Then angulo_aux2 = angulo_aux2 + 2 * pi
             coordenadaX_PopaIzGanguil_aux1 = manga / 2 * Math.Sin(angulo_aux2)
             coordenadaY_PopaIzGanguil_aux1 = manga / 2 * Math.Cos(angulo_aux2)
             coordenadaX_PopaDeGanguil2 = centroPopaX_Ganguil + manga_Ganguil_aux1
@@ -240,16 +240,17 @@ Public Class cGanguil
                 arco_GPS1_GPS2_desdeGanguil = Math.Acos(coseno) * (200 / pi)
                 angulo_aux1 = 100 - arco_GPS1_GPS2_desdeGanguil
                 ' The receiver with the larger frontal distance is passed first to
-                ' halla_angulo_centesimal, and the result is turned by angulo_aux1.
+                ' halla_angulo_centesimal, and the result is turned by angulo_aux1: clockwise when
+                ' the forward receiver lies to port of the aft one, anticlockwise when to starboard.
                 If distfrontalGPS1 <> distfrontalGPS2 Then
                     If distfrontalGPS1 < distfrontalGPS2 Then
                         halla_angulo_centesimal(Xcentro, Ycentro, Xinicio, Yinicio, angulo)
                         angulo_centesimal = angulo
-                        Me.anguloeje_Ganguil = angulo_centesimal + angulo_aux1
+                        Me.anguloeje_Ganguil = angulo_centesimal + angulo_aux1 * Math.Sign(lateralGPS2 - lateralGPS1)
                     Else
                         halla_angulo_centesimal(Xinicio, Yinicio, Xcentro, Ycentro, angulo)
                         angulo_centesimal = angulo
-                        Me.anguloeje_Ganguil = angulo_centesimal + angulo_aux1
+                        Me.anguloeje_Ganguil = angulo_centesimal + angulo_aux1 * Math.Sign(lateralGPS1 - lateralGPS2)
                     End If
                 End If
                 ' With equal frontal distances and equal same-side offsets no branch below
@@ -320,12 +321,12 @@ Public Class cGanguil
                             angulo_centesimal = angulo_centesimal - 400
                         End If
                     End If
-                    ' Whether angulo_aux1 is subtracted or added depends on GPS1's side and on
-                    ' which receiver has the larger frontal distance.
-                    If lateralGPS1 >= 0 And distfrontalGPS1 < distfrontalGPS2 Or lateralGPS1 <= 0 And distfrontalGPS1 > distfrontalGPS2 Then
+                    ' Whether angulo_aux1 is subtracted or added depends on GPS1's side of GPS2
+                    ' and on which receiver has the larger frontal distance.
+                    If lateralGPS1 >= lateralGPS2 And distfrontalGPS1 < distfrontalGPS2 Or lateralGPS1 <= lateralGPS2 And distfrontalGPS1 > distfrontalGPS2 Then
                         Me.anguloeje_Ganguil = angulo_centesimal - angulo_aux1
                     End If
-                    If lateralGPS1 <= 0 And distfrontalGPS1 < distfrontalGPS2 Or lateralGPS1 >= 0 And distfrontalGPS1 > distfrontalGPS2 Then
+                    If lateralGPS1 <= lateralGPS2 And distfrontalGPS1 < distfrontalGPS2 Or lateralGPS1 >= lateralGPS2 And distfrontalGPS1 > distfrontalGPS2 Then
                         Me.anguloeje_Ganguil = angulo_centesimal + angulo_aux1
                     End If
                 End If
@@ -497,10 +498,10 @@ Public Class cGanguil
                 Exit Sub
             End If
 
-            ' Mode 1 takes the receiver heading in degrees as is. Mode 2 turns the gon axis back
-            ' to degrees. Any other mode leaves RumboGanguil at 0.
+            ' Mode 1 takes the receiver heading in degrees plus the correction, as its axis does.
+            ' Mode 2 turns the gon axis back to degrees. Any other mode leaves RumboGanguil at 0.
             If oProyec.ganguil_Modalidad = 1 Then
-                RumboGanguil = HeadingEquipo
+                RumboGanguil = HeadingEquipo + oProyec.ganguil_CorreccionHeading
             End If
             If oProyec.ganguil_Modalidad = 2 Then
                 RumboGanguil = Me.anguloeje_Ganguil * 0.9

@@ -125,7 +125,7 @@ Public Class InformeTests
     ''' <summary>
     ''' Steering to cell 4 of the grid turned to 30 degrees (reference 120): the distance from the
     ''' hold to the cell centre, and the heading difference between -90 and 90 for a heading on
-    ''' either side of the reference.
+    ''' either side of the reference, the heading corrected as the barge's axis is.
     ''' </summary>
     <Fact>
     Public Sub Orientar_a_celda_da_distancia_y_diferencia_de_rumbo()
@@ -144,6 +144,9 @@ Public Class InformeTests
         eq.Heading = 250
         oGanguil.calculos_adicionales(oProyecto, eq, oMalla, distancia, diferencia)
         Assert.Equal(50.0, diferencia, 9)
+        oProyecto.ganguil_CorreccionHeading = 10
+        oGanguil.calculos_adicionales(oProyecto, eq, oMalla, distancia, diferencia)
+        Assert.Equal(40.0, diferencia, 9)
     End Sub
 
     ''' <summary>
