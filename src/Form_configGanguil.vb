@@ -39,8 +39,8 @@ Public Class Form_configGanguil
         xminant = xmin
         yminant = ymin
         escalaant = escala
-        increxant = increxGan
-        increyant = increyGan
+        increxant = increx
+        increyant = increy
 
         ' Loads the captions and frase0 to frase2 before any check can show them.
         rut_cargarIdioma()
@@ -233,15 +233,15 @@ Public Class Form_configGanguil
             xminant = xmin
             yminant = ymin
             escalaant = escala
-            increxant = increxGan
-            increyant = increyGan
+            increxant = increx
+            increyant = increy
         Else
             zoom = -1
             xmin = xminant
             ymin = yminant
             escala = escalaant
-            increxGan = increxant
-            increyGan = increyant
+            increx = increxant
+            increy = increyant
             dibuja_fondo(oMoviles, oPatron, tracking, oGanguil, True, "tot")
         End If
 
@@ -664,11 +664,16 @@ Public Class Form_configGanguil
         modalidad = comboModalidad.SelectedIndex + 1
 
         ' 1. Dimensiones globales modelo a representar
+        Dim bmpAnterior As Bitmap = bmp_ganguil
+        If g_ganguil IsNot Nothing Then g_ganguil.Dispose() : gmom_ganguil.Dispose()
         bmp_ganguil = New Bitmap(PictureGanguil.Width, PictureGanguil.Height)
-        ' A new bitmap the size of the picture box is made on every call and set as its image.
+        ' A new bitmap the size of the picture box is made on every call and set as its image;
+        ' the previous call's bitmap and graphics are released here, not at the end of the call,
+        ' as a rutpunto below can call this again while the outer call still draws.
         g_ganguil = Graphics.FromImage(bmp_ganguil)
         'Fijamos Bitmap en Picture
         PictureGanguil.Image = bmp_ganguil
+        If bmpAnterior IsNot Nothing Then bmpAnterior.Dispose()
         gmom_ganguil = PictureGanguil.CreateGraphics
 
 
@@ -714,12 +719,12 @@ Public Class Form_configGanguil
         hmanga = mangaganguil
         hmangagrua = mangaganguil
 
-        If olateralabsoluto1 > olateralabsoluto2 And olateralabsoluto1 > hmanga Then
+        If olateralabsoluto1 > hmanga Then
 
             hmangagrua = olateralabsoluto1
         End If
-        ' GPS2 widens the fit only when modalidad is 2.
-        If modalidad = 2 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > hmanga Then
+        ' GPS2 widens the fit only when modalidad is 3 ("2 GPS").
+        If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > hmanga Then
 
             hmangagrua = olateralabsoluto2
         End If
@@ -764,12 +769,12 @@ Public Class Form_configGanguil
 
         ' The span to fit is the largest of the hull length and the antenna spans. "negativa"
         ' records that the extra part lies ahead of the bow.
-        If orientacionfrontalGPS1 >= orientacionfrontalGPS2 And orientacionfrontalGPS1 >= slora_altura Then
+        If orientacionfrontalGPS1 >= slora_altura Then
             altura_total = orientacionfrontalGPS1
             modalidadfrontalganguil = modalidadfrontalGPS1
         End If
 
-        If modalidad = 2 And orientacionfrontalGPS2 >= orientacionfrontalGPS1 And orientacionfrontalGPS2 >= slora_altura Then
+        If modalidad = 3 And orientacionfrontalGPS2 >= orientacionfrontalGPS1 And orientacionfrontalGPS2 >= slora_altura Then
             altura_total = orientacionfrontalGPS2
 
             modalidadfrontalganguil = modalidadfrontalGPS2
