@@ -294,7 +294,7 @@ Public Class Form_configArchivos
     End Sub
 
     ''' <summary>
-    ''' The grid name is cleared before the dialog opens, so cancelling leaves no grid selected.
+    ''' The grid name is cleared before the dialog opens; cancelling puts back the one in the box.
     ''' </summary>
     Private Sub eligeCuadricula_Click(sender As System.Object, e As System.EventArgs) Handles eligeCuadricula.Click
         Dim respuesta As Integer
@@ -334,6 +334,8 @@ Public Class Form_configArchivos
                     oProyecto.nomASC_cuadricula = ""
                 End If
             End If
+        Else
+            oProyecto.nomASC_cuadricula = txtFicheroCuadricula.Text
         End If
     End Sub
 

@@ -196,15 +196,15 @@ Public Class cMalla
 
         InicializarMalla()
         ' An empty name means there is no grid. This returns True with the inactive defaults.
-        If oProyecto.nomASC_cuadricula = "" Then Return True ' o que no haya cuadricula
+        If FicheroMalla = "" Then Return True ' o que no haya cuadricula
 
-        If Not System.IO.File.Exists(oProyecto.nomASC_cuadricula) Then
+        If Not System.IO.File.Exists(FicheroMalla) Then
             m_Activa = False
             m_Aceptado = False
             Return False
         Else
             Dim nfic = FreeFile()
-            FileOpen(nfic, oProyecto.nomASC_cuadricula, OpenMode.Input)
+            FileOpen(nfic, FicheroMalla, OpenMode.Input)
             Dim contlinea = 0
             Do
                 linea = LineInput(nfic)
@@ -214,6 +214,7 @@ Public Class cMalla
                 If contlinea < 2 And linea = "" Then
                     m_Activa = False
                     m_Aceptado = False
+                    FileClose(nfic)
                     Exit Function ' o que no haya cuadricula
                 End If
                 contlinea = contlinea + 1
@@ -274,9 +275,10 @@ Public Class cMalla
                     Trozos = Split(linea, ",")	' las celdas empiezan
                     Select Case Trozos(0)
                         Case "c"
-                            ' Records with fewer than five fields end the load and return False.
-                            ' Cells filled so far keep their data.
-                            If UBound(Trozos) < 4 Then
+                            ' Records with fewer than the 13 fields read below end the load and
+                            ' return False. Cells filled so far keep their data.
+                            If UBound(Trozos) < 12 Then
+                                FileClose(nfic)
                                 Exit Function
                             End If
                             m_Celdas.Item(Val(Trozos(1))).ConfigurarCelda(Trozos(2), Trozos(3), Val(Trozos(4)), Val(Trozos(5)), Val(Trozos(6)), Val(Trozos(7)), Val(Trozos(8)), Val(Trozos(9)), Trozos(10), Trozos(11), Trozos(12))
@@ -611,7 +613,7 @@ Public Class cMalla
         ' cell and the edge crossings, then measured with the shoelace formula.
         Dim i, npu_c, nr_c As Integer
         Dim d, a, a1, a2, a3, a4, m_a, x0, y0, area_1, area_2 As Double
-        Dim Vcan(0 To 4, 0 To 2), Vcel(0 To 4, 0 To 2), Rcan(0 To 4, 0 To 6), Rcel(0 To 4, 0 To 6), Vcor(0 To 10, 0 To 3) As Double
+        Dim Vcan(0 To 4, 0 To 2), Vcel(0 To 4, 0 To 2), Rcan(0 To 4, 0 To 6), Rcel(0 To 4, 0 To 6), Vcor(0 To 25, 0 To 3) As Double
         Dim r1, r2, r3, r4, m1, m2, m3, m4, n1, n2, n3, n4, ang, angulo As Double
         Dim m_m, m_n As Double
         Dim xmin, xmax, ymin, ymax As Double

@@ -348,7 +348,7 @@ Public Class cProyecto
         mINI.IniWrite(iniFile, "Geodesia", "geo_Datum", geo_Datum)
         mINI.IniWrite(iniFile, "Geodesia", "geo_Geoide", geo_Geoide)
         mINI.IniWrite(iniFile, "Geodesia", "geo_checkConstante", geo_checkConstante)
-        mINI.IniWrite(iniFile, "Geodesia", "geo_Constante", geo_Constante)
+        mINI.IniWrite(iniFile, "Geodesia", "geo_Constante", Str(geo_Constante))
 
         mINI.IniWrite(iniFile, "Geodesia", "geo_txtPais", geo_txtPais)
         mINI.IniWrite(iniFile, "Geodesia", "geo_txtProyeccion", geo_txtProyeccion)
@@ -364,7 +364,7 @@ Public Class cProyecto
         '[GRAFICOS]----------------------------
         'Orientación visión
         mINI.IniWrite(iniFile, "Graficos", "orientacion_opcion", orientacion_opcion)
-        mINI.IniWrite(iniFile, "Graficos", "orientacion_valorfijo", orientacion_valorfijo)
+        mINI.IniWrite(iniFile, "Graficos", "orientacion_valorfijo", Str(orientacion_valorfijo))
         mINI.IniWrite(iniFile, "Graficos", "orientacion_modalidad", orientacion_modalidad)
         mINI.IniWrite(iniFile, "Graficos", "orientacion_margen", orientacion_margen)
 
@@ -422,8 +422,8 @@ Public Class cProyecto
         mINI.IniWrite(iniFile, "Malla", "malla_mostrar", malla_mostrar)
         mINI.IniWrite(iniFile, "Malla", "malla_Nfilas", malla_Nfilas)
         mINI.IniWrite(iniFile, "Malla", "malla_Ncolumnas", malla_Ncolumnas)
-        mINI.IniWrite(iniFile, "Malla", "malla_largocelda", malla_largocelda)
-        mINI.IniWrite(iniFile, "Malla", "malla_anchocelda", malla_anchocelda)
+        mINI.IniWrite(iniFile, "Malla", "malla_largocelda", Str(malla_largocelda))
+        mINI.IniWrite(iniFile, "Malla", "malla_anchocelda", Str(malla_anchocelda))
         mINI.IniWrite(iniFile, "Malla", "color_malla", color_malla)
         mINI.IniWrite(iniFile, "Malla", "grosorlinea_malla", grosorlinea_malla)
 
@@ -696,7 +696,7 @@ Public Class cProyecto
             If codigoPais = Trim(geo_txtPais) And validardatum1 = Trim(geo_txtDatum) Then
                 HEMI = Trim(mattabla(i, 2)) 'El hemisferio
                 If HEMI <> "" Then
-                    Hemi11 = Mid(mattabla(i, 2), 1, 1)
+                    Hemi11 = Mid(HEMI, 1, 1)
                     Exit For
                 End If
                 'Vacío puede ser N

@@ -55,6 +55,26 @@ Public Class ConfiguracionTests
         Assert.Equal(77, q.fondo_visibilidad1)
     End Sub
 
+    ''' <summary>
+    ''' Saved and read back on a system that writes numbers with a decimal comma, the cell size,
+    ''' the fixed view azimuth and the geoid constant keep their fractions.
+    ''' </summary>
+    <Fact>
+    Public Sub Configuracion_con_coma_decimal_guarda_las_fracciones()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Dim fichero As String = Path.GetTempFileName()
+            Dim p As New cProyecto With {.malla_largocelda = 12.5, .malla_anchocelda = 7.25, .orientacion_valorfijo = 45.5, .geo_Constante = 0.75}
+            p.GuardarConfiguracion(fichero)
+            Dim q As New cProyecto
+            q.LeerConfiguracion(fichero)
+            Assert.Equal({12.5, 7.25, 45.5, 0.75}, {q.malla_largocelda, q.malla_anchocelda, q.orientacion_valorfijo, q.geo_Constante})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     <Fact>
     Public Sub IniWrite_cambia_solo_su_valor_e_IniGet_da_el_defecto_si_falta()
         Dim fichero As String = Path.GetTempFileName()

@@ -47,6 +47,16 @@ Public Class InformeTests
     End Sub
 
     ''' <summary>
+    ''' A hold of the cell's size lying exactly on the cell covers all of it.
+    ''' </summary>
+    <Fact>
+    Public Sub Vertido_sobre_toda_la_celda_cubre_el_100()
+        oProyecto = New cProyecto With {.cantara_ancho = 5, .cantara_largo = 10}
+        Dim malla As New cMalla
+        Assert.Equal(100.0, malla.hallar_area_comun(0, 0, 0, 10, 5, 10, 5, 0, 0, 0, 0, 10, 5, 10, 5, 0), 3)
+    End Sub
+
+    ''' <summary>
     ''' On a system that writes numbers with a decimal comma, a drop's line still has its 15 values
     ''' with points, so that the "v" record keeps its fields.
     ''' </summary>
