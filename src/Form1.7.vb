@@ -695,6 +695,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripInforme_Click(sender As Object, e As EventArgs) Handles ToolStripInforme.Click
+        ' The report reads the loaded grid's cells; with no grid there is none to read.
+        If cuadriculacargado = False Then Exit Sub
         Dim Frm_informe As New Form_Informe
 
         Frm_informe.ShowDialog()

@@ -92,6 +92,17 @@ Public Class InformeTests
     End Sub
 
     ''' <summary>
+    ''' With no grid loaded the report menu opens no dialog, which would read cells that are not there.
+    ''' </summary>
+    <Fact>
+    Public Sub Informe_sin_cuadricula_no_abre_el_dialogo()
+        Dim ventana As Form1 = Preparar()
+        cuadriculacargado = False
+        Responder(Sub() ventana.ToolStripInforme.PerformClick(), Sub(f) If TypeOf f Is Form_Informe Then mensajes.Add(f.Text) : f.Close())
+        Assert.Empty(mensajes)
+    End Sub
+
+    ''' <summary>
     ''' The DOC report goes through CreateObject("Word.Application"); the stand-in saves its
     ''' paragraphs as text: title, geodesy, grid, and the same drop line as the ASC report.
     ''' </summary>
