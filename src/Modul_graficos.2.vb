@@ -51,6 +51,7 @@ Partial Module Modul_graficos
 
         ' pinta una N para indicar el Norte
         nuevoDrawRotatedText(g, "Arial", t, brush, "N", x - t * 0.7, y - ro - 20, 0)
+        brush.Dispose()
 
 
         ' Restablece la matriz de coordenadas

@@ -86,8 +86,8 @@ Partial Module Modul_graficos
             comprobacion_minimo_maximos_zoom(realizar)
             If realizar = False Then Exit Sub
 
-            ' Saved so a window rectangle giving 0.05 or less can be reverted to the previous
-            ' extents and scale.
+            ' Saved so a window rectangle with no width or height (the fit skips it), or one giving
+            ' 0.05 or less, can be reverted to the previous extents and scale.
             xinicio = xmin
             yinicio = ymin
             xfinal = xmax
@@ -101,7 +101,7 @@ Partial Module Modul_graficos
             calculo_tamaño_proporcional()
 
 
-            If (xmaxventa - xminventa) > 0.05 And (ymaxventa - yminventa > 0.05) Then
+            If xmax > xmin And ymax > ymin And (xmaxventa - xminventa) > 0.05 And (ymaxventa - yminventa > 0.05) Then
                 xminfijo = xminventa
                 xmaxfijo = xmaxventa
                 yminfijo = yminventa
@@ -395,10 +395,11 @@ Partial Module Modul_graficos
         End If
 
         ' If any endpoint is beyond ±982000000, the whole line is skipped. It is not clipped.
-        If x1 > 982000000 Or x2 > 982000000 Or y1 > 982000000 Or y2 > 982000000 Then Exit Sub
-        If x1 < -982000000 Or x2 < -982000000 Or y1 < -982000000 Or y2 < -982000000 Then Exit Sub
+        If x1 > 982000000 Or x2 > 982000000 Or y1 > 982000000 Or y2 > 982000000 Then pprr.Dispose() : Exit Sub
+        If x1 < -982000000 Or x2 < -982000000 Or y1 < -982000000 Or y2 < -982000000 Then pprr.Dispose() : Exit Sub
 
         gggdibu.DrawLine(pprr, x1, y1, x2, y2)
+        pprr.Dispose()
 
     End Sub
 
@@ -442,6 +443,7 @@ Partial Module Modul_graficos
         gr.TranslateTransform(-xpivote, -ypivote, Drawing2D.MatrixOrder.Append)
         gr.RotateTransform(-orientacion_grados, Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(xpivote, ypivote, Drawing2D.MatrixOrder.Append)
+        pprr.Dispose() : pprr_circulo.Dispose() : pprr_borde.Dispose() : myBrush2.Dispose()
     End Sub
 
 
@@ -477,6 +479,7 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         gr.TranslateTransform(-xpivote, -ypivote, Drawing2D.MatrixOrder.Append)
         gr.RotateTransform(-orientacion_grados, Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(xpivote, ypivote, Drawing2D.MatrixOrder.Append)
+        pprr.Dispose() : pprr_circulo.Dispose() : pprr_borde.Dispose() : myBrush2.Dispose()
     End Sub
 
     Public Sub nuevoDrawRotatedText(ByVal gr As System.Drawing.Graphics, ByVal fuentetex As String, ByVal tamtex As Integer, ByVal the_brush As System.Drawing.Brush, ByVal txt As String, _
@@ -499,6 +502,7 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         gr.TranslateTransform(-x, -y, Drawing2D.MatrixOrder.Append)
         gr.RotateTransform(-angle_degrees, Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(x, y, Drawing2D.MatrixOrder.Append)
+        the_format.Dispose() : grafico_fuente.Dispose()
 
     End Sub
 
@@ -525,8 +529,11 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         If tipolinea = 4 Then
             dashValues = New Single(3) {4, 8, 4, 8}
         End If
+        If tipolinea = 5 Then
+            dashValues = New Single(3) {4, 16, 4, 16}
+        End If
 
-        If tipolinea = 0 Or tipolinea = 1 Then
+        If tipolinea <= 1 Then
             pprr.DashStyle = Drawing2D.DashStyle.Solid
         Else
             pprr.DashStyle = Drawing2D.DashStyle.Custom
@@ -540,8 +547,8 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         alto_circulo = 2 * radio
 
         ' Only the centre is checked against the limit, not the radius.
-        If x1 > 982000000 Or y1 > 982000000 Then Exit Sub
-        If x1 < -982000000 Or y1 < -982000000 Then Exit Sub
+        If x1 > 982000000 Or y1 > 982000000 Then pprr.Dispose() : myBrush2.Dispose() : Exit Sub
+        If x1 < -982000000 Or y1 < -982000000 Then pprr.Dispose() : myBrush2.Dispose() : Exit Sub
 
         ' A tipolinea of zero or below fills the disc using the visibilidad alpha. Positive values
         ' draw a full 360 degree outline.
@@ -550,6 +557,7 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         Else
             gggdibu.FillEllipse(myBrush2, x_esquina_sup_izq, y_esquina_sup_izq, ancho_circulo, alto_circulo)
         End If
+        pprr.Dispose() : myBrush2.Dispose()
 
     End Sub
 
@@ -588,10 +596,11 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         End If
 
 
-        If x1 > 982000000 Or y1 > 982000000 Then Exit Sub
-        If x1 < -982000000 Or y1 < -982000000 Then Exit Sub
+        If x1 > 982000000 Or y1 > 982000000 Then pprr.Dispose() : Exit Sub
+        If x1 < -982000000 Or y1 < -982000000 Then pprr.Dispose() : Exit Sub
 
         gggdibu.DrawRectangle(pprr, x1, y1, ancho, alto)
+        pprr.Dispose()
 
     End Sub
 

@@ -174,6 +174,7 @@ Partial Module Modul_graficos
                 End If
 
             End If
+            penax.Dispose() : penay.Dispose()
 
         End If
 
@@ -535,6 +536,7 @@ Partial Module Modul_graficos
                     ' With no point near the cursor the coordinate label is hidden.
                     Form1.dinamicDist.Visible = False
                 End If
+                penax.Dispose()
 
             End If
         End If
@@ -558,7 +560,7 @@ Partial Module Modul_graficos
         Else
             angulooriente = 360 - oProyecto.malla_origenacimut - 90
 
-            If angulooriente < 360 Then
+            If angulooriente < 0 Then
                 angulooriente = angulooriente + 360
             End If
 
@@ -574,9 +576,10 @@ Partial Module Modul_graficos
 
     ''' <summary>
     ''' Returns where the line through the two screen points crosses the border of ventaplan.
-    ''' Borders are tested left, bottom, right, top, and the first two hits become corte1 and
-    ''' corte2. Rows of mventana that are not filled keep 0, so with fewer than two hits the missing
-    ''' point comes back as (0, 0).
+    ''' Borders are tested left, bottom, right, top, and the hits become corte1 and corte2. Each
+    ''' border keeps the corner it starts from going round in that order and leaves the one it ends
+    ''' at to the next, so a corner is one hit. Rows of mventana that are not filled keep 0, so with
+    ''' fewer than two hits the missing point comes back as (0, 0).
     ''' </summary>
     Private Sub rut_hallacoordenadasCorteMarco(ByVal xextremo1 As Double, ByVal yextremo1 As Double, _
                                        ByVal xextremo2 As Double, ByVal yextremo2 As Double, _
@@ -636,7 +639,7 @@ Partial Module Modul_graficos
         Call rut_ecuacionCorteRectas(m5, n5, m6, n6, lx, ly)
         'prueba si el punto de corte está entre los limites adecuados'
         If Round(lx, 2) + tolerancia >= 0 And Round(lx, 2) - tolerancia <= 0 And _
-        Round(ly, 2) + tolerancia >= 0 And Round(ly, 2) <= Form1.ventaplan.Height Then
+        Round(ly, 2) + tolerancia >= 0 And Round(ly, 2) < Form1.ventaplan.Height Then
             j = j + 1
             mventana(j, 1) = lx
             mventana(j, 2) = ly
@@ -647,7 +650,7 @@ Partial Module Modul_graficos
         m6 = m2 : n6 = n2
         Call rut_ecuacionCorteRectas(m5, n5, m6, n6, lx, ly)
         ' On the bottom edge the rounded y must equal the height exactly, with no tolerance.
-        If Round(lx, 2) + tolerancia >= 0 And Round(lx, 2) <= Form1.ventaplan.Width And _
+        If Round(lx, 2) + tolerancia >= 0 And Round(lx, 2) < Form1.ventaplan.Width And _
                 Form1.ventaplan.Height <= Round(ly, 2) And Round(ly, 2) <= Form1.ventaplan.Height Then
             j = j + 1
             mventana(j, 1) = lx
@@ -659,7 +662,7 @@ Partial Module Modul_graficos
         Call rut_ecuacionCorteRectas(m5, n5, m6, n6, lx, ly)
         ' On the right edge the rounded x must equal the width exactly.
         If Round(lx, 2) >= Form1.ventaplan.Width And Round(lx, 2) <= Form1.ventaplan.Width And _
-                Round(ly, 2) >= 0 And Round(ly, 2) <= Form1.ventaplan.Height Then
+                Round(ly, 2) > 0 And Round(ly, 2) <= Form1.ventaplan.Height Then
             j = j + 1
             mventana(j, 1) = lx
             mventana(j, 2) = ly
@@ -669,7 +672,7 @@ Partial Module Modul_graficos
         m5 = mrecta : n5 = nrecta
         m6 = m4 : n6 = n4
         Call rut_ecuacionCorteRectas(m5, n5, m6, n6, lx, ly)
-        If Round(lx, 2) + tolerancia >= 0 And Round(lx, 2) <= Form1.ventaplan.Width And _
+        If Round(lx, 2) > 0 And Round(lx, 2) <= Form1.ventaplan.Width And _
                 Round(ly, 2) + tolerancia >= 0 And Round(ly, 2) - tolerancia <= 0 Then
             j = j + 1
             mventana(j, 1) = lx

@@ -84,6 +84,7 @@ Partial Module Modul_graficos
             Form1.ventaplan.BackColor = colorfondo
             Bmp = New Bitmap(Form1.ventaplan.Width, Form1.ventaplan.Height)
             Bmp_copia = New Bitmap(Form1.ventaplan.Width, Form1.ventaplan.Height)
+            If g IsNot Nothing Then g.Dispose()
             g = Graphics.FromImage(Bmp)
             Form1.ventaplan.Image = Bmp
         End If
@@ -211,13 +212,13 @@ Partial Module Modul_graficos
             lado = anchoy
         End If
 
-        ' Example: a shorter side of 1500 with 10 lines gives 150, rounded to 200. Above 1000 the
-        ' interval is cut to whole thousands, so 2700 becomes 2000. An interval of exactly 1000,
-        ' or below 0.01, matches no branch and no grid is drawn.
+        ' Example: a shorter side of 1500 with 10 lines gives 150, rounded to 200. From 1000 up the
+        ' interval is cut to whole thousands, so 2700 becomes 2000. An interval below 0.01 matches
+        ' no branch and no grid is drawn.
         If oProyecto.grid_modo = "true" Then
             'Número fijo de líneas: se redondea el intervalo a 1, 2 o 5 por potencia de 10
             intervalo = lado / oProyecto.grid_lineasfijas
-            If intervalo > 1000 Then
+            If intervalo >= 1000 Then
                 intervalo = Fix(intervalo / 1000)
                 intervalo *= 1000
             ElseIf intervalo < 1000 And intervalo >= 100 Then
@@ -260,7 +261,7 @@ Partial Module Modul_graficos
             ylinea = Fix(ylinea * intervalo)
             ylinea -= 3 * intervalo
             intervaloy = intervalo
-        ElseIf oProyecto.grid_lineasfijas <> 0 Then
+        ElseIf oProyecto.grid_lineasintervalo <> 0 Then
             'Intervalo fijo entre líneas
             intervalox = oProyecto.grid_lineasintervalo
             intervaloy = oProyecto.grid_lineasintervalo
@@ -275,6 +276,8 @@ Partial Module Modul_graficos
             ylinea = (factor - 1) * intervaloy
             entero = Fix(ylinea / intervaloy)
             ylinea = entero * intervaloy
+        Else
+            Exit Sub
         End If
 
         ' The view rotation is raised by 1e-6 only while the grid lines are converted. The
@@ -473,6 +476,7 @@ Partial Module Modul_graficos
                 If angtexto > 360 Then angtexto -= 360
             End If
             nuevoDrawRotatedText(g, "Arial", tamletra, brush, texto, xpant + despx, ypant + despy, angtexto)
+            brush.Dispose()
         Next
 
     End Sub
@@ -617,10 +621,12 @@ Partial Module Modul_graficos
                 If vertexto = True And tipo = "texto_cota" Then
                     conversion_coordenadas(x0, y0, x1, y1, x0_, y0_, x1_, y1_)
                     texto = "_ " & texto
+                    ' Dimension texts are drawn level: the loader reads no angle for them.
                     If x0_ > 0 And x0_ < Form1.ventaplan.Width And y0_ > 0 And y0_ < Form1.ventaplan.Height Then
-                        nuevoDrawRotatedText(g, "Arial", 8, brush, texto, x0_, y0_, angulotexto)
+                        nuevoDrawRotatedText(g, "Arial", 8, brush, texto, x0_, y0_, 0)
                     End If
                 End If
+                brush.Dispose()
 
                 ' In mode 1009 any mouse movement away from coorXant/coorYant stops the drawing at
                 ' once and leaves dibujocompletado False, so the caller can tell the picture is

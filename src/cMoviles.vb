@@ -231,8 +231,10 @@ Public Class cMoviles
             bmp = New Drawing.Bitmap(Form1.ventaplan.Width, Form1.ventaplan.Height)
             g = Graphics.FromImage(bmp)
             ' The picture box now holds the new bitmap, so everything drawn through g lands in the
-            ' displayed image.
+            ' displayed image. The one it showed before is released, unless it is the plan's Bmp.
+            Dim anterior As Image = Form1.ventaplan.Image
             Form1.ventaplan.Image = bmp
+            If anterior IsNot Nothing And anterior IsNot Modul_graficos.Bmp Then anterior.Dispose()
             ' Only the local variable is repointed here; the picture box keeps the new bitmap and
             ' Bmp_copia is only read from.
             bmp = Bmp_copia
@@ -360,6 +362,7 @@ Public Class cMoviles
                 Call pinta_recta3(g, xextremosupizMalla, yextremosupizMalla, xextremoinfizMalla, yextremoinfizMalla, tipolineaMalla, grosorMalla, colorMalla, 255)
                 Call pinta_recta3(g, xextremosupdeMalla, yextremosupdeMalla, xextremoinfdeMalla, yextremoinfdeMalla, tipolineaMalla, grosorMalla, colorMalla, 255)
             End If
+            g.Dispose()
             ' This is set on both the success and exception paths, so a caller waiting on it is
             ' released even when drawing fails.
             dibufin = True

@@ -169,7 +169,8 @@ Public Class ConfigDialogosTests
 
     ''' <summary>
     ''' The zoom buttons on a plan with a 400 x 300 m background, loaded by the Files dialog: zoom
-    ''' in doubles the scale, zoom out halves it, and zoom total fits the plan again.
+    ''' in doubles the scale, zoom out halves it, zoom total fits the plan again, and a zoom window
+    ''' from a click without a drag keeps the view.
     ''' </summary>
     <Fact>
     Public Sub Zoom_cambia_la_escala_y_el_total_la_devuelve()
@@ -193,8 +194,14 @@ Public Class ConfigDialogosTests
             Assert.Equal(2 * total, escala, 6)
             ventana.Toolzoomtot.PerformClick()
             Assert.Equal(total, escala, 6)
+            ' A zoom window from a click without a drag leaves the view as it was.
+            Dim vista = {xmin, ymin, escala}
+            ventana.Toolzoomventana.PerformClick()
+            cxxmin = 430200 : cxxmax = cxxmin : cyymin = 4580150 : cyymax = cyymin
+            GetType(Modul_graficos).GetMethod("calculos_zoom", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+            Assert.Equal(vista, {xmin, ymin, escala})
         Finally
-            DibujaFondoActivado = False : fondo1cargado = False : alist1.Clear()
+            DibujaFondoActivado = False : fondo1cargado = False : alist1.Clear() : accionmom = 0
         End Try
     End Sub
 
