@@ -198,7 +198,7 @@ Public Class ConfigDialogosTests
             Dim vista = {xmin, ymin, escala}
             ventana.Toolzoomventana.PerformClick()
             cxxmin = 430200 : cxxmax = cxxmin : cyymin = 4580150 : cyymax = cyymin
-            GetType(Modul_graficos).GetMethod("calculos_zoom", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+            GetType(Modul_graficos).GetMethod("calculos_zoom", Oculto).Invoke(Nothing, Nothing)
             Assert.Equal(vista, {xmin, ymin, escala})
         Finally
             DibujaFondoActivado = False : fondo1cargado = False : alist1.Clear() : accionmom = 0

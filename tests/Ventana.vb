@@ -5,6 +5,7 @@
 Friend Module Ventana
 
     Friend Const Privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+    Friend Const Oculto = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
 
     ''' <summary>
     ''' A new main window on a project with the defaults (a temporary BoatCFG.ini, texts from
