@@ -729,7 +729,7 @@ Public Class ClaseBufferDevice
         Dim Contador, iniciogps, finCabecera As Integer
         Dim checkData As Integer
         Dim I As Integer
-        Dim trozosdatosbrutos, Mensajegps, rchecksum2, I2, Xchecksum, rchecksum1 As String
+        Dim Mensajegps, rchecksum2, I2, Xchecksum, rchecksum1 As String
         Dim par As Char
 
         ' The sentence must contain '*'. With none, InStr returns 0, the Mid calls below get a
@@ -737,23 +737,22 @@ Public Class ClaseBufferDevice
         Contador = 0
         Checksum = 0  'se pone a cero el checksum
         checkData = 0
-        trozosdatosbrutos = datos
         iniciogps = 0
         I = 0
 
         '//Posición de delimitador "*"
-        finCabecera = InStr(1, trozosdatosbrutos, "*", CompareMethod.Text)
+        finCabecera = InStr(1, datos, "*", CompareMethod.Text)
 
         '//Tomamos los datos sobre los que se calcula el checksum
-        Xchecksum = Mid(trozosdatosbrutos, 2, finCabecera - 2)
+        Xchecksum = Mid(datos, 2, finCabecera - 2)
 
         '//checksum enviado.
-        RCheksum = Mid(trozosdatosbrutos, finCabecera + 1, Len(trozosdatosbrutos))
+        RCheksum = Mid(datos, finCabecera + 1, Len(datos))
 
         ' For "$A,B*2F" the '*' is at position 5. The checksum covers "A,B" and the sent checksum
         ' is "2F". rchecksum1 is "$A,B" and rchecksum2 is "*2F".
-        rchecksum1 = Mid(trozosdatosbrutos, 1, finCabecera - 1)
-        rchecksum2 = Mid(trozosdatosbrutos, finCabecera, Len(trozosdatosbrutos))
+        rchecksum1 = Mid(datos, 1, finCabecera - 1)
+        rchecksum2 = Mid(datos, finCabecera, Len(datos))
 
         '//Se calcula el checksum de la trama, si el calculo no coincide con el checksum enviado por el GPS, se aborta la lectura
         For Each par In Xchecksum
@@ -776,16 +775,16 @@ Public Class ClaseBufferDevice
         ' For "$GPHDT,123.4,T*hh" this gives v(1)="$GPHDT", v(2)="123.4", v(3)="T", and the step
         ' after the loop sets v(4)="*hh".
         For I = 1 To iniciogps
-            If Mid(trozosdatosbrutos, I, 1) = "," Then
+            If Mid(datos, I, 1) = "," Then
                 Contador = Contador + 1
-                v(Contador) = Mid(trozosdatosbrutos, checkData + 1, I - 1 - checkData)
+                v(Contador) = Mid(datos, checkData + 1, I - 1 - checkData)
                 checkData = I
             End If
             ' The last character closes the final field. If that character is a comma, both
             ' branches run and an empty last field is added.
             If I = iniciogps Then
                 Contador = Contador + 1
-                v(Contador) = Mid(trozosdatosbrutos, checkData + 1, I - checkData)
+                v(Contador) = Mid(datos, checkData + 1, I - checkData)
                 checkData = I
             End If
         Next
@@ -807,7 +806,7 @@ Public Class ClaseBufferDevice
             '-------------------------------GGA------------------------------------
             Case "$GPGGA"
                
-                RAW_GGA = trozosdatosbrutos
+                RAW_GGA = datos
                 Message_GGA = v(1)
                 UTC_GGA = v(2)
                 Latitud_GGA = v(3)
@@ -836,7 +835,7 @@ Public Class ClaseBufferDevice
 
             Case "$GNGGA"   ' Posicionamiento GPS y GLONASS 
               
-                RAW_GGA = trozosdatosbrutos
+                RAW_GGA = datos
                 Message_GGA = v(1)
                 UTC_GGA = v(2)
                 Latitud_GGA = v(3)
@@ -866,7 +865,7 @@ Public Class ClaseBufferDevice
             '-------------------------------VTG------------------------------------
             Case "$GPVTG"
                
-                RAW_VTG = trozosdatosbrutos
+                RAW_VTG = datos
                 Message_VTG = v(1)
                 track_VTG = v(2)
                 Ttrack_VTG = v(3)
@@ -888,7 +887,7 @@ Public Class ClaseBufferDevice
             '-------------------------------GST------------------------------------
             Case "$GPGST"
               
-                RAW_GST = trozosdatosbrutos
+                RAW_GST = datos
                 Message_GST = v(1)
                 UTC_GST = v(2)
                 rms_GST = v(3)
@@ -908,7 +907,7 @@ Public Class ClaseBufferDevice
 
             Case "$GNGST"   ' Posicionamiento GPS y GLONASS
                
-                RAW_GST = trozosdatosbrutos
+                RAW_GST = datos
                 Message_GST = v(1)
                 UTC_GST = v(2)
                 rms_GST = v(3)
@@ -930,7 +929,7 @@ Public Class ClaseBufferDevice
             '-------------------------------HDT------------------------------------
             Case "$GPHDT"
               
-                RAW_HDT = trozosdatosbrutos
+                RAW_HDT = datos
                 Message_HDT = v(1)
                 Heading_HDT = v(2)
                 TrueNorth_HDT = v(3)
@@ -945,7 +944,7 @@ Public Class ClaseBufferDevice
             '-------------------------------GNHDT-------------------------------------
             Case "$GNHDT"   ' Posicionamiento GPS y GLONASS 
                
-                RAW_HDT = trozosdatosbrutos
+                RAW_HDT = datos
                 Message_HDT = v(1)
                 Heading_HDT = v(2)
                 TrueNorth_HDT = v(3)
@@ -964,7 +963,7 @@ Public Class ClaseBufferDevice
                 ' Other $PTNL subtypes pass the checksum but store nothing and leave bDatosOk and
                 ' sCadenaNMEA unchanged.
                 If v(2) = "VGK" Then
-                    RAW_VGK = trozosdatosbrutos
+                    RAW_VGK = datos
                     ' Stored as "$PTNL,VGK", joining the header and the subtype that the split
                     ' separated.
                     Message_VGK = v(1) + "," + v(2)
