@@ -726,33 +726,33 @@ Public Class ClaseBufferDevice
         Dim v(20) As String
         Dim Checksum As Integer
         Dim RCheksum As String
-        Dim Contador, iniciogps, finCabecera As Integer
-        Dim checkData As Integer
+        Dim Contador, finDatos, posAsterisco As Integer
+        Dim ultimaComa As Integer
         Dim I As Integer
-        Dim Mensajegps, rchecksum2, I2, Xchecksum, rchecksum1 As String
+        Dim Mensajegps, campoChecksum, checksumCalculado, Xchecksum, tramaSinChecksum As String
         Dim par As Char
 
         ' The sentence must contain '*'. With none, InStr returns 0, the Mid calls below get a
         ' negative length and throw.
         Contador = 0
         Checksum = 0  'se pone a cero el checksum
-        checkData = 0
-        iniciogps = 0
+        ultimaComa = 0
+        finDatos = 0
         I = 0
 
         '//Posición de delimitador "*"
-        finCabecera = InStr(1, datos, "*", CompareMethod.Text)
+        posAsterisco = InStr(1, datos, "*", CompareMethod.Text)
 
         '//Tomamos los datos sobre los que se calcula el checksum
-        Xchecksum = Mid(datos, 2, finCabecera - 2)
+        Xchecksum = Mid(datos, 2, posAsterisco - 2)
 
         '//checksum enviado.
-        RCheksum = Mid(datos, finCabecera + 1, Len(datos))
+        RCheksum = Mid(datos, posAsterisco + 1, Len(datos))
 
         ' For "$A,B*2F" the '*' is at position 5. The checksum covers "A,B" and the sent checksum
-        ' is "2F". rchecksum1 is "$A,B" and rchecksum2 is "*2F".
-        rchecksum1 = Mid(datos, 1, finCabecera - 1)
-        rchecksum2 = Mid(datos, finCabecera, Len(datos))
+        ' is "2F". tramaSinChecksum is "$A,B" and campoChecksum is "*2F".
+        tramaSinChecksum = Mid(datos, 1, posAsterisco - 1)
+        campoChecksum = Mid(datos, posAsterisco, Len(datos))
 
         '//Se calcula el checksum de la trama, si el calculo no coincide con el checksum enviado por el GPS, se aborta la lectura
         For Each par In Xchecksum
@@ -763,29 +763,29 @@ Public Class ClaseBufferDevice
 
         ' "X2" gives two uppercase hex digits. The sent checksum must therefore be uppercase, and
         ' nothing may follow it (not even CR or LF), or the compare fails.
-        I2 = Checksum.ToString("X2")
+        checksumCalculado = Checksum.ToString("X2")
 
         ' On mismatch bDatosOk, sCadenaNMEA and all stored fields are left untouched, so the
         ' caller must clear bDatosOk before each call to tell success from rejection.
-        If RCheksum <> I2 Then Exit Sub
+        If RCheksum <> checksumCalculado Then Exit Sub
 
         ' Position of the last character before '*'; splitting stops there.
-        iniciogps = Len(rchecksum1)
+        finDatos = Len(tramaSinChecksum)
 
         ' For "$GPHDT,123.4,T*hh" this gives v(1)="$GPHDT", v(2)="123.4", v(3)="T", and the step
         ' after the loop sets v(4)="*hh".
-        For I = 1 To iniciogps
+        For I = 1 To finDatos
             If Mid(datos, I, 1) = "," Then
                 Contador = Contador + 1
-                v(Contador) = Mid(datos, checkData + 1, I - 1 - checkData)
-                checkData = I
+                v(Contador) = Mid(datos, ultimaComa + 1, I - 1 - ultimaComa)
+                ultimaComa = I
             End If
             ' The last character closes the final field. If that character is a comma, both
             ' branches run and an empty last field is added.
-            If I = iniciogps Then
+            If I = finDatos Then
                 Contador = Contador + 1
-                v(Contador) = Mid(datos, checkData + 1, I - checkData)
-                checkData = I
+                v(Contador) = Mid(datos, ultimaComa + 1, I - ultimaComa)
+                ultimaComa = I
             End If
         Next
 
@@ -793,7 +793,7 @@ Public Class ClaseBufferDevice
 
         ' The stored checksum fields therefore include the leading '*', for example "*hh", not
         ' just the hex digits.
-        v(Contador) = rchecksum2
+        v(Contador) = campoChecksum
 
         ' Matching uses only the first six characters. The Trimble header "$PTNL" is five, so its
         ' case includes the comma and the subtype is checked in v(2).
