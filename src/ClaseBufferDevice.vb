@@ -40,7 +40,7 @@ Public Class ClaseBufferDevice
     Dim unidadhORTOGGA As String
     Dim geoideGGA As String
     Dim unidadgeoideGGA As String
-    Dim TypeGGA As String
+    Dim edadCorreccionGGA As String
     Dim refEstacionGGA As String
     Dim checksumGGA As String
 
@@ -328,12 +328,12 @@ Public Class ClaseBufferDevice
            
         End Set
     End Property
-    Public Property Type_GGA() As String
+    Public Property edadCorreccion_GGA() As String
         Get
-            Return TypeGGA
+            Return edadCorreccionGGA
         End Get
         Set(ByVal Value As String)
-            TypeGGA = Value
+            edadCorreccionGGA = Value
            
         End Set
     End Property
@@ -820,7 +820,7 @@ Public Class ClaseBufferDevice
                 unidadhORTO_GGA = v(11)
                 geoide_GGA = v(12)
                 unidadgeoide_GGA = v(13)
-                Type_GGA = v(14)
+                edadCorreccion_GGA = v(14)
                 refEstacion_GGA = v(15)
                 checksum_GGA = v(16)
 
@@ -849,7 +849,7 @@ Public Class ClaseBufferDevice
                 unidadhORTO_GGA = v(11)
                 geoide_GGA = v(12)
                 unidadgeoide_GGA = v(13)
-                Type_GGA = v(14)
+                edadCorreccion_GGA = v(14)
                 refEstacion_GGA = v(15)
                 checksum_GGA = v(16)
 

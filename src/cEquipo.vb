@@ -204,7 +204,7 @@ Public Class cEquipo
             If Posicion_Data Then Estado = Val(oBuffer.calidad_GGA) Else Estado = -1
             Satelites = Val(oBuffer.nSatelites_GGA)
             HDOP = Val(oBuffer.HDOP_GGA)
-            EdadCorrec = Val(oBuffer.Type_GGA)
+            EdadCorrec = Val(oBuffer.edadCorreccion_GGA)
             GEO_Latitud = Grados(oBuffer.Latitud_GGA, oBuffer.direcLatitud_GGA = "S")
             GEO_Longitud = Grados(oBuffer.Longitud_GGA, oBuffer.direcLongitud_GGA = "W")
             Latitud_Str = GEO_Latitud.ToString("0.0000000000", System.Globalization.CultureInfo.InvariantCulture)
