@@ -1,5 +1,3 @@
-Imports System.Math
-
 ''' <summary>
 ''' One replay record: the sentences from both receivers plus the PC time, all kept as text.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class cLog
     Public Status As Boolean
     Public Filename As String = ""
