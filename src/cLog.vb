@@ -100,9 +100,9 @@ Public Class cLog
                 existeix = System.IO.File.Exists(Form1.dialogoguardaLog.FileName)
                 If existeix = True Then
                     Call mensaje(frase3, "ASC", frase0, resp)
-                    ' A reply of 7 deletes the existing file, 8 cancels before recording starts,
+                    ' A reply of No deletes the existing file, 8 cancels before recording starts,
                     ' and any other reply keeps the file so the new log is appended to it.
-                    If resp = 7 Then
+                    If resp = MsgBoxResult.No Then
                         My.Computer.FileSystem.DeleteFile(Form1.dialogoguardaLog.FileName)
                     End If
                     If resp = 8 Then
