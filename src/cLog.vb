@@ -76,7 +76,6 @@ Public Class cLog
 
         Dim resp As Integer
         Dim elemento As cLogElement
-        Dim existeix As Boolean
         Dim lat1 As String = ""
         Dim lon1 As String = ""
         Dim lat2 As String = ""
@@ -97,8 +96,7 @@ Public Class cLog
             If Form1.dialogoguardaLog.ShowDialog() = DialogResult.OK Then
                 oProyecto.nomfichLOG = Form1.dialogoguardaLog.FileName
                 Me.Filename = oProyecto.nomfichLOG
-                existeix = System.IO.File.Exists(Form1.dialogoguardaLog.FileName)
-                If existeix = True Then
+                If System.IO.File.Exists(Form1.dialogoguardaLog.FileName) Then
                     Call mensaje(frase3, "ASC", frase0, resp)
                     ' A reply of No deletes the existing file, 8 cancels before recording starts,
                     ' and any other reply keeps the file so the new log is appended to it.
