@@ -1,11 +1,3 @@
-Imports System.Windows.Forms.Control
-Imports System.Windows.Forms
-Imports System.Diagnostics
-Imports System.IO.Ports
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement.Window
-Imports System.Net.Sockets
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,4 @@
 Option Explicit On
-Imports System.Runtime.InteropServices
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-Imports System.Drawing.Imaging
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

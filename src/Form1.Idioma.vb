@@ -1,6 +1,3 @@
-Imports System.Resources
-
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

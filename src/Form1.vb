@@ -1,7 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Threading
-Imports DXF
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
