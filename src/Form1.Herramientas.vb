@@ -22,18 +22,10 @@ Partial Public Class Form1
         ' Fichero
         Dim fichero As String
 
-        Dim malla_Nfilas As Integer
-        Dim malla_Ncolumnas As Integer
-        Dim malla_largocelda As Double
-        Dim malla_anchocelda As Double
         Dim color_malla As Double
         Dim grosorlinea_malla As Integer
         Dim malla_RemarcarCeldaActual As Integer
         Dim malla_colorRemarcarCeldaActual As Double
-        Dim grosorlinea_CeldaActual As Integer
-        Dim malla_origencoordenadaX As Double
-        Dim malla_origencoordenadaY As Double
-        Dim malla_origenacimut As Double
 
         Dim color_1descargamalla As Double
         Dim color_2descargamalla As Double
@@ -67,24 +59,12 @@ Partial Public Class Form1
             ymax = 0
 
             oProyecto.CargarConfiguracion()
-            'Llamar a los datos de malla
-            malla_Nfilas = oProyecto.malla_Nfilas
-            malla_Ncolumnas = oProyecto.malla_Ncolumnas
-            malla_largocelda = oProyecto.malla_largocelda
-            malla_anchocelda = oProyecto.malla_anchocelda
-
             'PROPIEDADES GRAFICOS MALLA
             color_malla = oProyecto.color_malla
             grosorlinea_malla = oProyecto.grosorlinea_malla
 
             malla_RemarcarCeldaActual = oProyecto.malla_RemarcarCeldaActual
             malla_colorRemarcarCeldaActual = oProyecto.malla_colorRemarcarCeldaActual
-            grosorlinea_CeldaActual = oProyecto.grosorlinea_CeldaActual
-
-            'Emplazamiento inicial
-            malla_origencoordenadaX = oProyecto.malla_origencoordenadaX
-            malla_origencoordenadaY = oProyecto.malla_origencoordenadaY
-            malla_origenacimut = oProyecto.malla_origenacimut
 
             'Leer los colores que se van a utilizar en la descarga
             color_1descargamalla = oProyecto.color_1descargamalla

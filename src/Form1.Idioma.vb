@@ -20,7 +20,6 @@ Partial Public Class Form1
 
         Dim i As Integer
         Dim lenguajeClicked As System.Windows.Forms.ToolStripMenuItem
-        Dim miniArray As New CIniArray
         Dim lenguajeActividad As String
         Dim lenguajeClick As String
 
