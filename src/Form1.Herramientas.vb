@@ -22,22 +22,6 @@ Partial Public Class Form1
         ' Fichero
         Dim fichero As String
 
-        Dim color_malla As Double
-        Dim grosorlinea_malla As Integer
-        Dim malla_RemarcarCeldaActual As Integer
-        Dim malla_colorRemarcarCeldaActual As Double
-
-        Dim color_1descargamalla As Double
-        Dim color_2descargamalla As Double
-        Dim color_3descargamalla As Double
-        Dim color_4descargamalla As Double
-        Dim color_5descargamalla As Double
-        Dim color_6descargamalla As Double
-        Dim color_7descargamalla As Double
-        Dim color_8descargamalla As Double
-        Dim color_9descargamalla As Double
-        Dim color_10descargamalla As Double
-
         'chercher nom du fichier sélectionné 
         fichero = dialogoimport.FileName
         ' fich_correcto starts as False, so the file counts as rejected unless
@@ -59,30 +43,12 @@ Partial Public Class Form1
             ymax = 0
 
             oProyecto.CargarConfiguracion()
-            'PROPIEDADES GRAFICOS MALLA
-            color_malla = oProyecto.color_malla
-            grosorlinea_malla = oProyecto.grosorlinea_malla
-
-            malla_RemarcarCeldaActual = oProyecto.malla_RemarcarCeldaActual
-            malla_colorRemarcarCeldaActual = oProyecto.malla_colorRemarcarCeldaActual
-
-            'Leer los colores que se van a utilizar en la descarga
-            color_1descargamalla = oProyecto.color_1descargamalla
-            color_2descargamalla = oProyecto.color_2descargamalla
-            color_3descargamalla = oProyecto.color_3descargamalla
-            color_4descargamalla = oProyecto.color_4descargamalla
-            color_5descargamalla = oProyecto.color_5descargamalla
-            color_6descargamalla = oProyecto.color_6descargamalla
-            color_7descargamalla = oProyecto.color_7descargamalla
-            color_8descargamalla = oProyecto.color_8descargamalla
-            color_9descargamalla = oProyecto.color_9descargamalla
-            color_10descargamalla = oProyecto.color_10descargamalla
 
             ' Only the colours, line widths and current-cell highlight are passed to the grid
             ' here. The grid is then written back to nomASC_cuadricula, when there is one.
-            oMalla.ActualizarMalla(color_malla, grosorlinea_malla, malla_RemarcarCeldaActual, malla_colorRemarcarCeldaActual, _
-            color_1descargamalla, color_2descargamalla, color_3descargamalla, color_4descargamalla, color_5descargamalla, color_6descargamalla, color_7descargamalla, _
-            color_8descargamalla, color_9descargamalla, color_10descargamalla)
+            oMalla.ActualizarMalla(oProyecto.color_malla, oProyecto.grosorlinea_malla, oProyecto.malla_RemarcarCeldaActual, oProyecto.malla_colorRemarcarCeldaActual, _
+            oProyecto.color_1descargamalla, oProyecto.color_2descargamalla, oProyecto.color_3descargamalla, oProyecto.color_4descargamalla, oProyecto.color_5descargamalla, _
+            oProyecto.color_6descargamalla, oProyecto.color_7descargamalla, oProyecto.color_8descargamalla, oProyecto.color_9descargamalla, oProyecto.color_10descargamalla)
 
             If oProyecto.nomASC_cuadricula <> "" Then oMalla.GuardarMalla(oProyecto.nomASC_cuadricula)
 
