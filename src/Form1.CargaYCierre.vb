@@ -9,9 +9,9 @@ Partial Public Class Form1
 
         If Timer1.Enabled Then
             iResposta = MsgBox(frase28, MsgBoxStyle.YesNo, frase0)
-            ' 6 is the value of MsgBoxResult.Yes. Any other answer cancels the close, so the form
-            ' stays open while Timer1 is still running.
-            If iResposta = 6 Then
+            ' Any other answer than Yes cancels the close, so the form stays open while Timer1 is
+            ' still running.
+            If iResposta = MsgBoxResult.Yes Then
                 ' The close goes on only after the connect button's click handler has run.
                 Call Toolconectar.PerformClick()
             Else
