@@ -507,10 +507,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to ToolconfigGanguil.Click, whatever its name says.
-    ''' </summary>
-    Private Sub ToolconfigGrua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolconfigGanguil.Click
+    Private Sub ToolconfigGanguil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolconfigGanguil.Click
         Dim configFormGanguil As New Form_configGanguil
         Toolconectar.Enabled = False
         configFormGanguil.ShowDialog()
