@@ -38,6 +38,4 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    'Requerido por el Diseñador de Windows Forms
-
 End Class

@@ -6,9 +6,6 @@ Partial Public Class Form1
     Public Delegate Sub StringArgReturningVoidDelegate(ByVal datos As String)
 
 #End Region
-#Region "Controles"
-
-#End Region
 #Region "Idioma"
 
     ''' <summary>
