@@ -32,9 +32,9 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim mi_iFichero As String = ""
-        Dim mi_iFichero1 As String = ""
-        Dim mi_xFichero As String = ""
+        Dim nombreFondo1 As String = ""
+        Dim nombreFondo2 As String = ""
+        Dim nombreCuadricula As String = ""
 
         ' All objects must exist before the configuration is read, because later steps read from
         ' them.
@@ -140,12 +140,12 @@ Partial Public Class Form1
 
         oProyecto.CargarConfiguracion()
 
-        Call halla_nombre(oProyecto.nomASC_cuadricula, mi_xFichero)
-        Call ToolTip1.SetToolTip(tlp5checkCuadricula, mi_xFichero)
-        Call halla_nombre(oProyecto.nomDXF_1, mi_iFichero)
-        Call ToolTip1.SetToolTip(tlp5checkFondo1, mi_iFichero)
-        Call halla_nombre(oProyecto.nomDXF_2, mi_iFichero1)
-        Call ToolTip1.SetToolTip(tlp5checkFondo2, mi_iFichero1)
+        Call halla_nombre(oProyecto.nomASC_cuadricula, nombreCuadricula)
+        Call ToolTip1.SetToolTip(tlp5checkCuadricula, nombreCuadricula)
+        Call halla_nombre(oProyecto.nomDXF_1, nombreFondo1)
+        Call ToolTip1.SetToolTip(tlp5checkFondo1, nombreFondo1)
+        Call halla_nombre(oProyecto.nomDXF_2, nombreFondo2)
+        Call ToolTip1.SetToolTip(tlp5checkFondo2, nombreFondo2)
 
         DibujaFondoActivado = True
 
@@ -198,15 +198,15 @@ Partial Public Class Form1
     ''' Both devices share this handler, so a logged line does not say which device sent it.
     ''' </summary>
     Private Sub Datos_NMEA_Recibidos(ByVal sCadena As String) Handles oEquipo.Datos_NMEA_Recibidos, oEquipo2.Datos_NMEA_Recibidos
-        Dim Retorno As String
+        Dim tipoLog As String
         Dim oLogElement As cLogElement
         Dim Hora As String
 
         ' The time comes from the local clock when the data arrives, not from the NMEA sentence.
         Hora = DateTime.Now.ToString("HH:mm:ss")
-        Retorno = Hora & ",RAWDATA,"
+        tipoLog = Hora & ",RAWDATA,"
         oLogElement = New cLogElement
-        oLogElement.Tipus = Retorno
+        oLogElement.Tipus = tipoLog
         oLogElement.Cadena = sCadena
         oLog.AddLogElement(oLogElement)
     End Sub

@@ -82,12 +82,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolconfigGraficos_Click(sender As System.Object, e As System.EventArgs) Handles ToolconfigGraficos.Click
-        Dim objeto As New Form_configGraficos
+        Dim graficosForm As New Form_configGraficos
 
         ' Toolconectar is disabled only while the modal settings dialog is open.
         Toolconectar.Enabled = False
-        objeto.ShowDialog()
-        objeto.Dispose()
+        graficosForm.ShowDialog()
+        graficosForm.Dispose()
         Toolconectar.Enabled = True
 
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolconfigCuadricula_Click(sender As System.Object, e As System.EventArgs) Handles ToolconfigCuadricula.Click
-        Dim objeto As New Form_configCuadricula
+        Dim cuadriculaForm As New Form_configCuadricula
         ' Toolconectar stays disabled until this handler ends, and every Exit Sub path re-enables
         ' it first.
         Toolconectar.Enabled = False
@@ -131,7 +131,7 @@ Partial Public Class Form1
                     If intResult = vbYes Then
                         Malla_activaDefinicionGrafica = True
 
-                        If (objeto.ShowDialog <> System.Windows.Forms.DialogResult.OK) Then
+                        If (cuadriculaForm.ShowDialog <> System.Windows.Forms.DialogResult.OK) Then
                             Malla_activaDefinicionGrafica = False
                             oProyecto.nomASC_cuadricula = ""
                             cuadriculacargado = False
@@ -179,7 +179,7 @@ Partial Public Class Form1
         Else ' now presentamos el form de ajustes para el archivo de la cuadricula
             ' An active grid skips the file choice and only shows its settings; cancelling keeps
             ' the current settings unsaved.
-            If (objeto.ShowDialog <> System.Windows.Forms.DialogResult.OK) Then
+            If (cuadriculaForm.ShowDialog <> System.Windows.Forms.DialogResult.OK) Then
                 Toolconectar.Enabled = True
                 Exit Sub
             End If

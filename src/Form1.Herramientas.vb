@@ -443,11 +443,11 @@ Partial Public Class Form1
                 ' The hold corners are passed to hallar_area_comun in the order iztrasera,
                 ' izfrontal, defrontal, detrasera, followed by cell vertices v1 to v4. Keep both
                 ' orders as they are.
-                Dim X1, Y1, X2, Y2, X3, Y3, X4, Y4, xgps1, xgps2, xgps3, xgps4, ygps1, ygps2, ygps3, ygps4 As Double
-                xgps1 = oGanguil.coordenadaX_iztraseraCantara : ygps1 = oGanguil.coordenadaY_iztraseraCantara
-                xgps2 = oGanguil.coordenadaX_izfrontalCantara : ygps2 = oGanguil.coordenadaY_izfrontalCantara
-                xgps3 = oGanguil.coordenadaX_defrontalCantara : ygps3 = oGanguil.coordenadaY_defrontalCantara
-                xgps4 = oGanguil.coordenadaX_detraseraCantara : ygps4 = oGanguil.coordenadaY_detraseraCantara
+                Dim X1, Y1, X2, Y2, X3, Y3, X4, Y4, x1can, x2can, x3can, x4can, y1can, y2can, y3can, y4can As Double
+                x1can = oGanguil.coordenadaX_iztraseraCantara : y1can = oGanguil.coordenadaY_iztraseraCantara
+                x2can = oGanguil.coordenadaX_izfrontalCantara : y2can = oGanguil.coordenadaY_izfrontalCantara
+                x3can = oGanguil.coordenadaX_defrontalCantara : y3can = oGanguil.coordenadaY_defrontalCantara
+                x4can = oGanguil.coordenadaX_detraseraCantara : y4can = oGanguil.coordenadaY_detraseraCantara
                 X1 = oMalla.m_Celdas(celdavertido).x_v1
                 Y1 = oMalla.m_Celdas(celdavertido).y_v1
                 X2 = oMalla.m_Celdas(celdavertido).x_v2
@@ -457,7 +457,7 @@ Partial Public Class Form1
                 X4 = oMalla.m_Celdas(celdavertido).x_v4
                 Y4 = oMalla.m_Celdas(celdavertido).y_v4
                 Dim area_com As Double
-                area_com = oMalla.hallar_area_comun(xgps1, ygps1, xgps2, ygps2, xgps3, ygps3, xgps4, ygps4, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
+                area_com = oMalla.hallar_area_comun(x1can, y1can, x2can, y2can, x3can, y3can, x4can, y4can, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
 
                 ' Both the hold centre and the GPS antenna position are stored, along with the fix
                 ' details and area_com.

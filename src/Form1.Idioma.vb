@@ -16,21 +16,21 @@ Partial Public Class Form1
     Private Sub ToolStripIdioma_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStripIdioma.DropDownItemClicked
 
         Dim i As Integer
-        Dim lenguajeClicked As System.Windows.Forms.ToolStripMenuItem
-        Dim lenguajeActividad As String
+        Dim itemLenguaje As System.Windows.Forms.ToolStripMenuItem
+        Dim nombreItem As String
         Dim lenguajeClick As String
 
         lenguajeClick = e.ClickedItem.Name
 
         For i = 0 To ToolStripIdioma.DropDownItems.Count - 1
 
-            lenguajeClicked = CType(ToolStripIdioma.DropDownItems.Item(i), System.Windows.Forms.ToolStripMenuItem)
-            lenguajeActividad = lenguajeClicked.Name
+            itemLenguaje = CType(ToolStripIdioma.DropDownItems.Item(i), System.Windows.Forms.ToolStripMenuItem)
+            nombreItem = itemLenguaje.Name
 
             ' Item names are the language names set in cargar_listaIdiomas, so oProyecto.idioma
             ' stores the language name, not the file name.
-            If lenguajeActividad = lenguajeClick Then
-                lenguajeClicked.CheckState = CheckState.Checked
+            If nombreItem = lenguajeClick Then
+                itemLenguaje.CheckState = CheckState.Checked
                 oProyecto.idioma = lenguajeClick
                 ' Menu items are numbered from 0 and listLenguajes rows from 1, so item i must
                 ' match row i + 1. Menu order and row order have to stay in step.
@@ -41,7 +41,7 @@ Partial Public Class Form1
                 oProyecto.GuardarConfiguracion(oProyecto.archivoini)
                 rut_cargarIdioma()
             Else
-                lenguajeClicked.CheckState = CheckState.Unchecked
+                itemLenguaje.CheckState = CheckState.Unchecked
             End If
 
         Next
