@@ -62,8 +62,7 @@ Partial Public Class Form1
     ''' </summary>
     Private IndexPuntcapturado As Integer
     ''' <summary>
-    ''' A single As clause at the end of a list types every name in it, so frase0 through frase32
-    ''' and Bo_ok are all String, and each is Nothing until assigned, so reading members such as
+    ''' Each of frase0 through frase32 is Nothing until assigned, so reading members such as
     ''' Length before then throws NullReferenceException.
     ''' </summary>
     Private frase0 As String
@@ -105,8 +104,8 @@ Partial Public Class Form1
     ''' </summary>
     Private sep_decimal As Char
     ''' <summary>
-    ''' The same shared As clause applies here, so both fields are String and Nothing until
-    ''' assigned.
+    ''' A single As clause at the end of a list types every name in it, so both fields are String
+    ''' and Nothing until assigned.
     ''' </summary>
     Private ssEstadoGPS1, ssEstadoGPS2 As String
     ''' <summary>
