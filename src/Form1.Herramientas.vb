@@ -1,8 +1,4 @@
 Option Explicit On
-Imports System.Runtime.InteropServices
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-Imports System.Drawing.Imaging
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -26,30 +22,6 @@ Partial Public Class Form1
         ' Fichero
         Dim fichero As String
 
-        Dim malla_Nfilas As Integer
-        Dim malla_Ncolumnas As Integer
-        Dim malla_largocelda As Double
-        Dim malla_anchocelda As Double
-        Dim color_malla As Double
-        Dim grosorlinea_malla As Integer
-        Dim malla_RemarcarCeldaActual As Integer
-        Dim malla_colorRemarcarCeldaActual As Double
-        Dim grosorlinea_CeldaActual As Integer
-        Dim malla_origencoordenadaX As Double
-        Dim malla_origencoordenadaY As Double
-        Dim malla_origenacimut As Double
-
-        Dim color_1descargamalla As Double
-        Dim color_2descargamalla As Double
-        Dim color_3descargamalla As Double
-        Dim color_4descargamalla As Double
-        Dim color_5descargamalla As Double
-        Dim color_6descargamalla As Double
-        Dim color_7descargamalla As Double
-        Dim color_8descargamalla As Double
-        Dim color_9descargamalla As Double
-        Dim color_10descargamalla As Double
-
         'chercher nom du fichier sélectionné 
         fichero = dialogoimport.FileName
         ' fich_correcto starts as False, so the file counts as rejected unless
@@ -71,42 +43,12 @@ Partial Public Class Form1
             ymax = 0
 
             oProyecto.CargarConfiguracion()
-            'Llamar a los datos de malla
-            malla_Nfilas = oProyecto.malla_Nfilas
-            malla_Ncolumnas = oProyecto.malla_Ncolumnas
-            malla_largocelda = oProyecto.malla_largocelda
-            malla_anchocelda = oProyecto.malla_anchocelda
-
-            'PROPIEDADES GRAFICOS MALLA
-            color_malla = oProyecto.color_malla
-            grosorlinea_malla = oProyecto.grosorlinea_malla
-
-            malla_RemarcarCeldaActual = oProyecto.malla_RemarcarCeldaActual
-            malla_colorRemarcarCeldaActual = oProyecto.malla_colorRemarcarCeldaActual
-            grosorlinea_CeldaActual = oProyecto.grosorlinea_CeldaActual
-
-            'Emplazamiento inicial
-            malla_origencoordenadaX = oProyecto.malla_origencoordenadaX
-            malla_origencoordenadaY = oProyecto.malla_origencoordenadaY
-            malla_origenacimut = oProyecto.malla_origenacimut
-
-            'Leer los colores que se van a utilizar en la descarga
-            color_1descargamalla = oProyecto.color_1descargamalla
-            color_2descargamalla = oProyecto.color_2descargamalla
-            color_3descargamalla = oProyecto.color_3descargamalla
-            color_4descargamalla = oProyecto.color_4descargamalla
-            color_5descargamalla = oProyecto.color_5descargamalla
-            color_6descargamalla = oProyecto.color_6descargamalla
-            color_7descargamalla = oProyecto.color_7descargamalla
-            color_8descargamalla = oProyecto.color_8descargamalla
-            color_9descargamalla = oProyecto.color_9descargamalla
-            color_10descargamalla = oProyecto.color_10descargamalla
 
             ' Only the colours, line widths and current-cell highlight are passed to the grid
             ' here. The grid is then written back to nomASC_cuadricula, when there is one.
-            oMalla.ActualizarMalla(color_malla, grosorlinea_malla, malla_RemarcarCeldaActual, malla_colorRemarcarCeldaActual, _
-            color_1descargamalla, color_2descargamalla, color_3descargamalla, color_4descargamalla, color_5descargamalla, color_6descargamalla, color_7descargamalla, _
-            color_8descargamalla, color_9descargamalla, color_10descargamalla)
+            oMalla.ActualizarMalla(oProyecto.color_malla, oProyecto.grosorlinea_malla, oProyecto.malla_RemarcarCeldaActual, oProyecto.malla_colorRemarcarCeldaActual, _
+            oProyecto.color_1descargamalla, oProyecto.color_2descargamalla, oProyecto.color_3descargamalla, oProyecto.color_4descargamalla, oProyecto.color_5descargamalla, _
+            oProyecto.color_6descargamalla, oProyecto.color_7descargamalla, oProyecto.color_8descargamalla, oProyecto.color_9descargamalla, oProyecto.color_10descargamalla)
 
             If oProyecto.nomASC_cuadricula <> "" Then oMalla.GuardarMalla(oProyecto.nomASC_cuadricula)
 
@@ -501,11 +443,11 @@ Partial Public Class Form1
                 ' The hold corners are passed to hallar_area_comun in the order iztrasera,
                 ' izfrontal, defrontal, detrasera, followed by cell vertices v1 to v4. Keep both
                 ' orders as they are.
-                Dim X1, Y1, X2, Y2, X3, Y3, X4, Y4, xgps1, xgps2, xgps3, xgps4, ygps1, ygps2, ygps3, ygps4 As Double
-                xgps1 = oGanguil.coordenadaX_iztraseraCantara : ygps1 = oGanguil.coordenadaY_iztraseraCantara
-                xgps2 = oGanguil.coordenadaX_izfrontalCantara : ygps2 = oGanguil.coordenadaY_izfrontalCantara
-                xgps3 = oGanguil.coordenadaX_defrontalCantara : ygps3 = oGanguil.coordenadaY_defrontalCantara
-                xgps4 = oGanguil.coordenadaX_detraseraCantara : ygps4 = oGanguil.coordenadaY_detraseraCantara
+                Dim X1, Y1, X2, Y2, X3, Y3, X4, Y4, x1can, x2can, x3can, x4can, y1can, y2can, y3can, y4can As Double
+                x1can = oGanguil.coordenadaX_iztraseraCantara : y1can = oGanguil.coordenadaY_iztraseraCantara
+                x2can = oGanguil.coordenadaX_izfrontalCantara : y2can = oGanguil.coordenadaY_izfrontalCantara
+                x3can = oGanguil.coordenadaX_defrontalCantara : y3can = oGanguil.coordenadaY_defrontalCantara
+                x4can = oGanguil.coordenadaX_detraseraCantara : y4can = oGanguil.coordenadaY_detraseraCantara
                 X1 = oMalla.m_Celdas(celdavertido).x_v1
                 Y1 = oMalla.m_Celdas(celdavertido).y_v1
                 X2 = oMalla.m_Celdas(celdavertido).x_v2
@@ -515,7 +457,7 @@ Partial Public Class Form1
                 X4 = oMalla.m_Celdas(celdavertido).x_v4
                 Y4 = oMalla.m_Celdas(celdavertido).y_v4
                 Dim area_com As Double
-                area_com = oMalla.hallar_area_comun(xgps1, ygps1, xgps2, ygps2, xgps3, ygps3, xgps4, ygps4, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
+                area_com = oMalla.hallar_area_comun(x1can, y1can, x2can, y2can, x3can, y3can, x4can, y4can, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
 
                 ' Both the hold centre and the GPS antenna position are stored, along with the fix
                 ' details and area_com.
@@ -565,10 +507,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to ToolconfigGanguil.Click, whatever its name says.
-    ''' </summary>
-    Private Sub ToolconfigGrua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolconfigGanguil.Click
+    Private Sub ToolconfigGanguil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolconfigGanguil.Click
         Dim configFormGanguil As New Form_configGanguil
         Toolconectar.Enabled = False
         configFormGanguil.ShowDialog()
