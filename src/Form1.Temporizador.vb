@@ -1,16 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.io
-Imports System.Drawing
-Imports System.Drawing.Image
-Imports System.Drawing.Color
-Imports System.Drawing.Imaging
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Font
-Imports Colocación_Bloques_1.Modul_variables
-Imports Colocación_Bloques_1.Modul_graficos
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
