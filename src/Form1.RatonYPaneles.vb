@@ -223,8 +223,6 @@ Partial Public Class Form1
         Dim xpixel As Integer
         Dim ypixel As Integer
 
-        Dim frase0 As String = ""
-
         ventaplan.Select()
 
         ' Assigning to Integer rounds half to even, so a width of 801 gives 400 and a width of 803
@@ -384,7 +382,6 @@ Partial Public Class Form1
 
     End Sub
     Private Sub reordenar_ventana()
-        Dim tablalador_anchura As Integer = 388
         Dim tablalador_ini_top As Integer = 68
         Dim iniciosVP As Integer = 68
 
