@@ -3,13 +3,11 @@ Partial Public Class Form1
 
     Private Sub Form1_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
         ' http://www.dreamincode.net/forums/topic/346555-detecting-mouse-wheel-scroll/
-        Dim localizacion As Point
-        localizacion = e.Location
 
 
         ' Wheel events arrive at form level, so they only act when the pointer lies strictly
         ' inside ventaplan's bounds. Each event redraws once, whatever the size of Delta.
-        If localizacion.X > ventaplan.Left And e.Location.X < ventaplan.Left + ventaplan.Width And e.Location.Y > ventaplan.Top And e.Location.Y < ventaplan.Top + ventaplan.Height Then
+        If e.Location.X > ventaplan.Left And e.Location.X < ventaplan.Left + ventaplan.Width And e.Location.Y > ventaplan.Top And e.Location.Y < ventaplan.Top + ventaplan.Height Then
 
             ' Determine whether the wheel was rotated forward (Delta > 0)
             ' or backward (Delta < 0).
@@ -220,8 +218,6 @@ Partial Public Class Form1
         Dim pYlt As String
         Dim Xxx As Double
         Dim Yyy As Double
-        Dim xpixel As Integer
-        Dim ypixel As Integer
 
         ventaplan.Select()
 
@@ -239,9 +235,7 @@ Partial Public Class Form1
                 coorXant = Control.MousePosition.X
                 coorYant = Control.MousePosition.Y
 
-                xpixel = e.X
-                ypixel = e.Y
-                conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
+                conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
                 ' Pending window messages are processed here, before drawing, so other handlers
                 ' can run at this point.
                 System.Windows.Forms.Application.DoEvents()
@@ -299,10 +293,8 @@ Partial Public Class Form1
 
         If accion <> 1009 Then
             ' **************************
-            xpixel = e.X
-            ypixel = e.Y
 
-            conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
+            conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
 
             ' When increx, escala and xmin are all zero, the X readout is forced to 0 whatever the
             ' conversion returned. Y works the same way with increy and ymin.
@@ -332,13 +324,9 @@ Partial Public Class Form1
 
         Dim Xxx As Double
         Dim Yyy As Double
-        Dim xpixel As Integer
-        Dim ypixel As Integer
 
         If accion = 1009 Then
-            xpixel = e.X
-            ypixel = e.Y
-            conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
+            conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
             Xxx = coordenadax
             Yyy = coordenaday
 
