@@ -216,8 +216,6 @@ Partial Public Class Form1
     Private Sub ventaplan_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ventaplan.MouseMove
         Dim pXlt As String
         Dim pYlt As String
-        Dim Xxx As Double
-        Dim Yyy As Double
 
         ventaplan.Select()
 
@@ -243,13 +241,11 @@ Partial Public Class Form1
                 ' is already True. Otherwise it marks drawing complete, clears the pan action and
                 ' draws once more before leaving.
                 Do
-                    Xxx = coordenadax
-                    Yyy = coordenaday
                     ' The pan offset is the anchor from the middle-button press minus the point
                     ' now under the cursor, in plan units. An anchor of 100.0 with the cursor at
                     ' 97.5 gives xxxx2 = 2.5.
-                    xxxx2 = cxx4 - Xxx
-                    yyyy2 = cyy4 - Yyy
+                    xxxx2 = cxx4 - coordenadax
+                    yyyy2 = cyy4 - coordenaday
                     zoom = 4 'PASAMOS UNA ENTRADA DE PAN
                     dibuja_fondo(oMoviles, oEquipo, oEquipo2, oGanguil, True, "tot")
 
@@ -267,14 +263,12 @@ Partial Public Class Form1
                 ventaplan.Refresh()
 
             Else
-                Xxx = coordenadax
-                Yyy = coordenaday
-                xxxx2 = cxx4 - Xxx
-                yyyy2 = cyy4 - Yyy
+                xxxx2 = cxx4 - coordenadax
+                yyyy2 = cyy4 - coordenaday
                 ' Moving the anchor to the current point makes the next offset an increment from
                 ' here, not from the original press.
-                cxx4 = Xxx
-                cyy4 = Yyy
+                cxx4 = coordenadax
+                cyy4 = coordenaday
                 ventaplan.Cursor = Cursors.Cross
                 accion = 0
                 ' And binds tighter than Or, so this redraws when both offsets are non-zero, or
@@ -322,18 +316,13 @@ Partial Public Class Form1
         Dim centroXvp As Integer = (ventaplan.Width / 2)
         Dim centroYvp As Integer = (ventaplan.Height / 2)
 
-        Dim Xxx As Double
-        Dim Yyy As Double
-
         If accion = 1009 Then
             conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
-            Xxx = coordenadax
-            Yyy = coordenaday
 
-            xxxx2 = cxx4 - Xxx
-            yyyy2 = cyy4 - Yyy
-            cxx4 = Xxx
-            cyy4 = Yyy
+            xxxx2 = cxx4 - coordenadax
+            yyyy2 = cyy4 - coordenaday
+            cxx4 = coordenadax
+            cyy4 = coordenaday
             ventaplan.Cursor = Cursors.Cross
             accion = 0
             ' This is the same end-of-pan test as in MouseMove: both offsets non-zero, or
