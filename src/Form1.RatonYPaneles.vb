@@ -681,10 +681,7 @@ Partial Public Class Form1
 
     Private Sub ToolRumboCelda_Click(sender As Object, e As EventArgs) Handles ToolRumboCelda.Click
 
-        Dim localInformefilas As Integer = oMalla.m_Filas
-        Dim localInformeColumnas As Integer = oMalla.m_Columnas
-
-        Dim numCeldasTotal As Integer = localInformeColumnas * localInformefilas
+        Dim numCeldasTotal As Integer = oMalla.m_Columnas * oMalla.m_Filas
         Dim numerocelda As Integer
         Dim tipoMensaje As Integer
         ' Fix(Val()) truncates, so "12.9" gives 12, and non-numeric text gives 0, which the check
@@ -694,15 +691,13 @@ Partial Public Class Form1
         oMalla.m_numCeldaDestino = Fix(Val(txtNumCelda.Text))
 
         Dim textoCelda As String
-        Dim textos As String
 
 
         ' Valid cells run from 1 to rows × columns, so 10 rows by 20 columns accepts 1 to 200. An
         ' empty grid rejects every number.
         If numerocelda < 1 Or numerocelda > numCeldasTotal Then
             textoCelda = frase25 & " " & Str(numCeldasTotal)
-            textos = "A"
-            Call mensaje(textoCelda, textos, frase0, tipoMensaje)
+            Call mensaje(textoCelda, "A", frase0, tipoMensaje)
 
         Else ' la celda destino está correcta
 
