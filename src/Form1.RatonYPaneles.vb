@@ -683,7 +683,7 @@ Partial Public Class Form1
 
         Dim numCeldasTotal As Integer = oMalla.m_Columnas * oMalla.m_Filas
         Dim numerocelda As Integer
-        Dim tipoMensaje As Integer
+        Dim respuesta As Integer
         ' Fix(Val()) truncates, so "12.9" gives 12, and non-numeric text gives 0, which the check
         ' below rejects.
         numerocelda = Fix(Val(txtNumCelda.Text))
@@ -697,7 +697,7 @@ Partial Public Class Form1
         ' empty grid rejects every number.
         If numerocelda < 1 Or numerocelda > numCeldasTotal Then
             textoCelda = frase25 & " " & Str(numCeldasTotal)
-            Call mensaje(textoCelda, "A", frase0, tipoMensaje)
+            Call mensaje(textoCelda, "A", frase0, respuesta)
 
         Else ' la celda destino está correcta
 
