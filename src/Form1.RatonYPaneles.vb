@@ -52,7 +52,7 @@ Partial Public Class Form1
             ' coordenadax/coordenaday as last set by MouseMove, not from e.
             If accionmom = 1010 Then
 
-                ' punto central de la elipse
+                ' primera esquina de la ventana de zoom
                 cxx2mom = coordenadax
                 cyy2mom = coordenaday
                 accionmom = 2010
@@ -85,7 +85,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If accionmom = 1012 Then
-                ' punto central de la elipse captura  revital puntos trazo de fondo 1 y 2
+                ' primer punto de la medida
                 cxx2mom = coordenadax
                 cyy2mom = coordenaday
 
