@@ -3,13 +3,11 @@ Partial Public Class Form1
 
     Private Sub Form1_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
         ' http://www.dreamincode.net/forums/topic/346555-detecting-mouse-wheel-scroll/
-        Dim localizacion As Point
-        localizacion = e.Location
 
 
         ' Wheel events arrive at form level, so they only act when the pointer lies strictly
         ' inside ventaplan's bounds. Each event redraws once, whatever the size of Delta.
-        If localizacion.X > ventaplan.Left And e.Location.X < ventaplan.Left + ventaplan.Width And e.Location.Y > ventaplan.Top And e.Location.Y < ventaplan.Top + ventaplan.Height Then
+        If e.Location.X > ventaplan.Left And e.Location.X < ventaplan.Left + ventaplan.Width And e.Location.Y > ventaplan.Top And e.Location.Y < ventaplan.Top + ventaplan.Height Then
 
             ' Determine whether the wheel was rotated forward (Delta > 0)
             ' or backward (Delta < 0).
@@ -54,7 +52,7 @@ Partial Public Class Form1
             ' coordenadax/coordenaday as last set by MouseMove, not from e.
             If accionmom = 1010 Then
 
-                ' punto central de la elipse
+                ' primera esquina de la ventana de zoom
                 cxx2mom = coordenadax
                 cyy2mom = coordenaday
                 accionmom = 2010
@@ -87,7 +85,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If accionmom = 1012 Then
-                ' punto central de la elipse captura  revital puntos trazo de fondo 1 y 2
+                ' primer punto de la medida
                 cxx2mom = coordenadax
                 cyy2mom = coordenaday
 
@@ -218,12 +216,6 @@ Partial Public Class Form1
     Private Sub ventaplan_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ventaplan.MouseMove
         Dim pXlt As String
         Dim pYlt As String
-        Dim Xxx As Double
-        Dim Yyy As Double
-        Dim xpixel As Integer
-        Dim ypixel As Integer
-
-        Dim frase0 As String = ""
 
         ventaplan.Select()
 
@@ -241,9 +233,7 @@ Partial Public Class Form1
                 coorXant = Control.MousePosition.X
                 coorYant = Control.MousePosition.Y
 
-                xpixel = e.X
-                ypixel = e.Y
-                conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
+                conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
                 ' Pending window messages are processed here, before drawing, so other handlers
                 ' can run at this point.
                 System.Windows.Forms.Application.DoEvents()
@@ -251,13 +241,11 @@ Partial Public Class Form1
                 ' is already True. Otherwise it marks drawing complete, clears the pan action and
                 ' draws once more before leaving.
                 Do
-                    Xxx = coordenadax
-                    Yyy = coordenaday
                     ' The pan offset is the anchor from the middle-button press minus the point
                     ' now under the cursor, in plan units. An anchor of 100.0 with the cursor at
                     ' 97.5 gives xxxx2 = 2.5.
-                    xxxx2 = cxx4 - Xxx
-                    yyyy2 = cyy4 - Yyy
+                    xxxx2 = cxx4 - coordenadax
+                    yyyy2 = cyy4 - coordenaday
                     zoom = 4 'PASAMOS UNA ENTRADA DE PAN
                     dibuja_fondo(oMoviles, oEquipo, oEquipo2, oGanguil, True, "tot")
 
@@ -275,14 +263,12 @@ Partial Public Class Form1
                 ventaplan.Refresh()
 
             Else
-                Xxx = coordenadax
-                Yyy = coordenaday
-                xxxx2 = cxx4 - Xxx
-                yyyy2 = cyy4 - Yyy
+                xxxx2 = cxx4 - coordenadax
+                yyyy2 = cyy4 - coordenaday
                 ' Moving the anchor to the current point makes the next offset an increment from
                 ' here, not from the original press.
-                cxx4 = Xxx
-                cyy4 = Yyy
+                cxx4 = coordenadax
+                cyy4 = coordenaday
                 ventaplan.Cursor = Cursors.Cross
                 accion = 0
                 ' And binds tighter than Or, so this redraws when both offsets are non-zero, or
@@ -301,10 +287,8 @@ Partial Public Class Form1
 
         If accion <> 1009 Then
             ' **************************
-            xpixel = e.X
-            ypixel = e.Y
 
-            conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
+            conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
 
             ' When increx, escala and xmin are all zero, the X readout is forced to 0 whatever the
             ' conversion returned. Y works the same way with increy and ymin.
@@ -332,22 +316,13 @@ Partial Public Class Form1
         Dim centroXvp As Integer = (ventaplan.Width / 2)
         Dim centroYvp As Integer = (ventaplan.Height / 2)
 
-        Dim Xxx As Double
-        Dim Yyy As Double
-        Dim xpixel As Integer
-        Dim ypixel As Integer
-
         If accion = 1009 Then
-            xpixel = e.X
-            ypixel = e.Y
-            conversion_pixel_coordenada(xpixel, ypixel, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
-            Xxx = coordenadax
-            Yyy = coordenaday
+            conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
 
-            xxxx2 = cxx4 - Xxx
-            yyyy2 = cyy4 - Yyy
-            cxx4 = Xxx
-            cyy4 = Yyy
+            xxxx2 = cxx4 - coordenadax
+            yyyy2 = cyy4 - coordenaday
+            cxx4 = coordenadax
+            cyy4 = coordenaday
             ventaplan.Cursor = Cursors.Cross
             accion = 0
             ' This is the same end-of-pan test as in MouseMove: both offsets non-zero, or
@@ -384,7 +359,6 @@ Partial Public Class Form1
 
     End Sub
     Private Sub reordenar_ventana()
-        Dim tablalador_anchura As Integer = 388
         Dim tablalador_ini_top As Integer = 68
         Dim iniciosVP As Integer = 68
 
@@ -707,12 +681,9 @@ Partial Public Class Form1
 
     Private Sub ToolRumboCelda_Click(sender As Object, e As EventArgs) Handles ToolRumboCelda.Click
 
-        Dim localInformefilas As Integer = oMalla.m_Filas
-        Dim localInformeColumnas As Integer = oMalla.m_Columnas
-
-        Dim numCeldasTotal As Integer = localInformeColumnas * localInformefilas
+        Dim numCeldasTotal As Integer = oMalla.m_Columnas * oMalla.m_Filas
         Dim numerocelda As Integer
-        Dim tipoMensaje As Integer
+        Dim respuesta As Integer
         ' Fix(Val()) truncates, so "12.9" gives 12, and non-numeric text gives 0, which the check
         ' below rejects.
         numerocelda = Fix(Val(txtNumCelda.Text))
@@ -720,15 +691,13 @@ Partial Public Class Form1
         oMalla.m_numCeldaDestino = Fix(Val(txtNumCelda.Text))
 
         Dim textoCelda As String
-        Dim textos As String
 
 
         ' Valid cells run from 1 to rows × columns, so 10 rows by 20 columns accepts 1 to 200. An
         ' empty grid rejects every number.
         If numerocelda < 1 Or numerocelda > numCeldasTotal Then
             textoCelda = frase25 & " " & Str(numCeldasTotal)
-            textos = "A"
-            Call mensaje(textoCelda, textos, frase0, tipoMensaje)
+            Call mensaje(textoCelda, "A", frase0, respuesta)
 
         Else ' la celda destino está correcta
 
