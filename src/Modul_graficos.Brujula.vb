@@ -1,6 +1,5 @@
 Imports System.Drawing.Drawing2D
 Imports System.Math
-Imports System.Drawing.Imaging
 
 Partial Module Modul_graficos
 

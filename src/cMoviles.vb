@@ -1,10 +1,3 @@
-Imports System.Drawing.Imaging
-Imports Colocación_Bloques_1.Form1
-Imports Colocación_Bloques_1.Modul_seguimientoGPS
-Imports Colocación_Bloques_1.Modul_graficos
-Imports Colocación_Bloques_1.Modul_variables
-
-
 ''' <summary>
 ''' Holds the endpoints, styles and on/off flags of each live overlay on the plan view.
 ''' dibujar_Moviles redraws them all from these fields.
