@@ -10,66 +10,30 @@ Partial Module Modul_graficos
 
         Dim igual As Double
         Dim pi As Double = 3.1415926535
-        Dim gps1_norte As Double
-        Dim gps1_este As Double
         Dim gps1_rumbo As Double
-        Dim color_gps1 As Double
-        Dim ganguil_distfrontalGPS1 As Double
-        Dim ganguil_distlateralGPS1 As Double
 
-        Dim gps2_norte As Double
-        Dim gps2_este As Double
         Dim gps2_rumbo As Double
-        Dim color_gps2 As Double
-        Dim ganguil_distfrontalGPS2 As Double
-        Dim ganguil_distlateralGPS2 As Double
-
-        Dim ganguil_XcentroPopa As Double
-        Dim ganguil_YcentroPopa As Double
-
-        Dim ganguil_manga As Double
-        Dim ganguil_slora As Double
 
         Dim grosorlinea_Ganguil As Double
 
         Dim XPOPA_Ganguil As Double
         Dim YPOPA_Ganguil As Double
-        Dim cantara_distproa As Double
 
         Dim grosorlineaCantara As Double
-        Dim r As Double
 
         Dim modalidad_share As Integer
 
         modalidad_share = oProyecto.ganguil_Modalidad
 
-        gps1_este = oEquip.UTM_Este
-        gps1_norte = oEquip.UTM_Norte
         gps1_rumbo = oEquip.Rumbo_NorteV
-        color_gps1 = oProyec.color_GPS1
-        ganguil_distfrontalGPS1 = oProyecto.ganguil_distfrontalGPS1
-        ganguil_distlateralGPS1 = oProyecto.ganguil_distlateralGPS1
-
-        gps2_este = oEquip2.UTM_Este
-        gps2_norte = oEquip2.UTM_Norte
 
         gps2_rumbo = oEquip2.Rumbo_NorteV
-        color_gps2 = oProyec.color_GPS2
 
-        ganguil_distfrontalGPS2 = oProyecto.ganguil_distfrontalGPS2
-        ganguil_distlateralGPS2 = oProyecto.ganguil_distlateralGPS2
-        ganguil_XcentroPopa = oProyecto.ganguil_XcentroPopa
-        ganguil_YcentroPopa = oProyecto.ganguil_YcentroPopa
-        ganguil_manga = oProyecto.ganguil_manga
-        ganguil_slora = oProyecto.ganguil_slora
         grosorlinea_Ganguil = oProyecto.grosorlinea_Ganguil
 
         XPOPA_Ganguil = oGang.coordenadaX_centroCantara
         YPOPA_Ganguil = oGang.coordenadaY_centroCantara
-        cantara_distproa = oProyecto.cantara_distproa
         grosorlineaCantara = oProyecto.grosorlinea_Ganguil
-
-        r = 0.05
 
         ' dibufin stays False from here until dibujar_Moviles has returned.
         dibufin = False

@@ -4,7 +4,6 @@ Partial Module Modul_graficos
 
     Private Sub calculos_zoom()
 
-        Dim escaladerueda As Double
         Dim xicrecix, xicreciy As Double
         Dim xinicio, xfinal As Double
         Dim yinicio, yfinal As Double
@@ -28,7 +27,6 @@ Partial Module Modul_graficos
             xmaxfijo = xmaxventa
             yminfijo = yminventa
             ymaxfijo = ymaxventa
-            escaladerueda = escala
 
         ElseIf zoom = 1 Then
             ' zoom +
@@ -455,8 +453,6 @@ Partial Module Modul_graficos
 ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVal presentacion As Integer, ByVal colordibu As System.Drawing.Color, ByVal colorborde As System.Drawing.Color, ByVal visibilidad As Integer, ByVal orientacion_grados As Single)
 
         Dim pprr As New Pen(Color.FromArgb(visibilidad, colorborde), grosor)
-        Dim pprr_circulo As New Pen(Color.FromArgb(visibilidad, colordibu), 1)
-        Dim pprr_borde As New Pen(Color.FromArgb(visibilidad, colorborde), 1)
         Dim myBrush2 As New SolidBrush(colordibu)
         Dim xpivote As Double
         Dim ypivote As Double
@@ -479,7 +475,7 @@ ByVal ancho As Single, ByVal tipolinea As Integer, ByVal grosor As Integer, ByVa
         gr.TranslateTransform(-xpivote, -ypivote, Drawing2D.MatrixOrder.Append)
         gr.RotateTransform(-orientacion_grados, Drawing2D.MatrixOrder.Append)
         gr.TranslateTransform(xpivote, ypivote, Drawing2D.MatrixOrder.Append)
-        pprr.Dispose() : pprr_circulo.Dispose() : pprr_borde.Dispose() : myBrush2.Dispose()
+        pprr.Dispose() : myBrush2.Dispose()
     End Sub
 
     Public Sub nuevoDrawRotatedText(ByVal gr As System.Drawing.Graphics, ByVal fuentetex As String, ByVal tamtex As Integer, ByVal the_brush As System.Drawing.Brush, ByVal txt As String, _

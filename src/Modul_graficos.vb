@@ -49,8 +49,6 @@ Partial Module Modul_graficos
     Public Sub dibuja_fondo(ByRef oMov As cMoviles, ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oGang As cGanguil, ByVal limpiar As Boolean, ByVal modo As String)
         Dim colorfondo As Color = Nothing
         Dim colorrejilla As Color = Nothing
-        Dim colorcirculo As Color = Nothing
-        Dim registropuntoimport As regispuntosImport = Nothing
         GC.Collect()
         GC.WaitForPendingFinalizers()
 
@@ -96,9 +94,6 @@ Partial Module Modul_graficos
 
         'Dibuja la malla o cuadrícula si está marcada como mostrar
         If oProyecto.grid_mostrar = "true" And modo = "tot" Then
-            Dim angulo As Single
-            angulo = -(angulogiroRad * 180) / Math.PI
-            If angulo >= 360 Then angulo -= 360
             Form1.tlp5checkGrid.Enabled = True
             dibuja_Grid(colorrejilla)
         End If
@@ -333,8 +328,6 @@ Partial Module Modul_graficos
     Private Sub dibuja_Cuadricula()
         Dim anchocelda As Double
         Dim anchopix As Single
-        Dim lontexto As Int32
-        Dim margen As Single
         Dim colorcelda, colorlinea As Color
         Dim rojo, verde, azul As Int32
         Dim colortexto As Color
@@ -450,8 +443,6 @@ Partial Module Modul_graficos
             ' The label is the cell's index, not its dump count.
             texto = Trim(Format(ic2, "0"))
             tamletra = 8
-            margen = 0
-            lontexto = Len(texto)
             ' The font size is the smaller of a sixth of the length and half the width in pixels.
             ' A 60 x 20 px cell gives 10 and 10, so the font is 10 pt. The size check above keeps
             ' it at 4 or more.
@@ -534,8 +525,6 @@ Partial Module Modul_graficos
         Dim colorfondo As Color = New Color
         Dim color_4 As Color
         Dim cadena As String
-        Dim capatexto As String = ""
-        Dim zar, za As Double
         Dim brush As System.Drawing.SolidBrush
 
 
@@ -552,15 +541,12 @@ Partial Module Modul_graficos
                 registro = alist(i)
                 x0 = registro.fx1
                 y0 = registro.fy1
-                zar = registro.fz1
                 x1 = registro.fx2
                 y1 = registro.fy2
-                za = registro.fz2
                 tipo = registro.ftipo
                 texto = registro.ftexto
                 grosor = registro.fgrosor
                 numcolor_ = registro.fnumcolor
-                capatexto = registro.fcapa
                 angtext = registro.frotacion
                 color_4 = Color.White
                 cadena = "AutoCad-VB"
