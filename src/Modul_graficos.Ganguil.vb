@@ -8,7 +8,7 @@ Partial Module Modul_graficos
     ''' </summary>
     Public Sub dibujar_GPS1_GPS2_Ganguil(ByRef oMov As cMoviles, ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oProyec As cProyecto, ByRef oMall As cMalla, ByRef oGang As cGanguil)
 
-        Dim igual As Double
+        Dim azimut_eje As Double
         Dim pi As Double = 3.1415926535
         Dim gps1_rumbo As Double
 
@@ -16,8 +16,8 @@ Partial Module Modul_graficos
 
         Dim grosorlinea_Ganguil As Double
 
-        Dim XPOPA_Ganguil As Double
-        Dim YPOPA_Ganguil As Double
+        Dim xcentroCantara As Double
+        Dim ycentroCantara As Double
 
         Dim grosorlineaCantara As Double
 
@@ -31,8 +31,8 @@ Partial Module Modul_graficos
 
         grosorlinea_Ganguil = oProyecto.grosorlinea_Ganguil
 
-        XPOPA_Ganguil = oGang.coordenadaX_centroCantara
-        YPOPA_Ganguil = oGang.coordenadaY_centroCantara
+        xcentroCantara = oGang.coordenadaX_centroCantara
+        ycentroCantara = oGang.coordenadaY_centroCantara
         grosorlineaCantara = oProyecto.grosorlinea_Ganguil
 
         ' dibufin stays False from here until dibujar_Moviles has returned.
@@ -54,10 +54,10 @@ Partial Module Modul_graficos
         If centradoGPSactivo = True And oEquip.EstadoConnexion = "Conectado" Then
 
             Dim xtest1, ytest1 As Double
-            Call conversion_coordenadas(XPOPA_Ganguil, YPOPA_Ganguil, xtest1, ytest1)
+            Call conversion_coordenadas(xcentroCantara, ycentroCantara, xtest1, ytest1)
 
-            Dim xcentro_orientaForm1 As Double
-            Dim ycentro_orientaForm1 As Double
+            Dim xcentro_vista As Double
+            Dim ycentro_vista As Double
             Dim xtest11, ytest11 As Double
             If oProyecto.orientacion_modalidad <> 1 Then
                 ' In the other modes the view only moves once the hopper centre leaves the drawing
@@ -66,24 +66,24 @@ Partial Module Modul_graficos
                     ' The offset moves the centre of the fixed extent onto the hopper centre. For
                     ' example, a fixed x range of 1000 to 2000 has centre 1500, and a hopper at x
                     ' 1720 gives xxxx2 = 220. Zoom is reset to 4 whenever this happens.
-                    xxxx2 = -((xmaxfijo + xminfijo) / 2 - XPOPA_Ganguil)
-                    yyyy2 = -((ymaxfijo + yminfijo) / 2 - YPOPA_Ganguil)
+                    xxxx2 = -((xmaxfijo + xminfijo) / 2 - xcentroCantara)
+                    yyyy2 = -((ymaxfijo + yminfijo) / 2 - ycentroCantara)
                     zoom = 4
                     Call dibuja_fondo(oMov, oEquip, oEquip2, oGang, True, "tot")
                 End If
 
             Else
-                xcentro_orientaForm1 = (xmaxfijo + xminfijo) / 2
-                ycentro_orientaForm1 = (ymaxfijo + yminfijo) / 2
+                xcentro_vista = (xmaxfijo + xminfijo) / 2
+                ycentro_vista = (ymaxfijo + yminfijo) / 2
 
-                Call conversion_coordenadas(xcentro_orientaForm1, ycentro_orientaForm1, xtest11, ytest11)
+                Call conversion_coordenadas(xcentro_vista, ycentro_vista, xtest11, ytest11)
 
                 ' In this orientation mode the hopper centre is kept near the view centre. Drift
                 ' of up to 3 screen units on either axis is tolerated, and anything larger shifts
                 ' the view and redraws the background.
                 If xtest1 + 3 < xtest11 Or xtest11 < xtest1 - 3 Or ytest1 + 3 < ytest11 Or ytest11 < ytest1 - 3 Then
-                    xxxx2 = -(xcentro_orientaForm1 - XPOPA_Ganguil)
-                    yyyy2 = -(ycentro_orientaForm1 - YPOPA_Ganguil)
+                    xxxx2 = -(xcentro_vista - xcentroCantara)
+                    yyyy2 = -(ycentro_vista - ycentroCantara)
                     zoom = 4
                     Call dibuja_fondo(oMov, oEquip, oEquip2, oGang, True, "tot")
                 End If
@@ -177,12 +177,12 @@ Partial Module Modul_graficos
                 oMov.grosorbase = grosorlinea_Ganguil
                 oMov.visibilidad = 255
 
-                Call halla_angulo_centesimal(oGang.coordenadaX_centroPopa, oGang.coordenadaY_centroPopa, oGang.coordenadaX_puntaGanguil, oGang.coordenadaY_puntaGanguil, igual)
+                Call halla_angulo_centesimal(oGang.coordenadaX_centroPopa, oGang.coordenadaY_centroPopa, oGang.coordenadaX_puntaGanguil, oGang.coordenadaY_puntaGanguil, azimut_eje)
 
-                Dim igual_radian As Double
+                Dim azimut_eje_rad As Double
                 ' The angle comes back in centesimal units, 400 to a full turn, so it is scaled by
                 ' pi/200. For example, 100 gives pi/2.
-                igual_radian = igual * pi / 200
+                azimut_eje_rad = azimut_eje * pi / 200
 
                 Dim xPoG_extLad1_via_proa As Double
                 Dim yPoG_extLad1_via_proa As Double
@@ -194,10 +194,10 @@ Partial Module Modul_graficos
                 ' cos to y. Each side runs forward from a stern corner by slora less an eighth of
                 ' manga, and the bow lines then join those ends to the point. For example, slora
                 ' 60 and manga 16 give sides 58 long.
-                xPoG_extLad1_via_proa = oGang.coordenadaX_PopaDeGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Sin(igual_radian)
-                yPoG_extLad1_via_proa = oGang.coordenadaY_PopaDeGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Cos(igual_radian)
-                xPoI_extLad2_via_proa = oGang.coordenadaX_PopaIzGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Sin(igual_radian)
-                yPoI_extLad2_via_proa = oGang.coordenadaY_PopaIzGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Cos(igual_radian)
+                xPoG_extLad1_via_proa = oGang.coordenadaX_PopaDeGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Sin(azimut_eje_rad)
+                yPoG_extLad1_via_proa = oGang.coordenadaY_PopaDeGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Cos(azimut_eje_rad)
+                xPoI_extLad2_via_proa = oGang.coordenadaX_PopaIzGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Sin(azimut_eje_rad)
+                yPoI_extLad2_via_proa = oGang.coordenadaY_PopaIzGanguil + (oProyecto.ganguil_slora - oProyecto.ganguil_manga / 8) * Math.Cos(azimut_eje_rad)
 
 
                 x1 = oGang.coordenadaX_PopaDeGanguil
