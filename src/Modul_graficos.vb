@@ -99,7 +99,7 @@ Partial Module Modul_graficos
         End If
 
         Dim VisualizaVertices As Boolean
-        Dim Grosor As Integer
+        Dim ModoColor As Integer
         Dim Visibilidadfondo As Integer
         Dim ColorTrazofijo As Double
 
@@ -108,9 +108,9 @@ Partial Module Modul_graficos
             If alist1.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad1
                 If oProyecto.fondo_modocolor1 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
-                    Grosor = 0 'grosor=0 significa ColorVarios
+                    ModoColor = 0 'modocolor=0 significa ColorVarios
                 Else
-                    Grosor = 1 'grosor=1 significa ColorUnico
+                    ModoColor = 1 'modocolor=1 significa ColorUnico
                 End If
                 ColorTrazofijo = oProyecto.color_trazofijo1
                 If oProyecto.fondo_vertexto1 = "true" Then
@@ -118,11 +118,11 @@ Partial Module Modul_graficos
                 Else
                     VisualizaVertices = False
                 End If
-                dibuja_trazos_fondo(alist1, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                dibuja_trazos_fondo(alist1, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 ' If mode 1009 cut the first drawing short, the list is drawn once more from the
                 ' start. A second interruption leaves it partial.
                 If accion = 1009 And Control.MouseButtons <> Windows.Forms.MouseButtons.Middle And dibujocompletado = False Then
-                    dibuja_trazos_fondo(alist1, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                    dibuja_trazos_fondo(alist1, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 End If
             End If
         End If
@@ -130,9 +130,9 @@ Partial Module Modul_graficos
             If alist2.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad2
                 If oProyecto.fondo_modocolor2 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
-                    Grosor = 0 'grosor=0 significa ColorVarios
+                    ModoColor = 0 'modocolor=0 significa ColorVarios
                 Else
-                    Grosor = 1 'grosor=1 significa ColorUnico
+                    ModoColor = 1 'modocolor=1 significa ColorUnico
                 End If
                 ColorTrazofijo = oProyecto.color_trazofijo2
                 If oProyecto.fondo_vertexto2 = "true" Then
@@ -140,9 +140,9 @@ Partial Module Modul_graficos
                 Else
                     VisualizaVertices = False
                 End If
-                dibuja_trazos_fondo(alist2, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                dibuja_trazos_fondo(alist2, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 If accion = 1009 And Control.MouseButtons <> Windows.Forms.MouseButtons.Middle And dibujocompletado = False Then
-                    dibuja_trazos_fondo(alist2, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                    dibuja_trazos_fondo(alist2, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 End If
             End If
         End If
@@ -513,11 +513,11 @@ Partial Module Modul_graficos
         Dim registro As New regisfondo
         Dim angulotextorad As Double
         Dim grosor As Double
-        Dim grosorfig As Double
+        Dim radiopix As Double
         Dim tipo As String
         Dim texto As String
         Dim numcolor_ As Int32
-        Dim i, ia, ib, dir As Int32
+        Dim i, ia, ib, grosorlinea As Int32
         Dim angtext_ As Double
         Dim pi As Double = 3.1415926535
         Dim color1 As Color
@@ -565,21 +565,21 @@ Partial Module Modul_graficos
                     conversion_coordenadas(x0, y0, x1, y1, x0_, y0_, x1_, y1_)
                     ' Line weights below 26 draw 1 px lines, weights from 26 to 99 draw 2 px and
                     ' weights of 100 or more draw 4 px.
-                    If grosor < 26 Then dir = 1
-                    If grosor >= 26 And grosor < 100 Then dir = 2
-                    If grosor >= 100 Then dir = 4
+                    If grosor < 26 Then grosorlinea = 1
+                    If grosor >= 26 And grosor < 100 Then grosorlinea = 2
+                    If grosor >= 100 Then grosorlinea = 4
 
-                    pinta_recta3(g, x0_, y0_, x1_, y1_, 1, dir, color1, visibilidadfondo)
+                    pinta_recta3(g, x0_, y0_, x1_, y1_, 1, grosorlinea, color1, visibilidadfondo)
 
                 End If
 
                 If tipo = "circulo" Then
                     ' For circles, x1 holds the size in plan units. It is scaled to pixels here,
                     ' before the point conversion.
-                    grosorfig = x1 * escala
+                    radiopix = x1 * escala
                     conversion_coordenadas(x0, y0, x1, y1, x0_, y0_, x1_, y1_)
-                    If grosor < 26 Then dir = 1 Else dir = 2
-                    pinta_circulo3(g, x0_, y0_, grosorfig, 1, dir, color1, visibilidadfondo) '25 coincicide con dir=1
+                    If grosor < 26 Then grosorlinea = 1 Else grosorlinea = 2
+                    pinta_circulo3(g, x0_, y0_, radiopix, 1, grosorlinea, color1, visibilidadfondo) '25 coincide con grosorlinea=1
                 End If
 
                 If vertexto = True And tipo = "texto" Then
@@ -618,10 +618,10 @@ Partial Module Modul_graficos
                 ' once and leaves dibujocompletado False, so the caller can tell the picture is
                 ' partial.
                 If accion = 1009 Then
-                    Dim x_ant, y_ant As Single
-                    x_ant = Control.MousePosition.X
-                    y_ant = Control.MousePosition.Y
-                    If x_ant <> coorXant Or y_ant <> coorYant Then
+                    Dim x_raton, y_raton As Single
+                    x_raton = Control.MousePosition.X
+                    y_raton = Control.MousePosition.Y
+                    If x_raton <> coorXant Or y_raton <> coorYant Then
                         dibujocompletado = False
                         Exit Sub
                     End If
