@@ -276,8 +276,8 @@ Partial Module Modul_graficos
         End If
 
         ' The view rotation is raised by 1e-6 only while the grid lines are converted. The
-        ' subtraction at 294 must stay paired with this, or the rotation drifts a little on every
-        ' redraw. The label angle at 189 was taken before this change.
+        ' subtraction after the loops must stay paired with this, or the rotation drifts a little
+        ' on every redraw. The label angle above was taken before this change.
         angulogiroRad += 0.000001
 
         Dim x0, y0, x1, y1 As Double
