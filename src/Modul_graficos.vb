@@ -524,7 +524,6 @@ Partial Module Modul_graficos
         Dim color2 As Color = New Color
         Dim colorfondo As Color = New Color
         Dim color_4 As Color
-        Dim cadena As String
         Dim brush As System.Drawing.SolidBrush
 
 
@@ -549,8 +548,7 @@ Partial Module Modul_graficos
                 numcolor_ = registro.fnumcolor
                 angtext = registro.frotacion
                 color_4 = Color.White
-                cadena = "AutoCad-VB"
-                rut_equivalencia_colores(cadena, numcolor_, color_4)
+                rut_equivalencia_colores("AutoCad-VB", numcolor_, color_4)
 
                 '-----Asignar el color-------
                 If modocolor = 1 Then color_4 = Color.FromArgb(CInt(colortrazofijo))
