@@ -425,9 +425,9 @@ Partial Module Modul_graficos
             If nvertidos = 9 Then numcolor = oMalla.m_Color_9
             If nvertidos = 10 Then numcolor = oMalla.m_Color_10
             colorcelda = Color.FromArgb(CInt(numcolor))
-            rojo = CInt(colorcelda.R.ToString)
-            verde = CInt(colorcelda.G.ToString)
-            azul = CInt(colorcelda.B.ToString)
+            rojo = colorcelda.R
+            verde = colorcelda.G
+            azul = colorcelda.B
             ' Dark cells get white numbers and light ones get black. For example, (255,0,0) sums
             ' to 255 and gets white, while (200,200,200) sums to 600 and gets black.
             sumacolor = rojo + verde + azul
