@@ -49,8 +49,6 @@ Partial Module Modul_graficos
     Public Sub dibuja_fondo(ByRef oMov As cMoviles, ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oGang As cGanguil, ByVal limpiar As Boolean, ByVal modo As String)
         Dim colorfondo As Color = Nothing
         Dim colorrejilla As Color = Nothing
-        Dim colorcirculo As Color = Nothing
-        Dim registropuntoimport As regispuntosImport = Nothing
         GC.Collect()
         GC.WaitForPendingFinalizers()
 
@@ -96,15 +94,12 @@ Partial Module Modul_graficos
 
         'Dibuja la malla o cuadrícula si está marcada como mostrar
         If oProyecto.grid_mostrar = "true" And modo = "tot" Then
-            Dim angulo As Single
-            angulo = -(angulogiroRad * 180) / Math.PI
-            If angulo >= 360 Then angulo -= 360
             Form1.tlp5checkGrid.Enabled = True
             dibuja_Grid(colorrejilla)
         End If
 
         Dim VisualizaVertices As Boolean
-        Dim Grosor As Integer
+        Dim ModoColor As Integer
         Dim Visibilidadfondo As Integer
         Dim ColorTrazofijo As Double
 
@@ -113,9 +108,9 @@ Partial Module Modul_graficos
             If alist1.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad1
                 If oProyecto.fondo_modocolor1 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
-                    Grosor = 0 'grosor=0 significa ColorVarios
+                    ModoColor = 0 'modocolor=0 significa ColorVarios
                 Else
-                    Grosor = 1 'grosor=1 significa ColorUnico
+                    ModoColor = 1 'modocolor=1 significa ColorUnico
                 End If
                 ColorTrazofijo = oProyecto.color_trazofijo1
                 If oProyecto.fondo_vertexto1 = "true" Then
@@ -123,11 +118,11 @@ Partial Module Modul_graficos
                 Else
                     VisualizaVertices = False
                 End If
-                dibuja_trazos_fondo(alist1, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                dibuja_trazos_fondo(alist1, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 ' If mode 1009 cut the first drawing short, the list is drawn once more from the
                 ' start. A second interruption leaves it partial.
                 If accion = 1009 And Control.MouseButtons <> Windows.Forms.MouseButtons.Middle And dibujocompletado = False Then
-                    dibuja_trazos_fondo(alist1, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                    dibuja_trazos_fondo(alist1, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 End If
             End If
         End If
@@ -135,9 +130,9 @@ Partial Module Modul_graficos
             If alist2.Count <> 0 Then
                 Visibilidadfondo = oProyecto.fondo_visibilidad2
                 If oProyecto.fondo_modocolor2 <> "true" Then 'el modocolor se refiere si el dibujo se pintará siempre de un solo color
-                    Grosor = 0 'grosor=0 significa ColorVarios
+                    ModoColor = 0 'modocolor=0 significa ColorVarios
                 Else
-                    Grosor = 1 'grosor=1 significa ColorUnico
+                    ModoColor = 1 'modocolor=1 significa ColorUnico
                 End If
                 ColorTrazofijo = oProyecto.color_trazofijo2
                 If oProyecto.fondo_vertexto2 = "true" Then
@@ -145,9 +140,9 @@ Partial Module Modul_graficos
                 Else
                     VisualizaVertices = False
                 End If
-                dibuja_trazos_fondo(alist2, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                dibuja_trazos_fondo(alist2, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 If accion = 1009 And Control.MouseButtons <> Windows.Forms.MouseButtons.Middle And dibujocompletado = False Then
-                    dibuja_trazos_fondo(alist2, Visibilidadfondo, Grosor, ColorTrazofijo, VisualizaVertices)
+                    dibuja_trazos_fondo(alist2, Visibilidadfondo, ModoColor, ColorTrazofijo, VisualizaVertices)
                 End If
             End If
         End If
@@ -281,8 +276,8 @@ Partial Module Modul_graficos
         End If
 
         ' The view rotation is raised by 1e-6 only while the grid lines are converted. The
-        ' subtraction at 294 must stay paired with this, or the rotation drifts a little on every
-        ' redraw. The label angle at 189 was taken before this change.
+        ' subtraction after the loops must stay paired with this, or the rotation drifts a little
+        ' on every redraw. The label angle above was taken before this change.
         angulogiroRad += 0.000001
 
         Dim x0, y0, x1, y1 As Double
@@ -333,8 +328,6 @@ Partial Module Modul_graficos
     Private Sub dibuja_Cuadricula()
         Dim anchocelda As Double
         Dim anchopix As Single
-        Dim lontexto As Int32
-        Dim margen As Single
         Dim colorcelda, colorlinea As Color
         Dim rojo, verde, azul As Int32
         Dim colortexto As Color
@@ -432,9 +425,9 @@ Partial Module Modul_graficos
             If nvertidos = 9 Then numcolor = oMalla.m_Color_9
             If nvertidos = 10 Then numcolor = oMalla.m_Color_10
             colorcelda = Color.FromArgb(CInt(numcolor))
-            rojo = CInt(colorcelda.R.ToString)
-            verde = CInt(colorcelda.G.ToString)
-            azul = CInt(colorcelda.B.ToString)
+            rojo = colorcelda.R
+            verde = colorcelda.G
+            azul = colorcelda.B
             ' Dark cells get white numbers and light ones get black. For example, (255,0,0) sums
             ' to 255 and gets white, while (200,200,200) sums to 600 and gets black.
             sumacolor = rojo + verde + azul
@@ -450,8 +443,6 @@ Partial Module Modul_graficos
             ' The label is the cell's index, not its dump count.
             texto = Trim(Format(ic2, "0"))
             tamletra = 8
-            margen = 0
-            lontexto = Len(texto)
             ' The font size is the smaller of a sixth of the length and half the width in pixels.
             ' A 60 x 20 px cell gives 10 and 10, so the font is 10 pt. The size check above keeps
             ' it at 4 or more.
@@ -522,20 +513,17 @@ Partial Module Modul_graficos
         Dim registro As New regisfondo
         Dim angulotextorad As Double
         Dim grosor As Double
-        Dim grosorfig As Double
+        Dim radiopix As Double
         Dim tipo As String
         Dim texto As String
         Dim numcolor_ As Int32
-        Dim i, ia, ib, dir As Int32
+        Dim i, ia, ib, grosorlinea As Int32
         Dim angtext_ As Double
         Dim pi As Double = 3.1415926535
         Dim color1 As Color
         Dim color2 As Color = New Color
         Dim colorfondo As Color = New Color
         Dim color_4 As Color
-        Dim cadena As String
-        Dim capatexto As String = ""
-        Dim zar, za As Double
         Dim brush As System.Drawing.SolidBrush
 
 
@@ -552,19 +540,15 @@ Partial Module Modul_graficos
                 registro = alist(i)
                 x0 = registro.fx1
                 y0 = registro.fy1
-                zar = registro.fz1
                 x1 = registro.fx2
                 y1 = registro.fy2
-                za = registro.fz2
                 tipo = registro.ftipo
                 texto = registro.ftexto
                 grosor = registro.fgrosor
                 numcolor_ = registro.fnumcolor
-                capatexto = registro.fcapa
                 angtext = registro.frotacion
                 color_4 = Color.White
-                cadena = "AutoCad-VB"
-                rut_equivalencia_colores(cadena, numcolor_, color_4)
+                rut_equivalencia_colores("AutoCad-VB", numcolor_, color_4)
 
                 '-----Asignar el color-------
                 If modocolor = 1 Then color_4 = Color.FromArgb(CInt(colortrazofijo))
@@ -579,21 +563,21 @@ Partial Module Modul_graficos
                     conversion_coordenadas(x0, y0, x1, y1, x0_, y0_, x1_, y1_)
                     ' Line weights below 26 draw 1 px lines, weights from 26 to 99 draw 2 px and
                     ' weights of 100 or more draw 4 px.
-                    If grosor < 26 Then dir = 1
-                    If grosor >= 26 And grosor < 100 Then dir = 2
-                    If grosor >= 100 Then dir = 4
+                    If grosor < 26 Then grosorlinea = 1
+                    If grosor >= 26 And grosor < 100 Then grosorlinea = 2
+                    If grosor >= 100 Then grosorlinea = 4
 
-                    pinta_recta3(g, x0_, y0_, x1_, y1_, 1, dir, color1, visibilidadfondo)
+                    pinta_recta3(g, x0_, y0_, x1_, y1_, 1, grosorlinea, color1, visibilidadfondo)
 
                 End If
 
                 If tipo = "circulo" Then
                     ' For circles, x1 holds the size in plan units. It is scaled to pixels here,
                     ' before the point conversion.
-                    grosorfig = x1 * escala
+                    radiopix = x1 * escala
                     conversion_coordenadas(x0, y0, x1, y1, x0_, y0_, x1_, y1_)
-                    If grosor < 26 Then dir = 1 Else dir = 2
-                    pinta_circulo3(g, x0_, y0_, grosorfig, 1, dir, color1, visibilidadfondo) '25 coincicide con dir=1
+                    If grosor < 26 Then grosorlinea = 1 Else grosorlinea = 2
+                    pinta_circulo3(g, x0_, y0_, radiopix, 1, grosorlinea, color1, visibilidadfondo) '25 coincide con grosorlinea=1
                 End If
 
                 If vertexto = True And tipo = "texto" Then
@@ -632,10 +616,10 @@ Partial Module Modul_graficos
                 ' once and leaves dibujocompletado False, so the caller can tell the picture is
                 ' partial.
                 If accion = 1009 Then
-                    Dim x_ant, y_ant As Single
-                    x_ant = Control.MousePosition.X
-                    y_ant = Control.MousePosition.Y
-                    If x_ant <> coorXant Or y_ant <> coorYant Then
+                    Dim x_raton, y_raton As Single
+                    x_raton = Control.MousePosition.X
+                    y_raton = Control.MousePosition.Y
+                    If x_raton <> coorXant Or y_raton <> coorYant Then
                         dibujocompletado = False
                         Exit Sub
                     End If
