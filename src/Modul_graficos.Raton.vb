@@ -3,8 +3,6 @@ Imports System.Math
 
 Partial Module Modul_graficos
 
-    'Parte6:Modulo de graficos'
-
     ''' <summary>
     ''' VBFixedString fixes string lengths only for the VB file functions such as FilePut and
     ''' FileGet. Ordinary assignments are neither padded nor truncated. If records are written that
