@@ -65,7 +65,7 @@ Partial Module Modul_graficos
         ' ancho and alto hold pixels in the zoom box but world distances in the measurement
         ' branch. nivel and niveldebug are reset on every call, so they reflect only this move's
         ' search.
-        Dim ancho, alto, zoomactivo, x1, y1, ii, x2, y2, z2, angulo, RUMB, alturapix As Double
+        Dim ancho, alto, x1, y1, x2, y2, RUMB, alturapix As Double
         Dim niveldebug As Boolean
         Dim nivel As String
         Dim IDSoobjetotemp As Integer
@@ -116,7 +116,6 @@ Partial Module Modul_graficos
 
             Dim penax As New Pen(Color.Orange, 1)
             Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -182,9 +181,6 @@ Partial Module Modul_graficos
 
             Dim penax As New Pen(Color.Orange, 1)
             Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
-            Dim xextremo As Double
-            Dim yextremo As Double
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -295,7 +291,6 @@ Partial Module Modul_graficos
 
             Dim penax As New Pen(Color.Orange, 1)
             Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
 
             'punto a capturar en captura automatica'
@@ -355,7 +350,6 @@ Partial Module Modul_graficos
 
             Dim penax As New Pen(Color.Orange, 1)
             Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
             Dim anchopantalla, longpantalla, anchoEnPix, longitudEnPix, angulodXD, gamaA As Single
             Dim hipotenusa As Double
@@ -587,22 +581,18 @@ Partial Module Modul_graficos
 
         'devuelve las coordenadas de los cortes con la ventana
 
-        Dim laltura, lancho, i, j As Integer
+        Dim j As Integer
         Dim lx, ly As Double
         Dim tolerancia As Single
         Dim mb, nb As Double
         Dim mventana(2, 2) As Double
-        Dim x1, x2, x3, x4, y1, y2, y3, y4 As Double
+        Dim x1, x2, y1, y2 As Double
         Dim m1, n1, m2, n2, m3, n3, m4, n4, mrecta, nrecta, m5, m6, n5, n6 As Double
-
-        Dim xaux1r, xaux2r, yaux1r, yaux2r As Double
 
         j = 0
         ' Hits are rounded to two decimals before the tolerance is applied. On the left and top
         ' edges a coordinate passes only when it rounds to 0, roughly within 0.005 of the edge.
         tolerancia = 0.001
-        laltura = Form1.ventaplan.Height
-        lancho = Form1.ventaplan.Width
 
         'calcula posiciones de la ventana'
         x1 = 0 : y1 = 0 : x2 = 0 : y2 = Form1.ventaplan.Height
