@@ -13,16 +13,12 @@ Public Sub cargar_Cuadricula_Descargas(ByVal nomficherocuadricula As String, ByR
     Dim ifile1 As Integer
     Dim linea As String
     Dim j As Integer
-    Dim punto1 As String
     Dim carac As String
     Dim resto As String
-    Dim punto As Integer
     Dim numerocampo As Integer
-    Dim estabusc As Boolean
     Dim largolinea As Integer
     Dim inicio As Integer
-    Dim vcampos(20) As String, nombrecapa As String
-    Dim ipuntos As Integer
+    Dim vcampos(20) As String
     Dim i, posicion As Integer
     Dim regisnuevopto As regispuntosGPS
     regisnuevopto = New regispuntosGPS
@@ -35,7 +31,6 @@ Public Sub cargar_Cuadricula_Descargas(ByVal nomficherocuadricula As String, ByR
     End If
     ifile1 = FreeFile()
     FileOpen(ifile1, oProyecto.nomASC_cuadricula, OpenMode.Input, OpenAccess.Default, OpenShare.Default)
-    nombrecapa = 0
     '
     Do Until EOF(ifile1)
         linea = LineInput(ifile1)
@@ -137,7 +132,6 @@ Private Sub hallar_valoresMaxMin_InicialesExistentes()
     'se obtienen los valores maximos y minimos de trazos ya creados si se ha cargado en el programa y si se carga en el programa un fichero dibx1 o dibx2
     'si no hay ficheros cargados y existe el punto inicio se visualizan 400 metros x 400
     'con zoom=0 sino se compara con los valores maximos y minimos del plano con lo visualizado zoom=1
-    Dim xfmin, yfmin, xfmax, yfmax As Double, mensaje As String
     If cuadriculacargado = False And fondo1cargado = False And fondo2cargado = False And _
     coordenadaX_UTM = 0 And coordenadaY_UTM = 0 Then
         Exit Sub
@@ -446,7 +440,6 @@ End Sub
 ''' colorgeneral as passed in.
 ''' </summary>
 Public Sub rut_equivalencia_colores(ByVal tipoconver, ByRef numcolor, ByRef colorgeneral)
-    Dim ncol As Integer
     If tipoconver = "AutoCad-VB" Then
         '
         If numcolor = 1 Then
@@ -609,23 +602,15 @@ End Sub
 Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVal coordenaday As Double, ByRef Xextrem As Double, ByRef Yextrem As Double, ByRef tipoextrem As String, ByRef Index As Integer, ByRef capturado As Boolean)
     Dim i As Integer
     Dim minimadist, mindistactual As Double
-    Dim f1x1, f1y1, f1x2, f1y2, f1x3, f1y3, f2x1, f2y1, f2x2, f2y2, f2x3, f2y3 As Double
-    Dim inicio, j, cont, contcap As Integer
+    Dim f1x1, f1y1, f1x2, f1y2, f2x1, f2y1, f2x2, f2y2 As Double
     Dim ctipo As String
     Dim tipomin As String = ""
     Dim registrofondo As New regisfondo
-    Dim registropunto As New regispuntosGPS
-    Dim regpunimport As New regispuntosImport
-    Dim ifich As Integer
-    Dim xminplan, yminplan, xmaxplan, ymaxplan As Double
     Dim minimoNpixels As Integer
-    Dim cambio As Boolean
     Xextrem = 99999
     Yextrem = 99999
     minimadist = 99999
     mindistactual = 99999
-    inicio = 0
-    cont = 0
     minimoNpixels = -1
     ' And evaluates both operands, so alist1 must exist even when fondo1 is hidden, or Count
     ' throws.
@@ -635,10 +620,8 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
             ctipo = registrofondo.ftipo
             f1x1 = registrofondo.fx1
             f1y1 = registrofondo.fy1
-            f1x3 = registrofondo.fz1
             f1x2 = registrofondo.fx2
             f1y2 = registrofondo.fy2
-            f1y3 = registrofondo.fz2
             ' Only "recta" records are candidates. Both ends are tested, and tipomin records which
             ' list and which end won.
             If ctipo = "recta" Then
@@ -664,10 +647,8 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
             ctipo = registrofondo.ftipo
             f2x1 = registrofondo.fx1
             f2y1 = registrofondo.fy1
-            f2x3 = registrofondo.fz1
             f2x2 = registrofondo.fx2
             f2y2 = registrofondo.fy2
-            f2y3 = registrofondo.fz2
             If ctipo = "recta" Then
                 mindistactual = Math.Sqrt((coordenadax - f2x1) ^ 2 + (coordenaday - f2y1) ^ 2)
                 If mindistactual < minimadist Then
