@@ -10,7 +10,7 @@ Partial Module Modul_graficos
     Sub cargar_fondoDXF_matcapas(ByVal nomfondotot As String, ByRef alist As ArrayList, ByRef totcapas As Integer, ByRef matcapas() As String)
 
         Dim i As New regisfondo, io, codigo, resp, resu As String
-        Dim pos, t, x, nv, r, typo, k, nrc, kc, com As Integer
+        Dim pos, x, nv, r, typo, k, nrc, kc, com As Integer
         Dim x1, y1, z1, x2, y2, z2, Ix1, Iy1, grosor, angulo, radio As Double
         Dim capao As String = "-", capa As String = "", ncapa As String = ""
         Dim tecapas, veccapas(,), valor As String
@@ -545,7 +545,6 @@ Partial Module Modul_graficos
         Exit Sub
         '*********************************************************************************
 9000:   FileClose(pos)
-        t = Err.Number
         resp = (Err.Description)
         mensaje(resp, "A", "", x)
         Exit Sub
