@@ -9,7 +9,7 @@ Partial Module Modul_graficos
     ''' </summary>
     Sub cargar_fondoDXF_matcapas(ByVal nomfondotot As String, ByRef alist As ArrayList, ByRef totcapas As Integer, ByRef matcapas() As String)
 
-        Dim i As New regisfondo, io, codigo, resp, resu As String
+        Dim i As New regisfondo, io, codigo, resu As String
         Dim pos, x, nv, r, typo, k, nrc, kc, com As Integer
         Dim x1, y1, z1, x2, y2, z2, Ix1, Iy1, grosor, angulo, radio As Double
         Dim capao As String = "-", capa As String = "", ncapa As String = ""
@@ -545,8 +545,7 @@ Partial Module Modul_graficos
         Exit Sub
         '*********************************************************************************
 9000:   FileClose(pos)
-        resp = (Err.Description)
-        mensaje(resp, "A", "", x)
+        mensaje(Err.Description, "A", "", x)
         Exit Sub
 
     End Sub
