@@ -12,7 +12,7 @@ Partial Module Modul_graficos
         Dim i As New regisfondo, io, codigo, resu As String
         Dim pos, x, nv, r, typo, k, nrc, kc, com As Integer
         Dim x1, y1, z1, x2, y2, z2, Ix1, Iy1, grosor, angulo, radio As Double
-        Dim capao As String = "-", capa As String = "", ncapa As String = ""
+        Dim capao As String = "-", capa As String = "", texto As String = ""
         Dim tecapas, veccapas(,), valor As String
         Dim poli As Boolean
         Dim capaacad As String = ""
@@ -400,7 +400,7 @@ Partial Module Modul_graficos
                             If Trim(io) = "10" Then x1 = Val(codigo) : GoTo 28
                             If Trim(io) = "20" Then y1 = Val(codigo) : GoTo 28
                             If Trim(io) = "30" Then z1 = Val(codigo) : GoTo 28
-                            If Trim(io) = "1" Then ncapa = codigo : GoTo 28
+                            If Trim(io) = "1" Then texto = codigo : GoTo 28
                             If Trim(io) = "50" Then angulo = Val(codigo) : GoTo 28
                             If Trim(io) = "11" Then x2 = Val(codigo) : GoTo 28
                             If Trim(io) = "21" Then y2 = Val(codigo) : GoTo 28
@@ -414,7 +414,7 @@ Partial Module Modul_graficos
                                 i.fx1 = x1 : i.fy1 = y1 : i.fz1 = z1
                                 i.fx2 = x2 : i.fy2 = y2 : i.fz2 = z2
                                 i.fgrosor = 10
-                                i.ftexto = Trim(ncapa)
+                                i.ftexto = Trim(texto)
                                 i.frotacion = angulo
                                 i.fnumcolor = r
                                 i.fcapa = capao
@@ -443,7 +443,7 @@ Partial Module Modul_graficos
                             If Trim(io) = "10" Then x1 = Val(codigo) : GoTo 528
                             If Trim(io) = "20" Then y1 = Val(codigo) : GoTo 528
                             If Trim(io) = "30" Then z1 = Val(codigo) : GoTo 528
-                            If Trim(io) = "1" Then ncapa = codigo : GoTo 528
+                            If Trim(io) = "1" Then texto = codigo : GoTo 528
                             If Trim(io) = "11" Then x2 = Val(codigo) : GoTo 528
                             If Trim(io) = "21" Then y2 = Val(codigo) : GoTo 528
                             If Trim(io) = "31" Then z2 = Val(codigo) : GoTo 528
@@ -454,7 +454,7 @@ Partial Module Modul_graficos
                                 i.fx1 = x1 : i.fy1 = y1 : i.fz1 = z1
                                 i.fx2 = x2 : i.fy2 = y2 : i.fz2 = z2
                                 i.fgrosor = 10
-                                i.ftexto = Trim(ncapa)
+                                i.ftexto = Trim(texto)
                                 i.fnumcolor = r
                                 i.fcapa = capao
                                 alist.Add(i)
