@@ -606,12 +606,12 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
     Dim ctipo As String
     Dim tipomin As String = ""
     Dim registrofondo As New regisfondo
-    Dim minimoNpixels As Integer
+    Dim indicemin As Integer
     Xextrem = 99999
     Yextrem = 99999
     minimadist = 99999
     mindistactual = 99999
-    minimoNpixels = -1
+    indicemin = -1
     ' And evaluates both operands, so alist1 must exist even when fondo1 is hidden, or Count
     ' throws.
     If oProyecto.fondo1_mostrar = "true" And alist1.Count <> 0 Then
@@ -628,13 +628,13 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
                 mindistactual = Math.Sqrt((coordenadax - f1x1) ^ 2 + (coordenaday - f1y1) ^ 2)
                 If mindistactual < minimadist Then
                     minimadist = mindistactual
-                    minimoNpixels = i
+                    indicemin = i
                     tipomin = "fondo1_ext1"
                 End If
                 mindistactual = Math.Sqrt((coordenadax - f1x2) ^ 2 + (coordenaday - f1y2) ^ 2)
                 If mindistactual < minimadist Then
                     minimadist = mindistactual
-                    minimoNpixels = i
+                    indicemin = i
                     tipomin = "fondo1_ext2"
                 End If
             End If
@@ -653,13 +653,13 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
                 mindistactual = Math.Sqrt((coordenadax - f2x1) ^ 2 + (coordenaday - f2y1) ^ 2)
                 If mindistactual < minimadist Then
                     minimadist = mindistactual
-                    minimoNpixels = i
+                    indicemin = i
                     tipomin = "fondo2_ext1"
                 End If
                 mindistactual = Math.Sqrt((coordenadax - f2x2) ^ 2 + (coordenaday - f2y2) ^ 2)
                 If mindistactual < minimadist Then
                     minimadist = mindistactual
-                    minimoNpixels = i
+                    indicemin = i
                     tipomin = "fondo2_ext2"
                 End If
             End If
@@ -669,32 +669,32 @@ Public Sub rut_buscarextremo_puntos_trazofondo(ByVal coordenadax As Double, ByVa
     ' Npixels 10, endpoints up to 20 m away are captured.
     If escala * Math.Abs(minimadist) < Npixels Then 'Npixels es el ancho del selector
         If tipomin = "fondo1_ext1" Then
-            registrofondo = alist1.Item(minimoNpixels)
+            registrofondo = alist1.Item(indicemin)
             Xextrem = registrofondo.fx1
             Yextrem = registrofondo.fy1
             tipoextrem = "fondo1_ext1"
-            Index = minimoNpixels
+            Index = indicemin
         End If
         If tipomin = "fondo1_ext2" Then
-            registrofondo = alist1.Item(minimoNpixels)
+            registrofondo = alist1.Item(indicemin)
             Xextrem = registrofondo.fx2
             Yextrem = registrofondo.fy2
             tipoextrem = "fondo1_ext2"
-            Index = minimoNpixels
+            Index = indicemin
         End If
         If tipomin = "fondo2_ext1" Then
-            registrofondo = alist2.Item(minimoNpixels)
+            registrofondo = alist2.Item(indicemin)
             Xextrem = registrofondo.fx1
             Yextrem = registrofondo.fy1
             tipoextrem = "fondo2_ext1"
-            Index = minimoNpixels
+            Index = indicemin
         End If
         If tipomin = "fondo2_ext2" Then
-            registrofondo = alist2.Item(minimoNpixels)
+            registrofondo = alist2.Item(indicemin)
             Xextrem = registrofondo.fx2
             Yextrem = registrofondo.fy2
             tipoextrem = "fondo2_ext2"
-            Index = minimoNpixels
+            Index = indicemin
         End If
         capturado = True
     Else
