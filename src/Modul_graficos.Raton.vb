@@ -65,7 +65,7 @@ Partial Module Modul_graficos
         ' ancho and alto hold pixels in the zoom box but world distances in the measurement
         ' branch. nivel and niveldebug are reset on every call, so they reflect only this move's
         ' search.
-        Dim ancho, alto, x1, y1, x2, y2, RUMB, alturapix As Double
+        Dim ancho, alto, x1, y1, x2, y2, RUMB, distancia As Double
         Dim niveldebug As Boolean
         Dim nivel As String
         Dim IDSoobjetotemp As Integer
@@ -248,9 +248,9 @@ Partial Module Modul_graficos
             ' degrees, so 100 gon becomes 90°.
             RUMB = angulot * 0.9
 
-            ' alturapix is the straight-line distance between anchor and cursor in world units,
+            ' distancia is the straight-line distance between anchor and cursor in world units,
             ' shown as metres.
-            alturapix = sqrt(((cxx2mom - x1) ^ 2 + (cyy2mom - y1) ^ 2))
+            distancia = sqrt(((cxx2mom - x1) ^ 2 + (cyy2mom - y1) ^ 2))
 
             'selecciona el molde a utilizar'
             oMov.colormedir = Color.Orange
@@ -267,15 +267,15 @@ Partial Module Modul_graficos
             Form1.ToolInfo1.Text = Format(ancho, "0.000") & " m"
             Form1.ToolInfo2.Text = Format(alto, "0.000") & " m" ' -> desubicado'
             Form1.ToolInfo3.Text = Format(RUMB, "0.000") & " º"
-            Form1.ToolInfo4.Text = Format(alturapix, "0.000") & " m"
+            Form1.ToolInfo4.Text = Format(distancia, "0.000") & " m"
 
             'coloca la distancia en la barra de estado'
 
-            If alturapix <> 0 Then
+            If distancia <> 0 Then
                 ' The label is shown only for a nonzero distance. At zero it keeps whatever
                 ' visibility it had.
                 Form1.dinamicDist.Visible = True
-                Form1.dinamicDist.Text = "dist: " & Format(alturapix, "0.000") & " m"
+                Form1.dinamicDist.Text = "dist: " & Format(distancia, "0.000") & " m"
                 ' The label is placed in Form1 coordinates while the end point is in ventaplan
                 ' pixels, so the panel offset is added. It sits 20 px right of and 20 px above the
                 ' cursor.
