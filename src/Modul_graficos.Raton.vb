@@ -63,15 +63,15 @@ Partial Module Modul_graficos
     Public Sub rutinas_movimiento_mouse(ByRef oMov As cMoviles)
 
         ' ancho and alto hold pixels in the zoom box but world distances in the measurement
-        ' branch. nivel and niveldebug are reset on every call, so they reflect only this move's
+        ' branch. tipoextremo and capturado are reset on every call, so they reflect only this move's
         ' search.
         Dim ancho, alto, x1, y1, x2, y2, RUMB, distancia As Double
-        Dim niveldebug As Boolean
-        Dim nivel As String
+        Dim capturado As Boolean
+        Dim tipoextremo As String
         Dim IDSoobjetotemp As Integer
 
-        nivel = ""
-        niveldebug = False
+        tipoextremo = ""
+        capturado = False
 
 
         Dim angulot, PI As Double
@@ -126,14 +126,14 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                ' niveldebug True means the search found a point near the cursor. x2 and y2 then
-                ' hold that point, and nivel names its source.
-                If niveldebug = True Then
+                ' capturado True means the search found a point near the cursor. x2 and y2 then
+                ' hold that point, and tipoextremo names its source.
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -144,7 +144,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         ' Offsetting by 6 and sizing 12 centres the square on the point, matching
                         ' the circle radius of 6.
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
@@ -191,12 +191,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto apuntado si lo hay'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -207,7 +207,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -302,12 +302,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -318,7 +318,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -362,12 +362,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -378,7 +378,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -487,15 +487,15 @@ Partial Module Modul_graficos
 
                 'punto a capturar automatico'
 
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
                 ' This records the search result of this move even when nothing was found.
-                oMov.tipoPuntcapturado = nivel
+                oMov.tipoPuntcapturado = tipoextremo
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, x1temp, y1temp)
                     'dibuja el cuadrado de captura'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = x1temp
                         oMov.yextremo1circulocaptura = y1temp
                         oMov.radiocirculocaptura = 6
@@ -505,7 +505,7 @@ Partial Module Modul_graficos
                         oMov.circulocapturaactivo = True
                         oMov.dibujar_Moviles()
                     End If
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = x1temp - 6
                         oMov.yextremo1cuadrocaptura = y1temp - 6
                         oMov.anchuracuadrocaptura = 12
