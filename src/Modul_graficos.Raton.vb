@@ -114,8 +114,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionado por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -171,7 +169,6 @@ Partial Module Modul_graficos
                 End If
 
             End If
-            penax.Dispose() : penay.Dispose()
 
         End If
 
@@ -179,8 +176,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionado por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -289,8 +284,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionados por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
             Dim xaux1, yaux1 As Single
 
             'punto a capturar en captura automatica'
@@ -348,8 +341,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionados por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
             Dim xaux1, yaux1 As Single
             Dim anchopantalla, longpantalla, anchoEnPix, longitudEnPix, angulodXD, gamaA As Single
             Dim hipotenusa As Double
@@ -479,7 +470,6 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
 
-                Dim penax As New Pen(Color.Red, 1)
 
 
                 Dim x1temp As Single
@@ -528,7 +518,6 @@ Partial Module Modul_graficos
                     ' With no point near the cursor the coordinate label is hidden.
                     Form1.dinamicDist.Visible = False
                 End If
-                penax.Dispose()
 
             End If
         End If
