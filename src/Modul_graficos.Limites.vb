@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Imports System.IO
 Partial Module Modul_graficos
 	'limites de dibujo plan
