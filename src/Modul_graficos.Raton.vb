@@ -3,8 +3,6 @@ Imports System.Math
 
 Partial Module Modul_graficos
 
-    'Parte6:Modulo de graficos'
-
     ''' <summary>
     ''' VBFixedString fixes string lengths only for the VB file functions such as FilePut and
     ''' FileGet. Ordinary assignments are neither padded nor truncated. If records are written that
@@ -65,15 +63,15 @@ Partial Module Modul_graficos
     Public Sub rutinas_movimiento_mouse(ByRef oMov As cMoviles)
 
         ' ancho and alto hold pixels in the zoom box but world distances in the measurement
-        ' branch. nivel and niveldebug are reset on every call, so they reflect only this move's
+        ' branch. tipoextremo and capturado are reset on every call, so they reflect only this move's
         ' search.
-        Dim ancho, alto, zoomactivo, x1, y1, ii, x2, y2, z2, angulo, RUMB, alturapix As Double
-        Dim niveldebug As Boolean
-        Dim nivel As String
+        Dim ancho, alto, x1, y1, x2, y2, RUMB, distancia As Double
+        Dim capturado As Boolean
+        Dim tipoextremo As String
         Dim IDSoobjetotemp As Integer
 
-        nivel = ""
-        niveldebug = False
+        tipoextremo = ""
+        capturado = False
 
 
         Dim angulot, PI As Double
@@ -116,9 +114,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionado por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -129,14 +124,14 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                ' niveldebug True means the search found a point near the cursor. x2 and y2 then
-                ' hold that point, and nivel names its source.
-                If niveldebug = True Then
+                ' capturado True means the search found a point near the cursor. x2 and y2 then
+                ' hold that point, and tipoextremo names its source.
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -147,7 +142,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         ' Offsetting by 6 and sizing 12 centres the square on the point, matching
                         ' the circle radius of 6.
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
@@ -174,7 +169,6 @@ Partial Module Modul_graficos
                 End If
 
             End If
-            penax.Dispose() : penay.Dispose()
 
         End If
 
@@ -182,11 +176,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionado por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
-            Dim xextremo As Double
-            Dim yextremo As Double
             Dim xaux1, yaux1 As Single
 
             'punto a capturar automatico'
@@ -197,12 +186,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto apuntado si lo hay'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -213,7 +202,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -254,9 +243,9 @@ Partial Module Modul_graficos
             ' degrees, so 100 gon becomes 90°.
             RUMB = angulot * 0.9
 
-            ' alturapix is the straight-line distance between anchor and cursor in world units,
+            ' distancia is the straight-line distance between anchor and cursor in world units,
             ' shown as metres.
-            alturapix = sqrt(((cxx2mom - x1) ^ 2 + (cyy2mom - y1) ^ 2))
+            distancia = sqrt(((cxx2mom - x1) ^ 2 + (cyy2mom - y1) ^ 2))
 
             'selecciona el molde a utilizar'
             oMov.colormedir = Color.Orange
@@ -273,15 +262,15 @@ Partial Module Modul_graficos
             Form1.ToolInfo1.Text = Format(ancho, "0.000") & " m"
             Form1.ToolInfo2.Text = Format(alto, "0.000") & " m" ' -> desubicado'
             Form1.ToolInfo3.Text = Format(RUMB, "0.000") & " º"
-            Form1.ToolInfo4.Text = Format(alturapix, "0.000") & " m"
+            Form1.ToolInfo4.Text = Format(distancia, "0.000") & " m"
 
             'coloca la distancia en la barra de estado'
 
-            If alturapix <> 0 Then
+            If distancia <> 0 Then
                 ' The label is shown only for a nonzero distance. At zero it keeps whatever
                 ' visibility it had.
                 Form1.dinamicDist.Visible = True
-                Form1.dinamicDist.Text = "dist: " & Format(alturapix, "0.000") & " m"
+                Form1.dinamicDist.Text = "dist: " & Format(distancia, "0.000") & " m"
                 ' The label is placed in Form1 coordinates while the end point is in ventaplan
                 ' pixels, so the panel offset is added. It sits 20 px right of and 20 px above the
                 ' cursor.
@@ -295,9 +284,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionados por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
 
             'punto a capturar en captura automatica'
@@ -309,12 +295,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -325,7 +311,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -355,9 +341,6 @@ Partial Module Modul_graficos
 
             'dibuja puntos seleccionados por trazofondo
 
-            Dim penax As New Pen(Color.Orange, 1)
-            Dim penay As New Pen(Color.Red, 1)
-            Dim pendisp As Pen
             Dim xaux1, yaux1 As Single
             Dim anchopantalla, longpantalla, anchoEnPix, longitudEnPix, angulodXD, gamaA As Single
             Dim hipotenusa As Double
@@ -370,12 +353,12 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
                 'averigua si hay puntos cerca'
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, xaux1, yaux1)
                     'dibuja el circulo del punto o textos seleccionado'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = xaux1
                         oMov.yextremo1circulocaptura = yaux1
                         oMov.radiocirculocaptura = 6
@@ -386,7 +369,7 @@ Partial Module Modul_graficos
                         oMov.dibujar_Moviles()
                     End If
                     'dibuja el cuadrado del punto de fondo'
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = xaux1 - 6
                         oMov.yextremo1cuadrocaptura = yaux1 - 6
                         oMov.anchuracuadrocaptura = 12
@@ -487,7 +470,6 @@ Partial Module Modul_graficos
             If oMov.capturar = True Then
 
 
-                Dim penax As New Pen(Color.Red, 1)
 
 
                 Dim x1temp As Single
@@ -495,15 +477,15 @@ Partial Module Modul_graficos
 
                 'punto a capturar automatico'
 
-                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, nivel, IDSoobjetotemp, niveldebug)
+                Call rut_buscarextremo_puntos_trazofondo(coordenadax, coordenaday, x2, y2, tipoextremo, IDSoobjetotemp, capturado)
 
                 ' This records the search result of this move even when nothing was found.
-                oMov.tipoPuntcapturado = nivel
+                oMov.tipoPuntcapturado = tipoextremo
 
-                If niveldebug = True Then
+                If capturado = True Then
                     Call conversion_coordenadas(x2, y2, x1temp, y1temp)
                     'dibuja el cuadrado de captura'
-                    If nivel = "puntosImport" Or nivel = "puntosGPS" Then
+                    If tipoextremo = "puntosImport" Or tipoextremo = "puntosGPS" Then
                         oMov.xextremo1circulocaptura = x1temp
                         oMov.yextremo1circulocaptura = y1temp
                         oMov.radiocirculocaptura = 6
@@ -513,7 +495,7 @@ Partial Module Modul_graficos
                         oMov.circulocapturaactivo = True
                         oMov.dibujar_Moviles()
                     End If
-                    If Mid(nivel, 1, 5) = "fondo" Then
+                    If Mid(tipoextremo, 1, 5) = "fondo" Then
                         oMov.xextremo1cuadrocaptura = x1temp - 6
                         oMov.yextremo1cuadrocaptura = y1temp - 6
                         oMov.anchuracuadrocaptura = 12
@@ -536,7 +518,6 @@ Partial Module Modul_graficos
                     ' With no point near the cursor the coordinate label is hidden.
                     Form1.dinamicDist.Visible = False
                 End If
-                penax.Dispose()
 
             End If
         End If
@@ -589,22 +570,18 @@ Partial Module Modul_graficos
 
         'devuelve las coordenadas de los cortes con la ventana
 
-        Dim laltura, lancho, i, j As Integer
+        Dim j As Integer
         Dim lx, ly As Double
         Dim tolerancia As Single
         Dim mb, nb As Double
         Dim mventana(2, 2) As Double
-        Dim x1, x2, x3, x4, y1, y2, y3, y4 As Double
+        Dim x1, x2, y1, y2 As Double
         Dim m1, n1, m2, n2, m3, n3, m4, n4, mrecta, nrecta, m5, m6, n5, n6 As Double
-
-        Dim xaux1r, xaux2r, yaux1r, yaux2r As Double
 
         j = 0
         ' Hits are rounded to two decimals before the tolerance is applied. On the left and top
         ' edges a coordinate passes only when it rounds to 0, roughly within 0.005 of the edge.
         tolerancia = 0.001
-        laltura = Form1.ventaplan.Height
-        lancho = Form1.ventaplan.Width
 
         'calcula posiciones de la ventana'
         x1 = 0 : y1 = 0 : x2 = 0 : y2 = Form1.ventaplan.Height
