@@ -189,9 +189,6 @@ Public Class cMalla
         ' Por compatibilidad con versiones anteriores a la 1.27 de Cantara,
         ' estas van en el fichero ASC
 
-        Dim regPuntosGPS As regispuntosGPS ' declaro la variable para el vector del GPS
-
-
         Dim linea, Trozos(10) As String
 
         InicializarMalla()
@@ -233,7 +230,7 @@ Public Class cMalla
                     m_RemarcarCeldaActual = Val(Trozos(9))
                     m_ColorRemarcarCeldaActual = Val(Trozos(10))
 
-                    Dim i, f, c As Integer
+                    Dim f, c As Integer
                     Dim Celda As cCelda
                     ' The cells are created empty as soon as the header is read, so the later "c"
                     ' and "v" records can address them by number.
@@ -299,7 +296,7 @@ Public Class cMalla
     ''' sides. Opening for Output replaces any existing file.
     ''' </summary>
     Public Sub GuardarMalla(ByVal FicheroMalla As String)
-        Dim f, c As Integer
+        Dim c As Integer
         Dim linea As String = ""
         Dim numero As Integer
 
@@ -612,13 +609,13 @@ Public Class cMalla
         ' polygon is built from the cell corners inside the barge, the barge corners inside the
         ' cell and the edge crossings, then measured with the shoelace formula.
         Dim i, npu_c, nr_c As Integer
-        Dim d, a, a1, a2, a3, a4, m_a, x0, y0, area_1, area_2 As Double
+        Dim d, a, a1, a2, a3, a4, x0, y0, area_1 As Double
         Dim Vcan(0 To 4, 0 To 2), Vcel(0 To 4, 0 To 2), Rcan(0 To 4, 0 To 6), Rcel(0 To 4, 0 To 6), Vcor(0 To 25, 0 To 3) As Double
-        Dim r1, r2, r3, r4, m1, m2, m3, m4, n1, n2, n3, n4, ang, angulo As Double
+        Dim m1, m2, n1, n2, ang, angulo As Double
         Dim m_m, m_n As Double
         Dim xmin, xmax, ymin, ymax As Double
-        Dim indice_m, contador As Integer
-        Dim aux1, aux2, aux3, perimetro_area As Double
+        Dim indice_m As Integer
+        Dim aux1, aux2 As Double
         Dim ordenado_mayormenor As Boolean
 
         ordenado_mayormenor = False
