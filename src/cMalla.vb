@@ -580,9 +580,6 @@ Public Class cMalla
     Public Function CeldaVertido(ByVal Xpoint As Double, ByVal Ypoint As Double) As Integer
 
         Dim f, c, numCelda As Integer
-        Dim EsCelda As Boolean
-
-        EsCelda = False
 
         ' recorremos las celdas de la malla
         For f = 1 To m_Filas
@@ -591,7 +588,6 @@ Public Class cMalla
                 ' The first cell in row-major order whose check passes is returned, so a point on
                 ' a shared edge goes to the lower number.
                 If m_Celdas.Item(numCelda).RectangleCheck(Xpoint, Ypoint) Then
-                    EsCelda = True
                     Return numCelda
                 End If
             Next c
@@ -613,8 +609,7 @@ Public Class cMalla
         Dim Vcan(0 To 4, 0 To 2), Vcel(0 To 4, 0 To 2), Rcan(0 To 4, 0 To 6), Rcel(0 To 4, 0 To 6), Vcor(0 To 25, 0 To 3) As Double
         Dim m1, m2, n1, n2, ang, angulo As Double
         Dim m_m, m_n As Double
-        Dim xmin, xmax, ymin, ymax As Double
-        Dim indice_m As Integer
+        Dim xmin, ymin As Double
         Dim aux1, aux2 As Double
         Dim ordenado_mayormenor As Boolean
 
@@ -733,7 +728,7 @@ Public Class cMalla
             hallar_area_comun = 0.0#
             Exit Function
         End If
-        xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0
+        xmin = 0 : ymin = 0
 
         ''Hallar la coordenadas x e y media de los puntos
         For i = 1 To npu_c
@@ -772,7 +767,7 @@ ColocaPri:
         Vcor(npu_c, 2) = Vcor(1, 2)
         Vcor(npu_c, 3) = Vcor(1, 3)
 
-        aux1 = 0 : indice_m = 0
+        aux1 = 0
 
         For i = 1 To npu_c - 1 ' el primero no
             aux1 = aux1 + Vcor(i, 1) * Vcor(i + 1, 2)
