@@ -414,8 +414,8 @@ Public Class cMalla
     ''' </summary>
     Private Sub CalcularCentroCeldas()
         Dim PI As Double = 3.1415926535
-        Dim Xcan As Double = oProyecto.malla_origencoordenadaX
-        Dim Ycan As Double = oProyecto.malla_origencoordenadaY
+        Dim Xorigen As Double = oProyecto.malla_origencoordenadaX
+        Dim Yorigen As Double = oProyecto.malla_origencoordenadaY
         Dim Vector, VectorRadianes, VectorPerpendicular, VectorPerpendicularRadianes As Double
         Dim Distancia, Alfapivote, Largo_celda, Ancho_celda As Double
         Dim V1X, V1Y, V2X, V2Y, V3X, V3Y, V4X, V4Y As Double
@@ -443,12 +443,12 @@ Public Class cMalla
         VectorPerpendicularRadianes = VectorPerpendicular * PI / 180
 
         ' Vértice 1: origen de la malla
-        V1X = Xcan
-        V1Y = Ycan
+        V1X = Xorigen
+        V1Y = Yorigen
 
         ' Vértice 2: a lo largo del acimut
-        V2X = Xcan + Ancho_celda * NceldasFila * Math.Sin(VectorRadianes)
-        V2Y = Ycan + Ancho_celda * NceldasFila * Math.Cos(VectorRadianes)
+        V2X = Xorigen + Ancho_celda * NceldasFila * Math.Sin(VectorRadianes)
+        V2Y = Yorigen + Ancho_celda * NceldasFila * Math.Cos(VectorRadianes)
 
         ' Calculamos la distancia hasta el punto Alfapivote (vértice opuesto)
         Distancia = Math.Sqrt((Largo_celda * NceldasColumna) ^ 2 + (Ancho_celda * NceldasFila) ^ 2)
@@ -457,12 +457,12 @@ Public Class cMalla
         Alfapivote = Math.Asin(Largo_celda * NceldasColumna / Distancia)
 
         ' Vértice 3: opuesto al origen
-        V3X = Xcan + Distancia * Math.Sin(VectorRadianes + Alfapivote)
-        V3Y = Ycan + Distancia * Math.Cos(VectorRadianes + Alfapivote)
+        V3X = Xorigen + Distancia * Math.Sin(VectorRadianes + Alfapivote)
+        V3Y = Yorigen + Distancia * Math.Cos(VectorRadianes + Alfapivote)
 
         ' Vértice 4: en la perpendicular al acimut
-        V4X = Xcan + Largo_celda * NceldasColumna * Math.Sin(VectorPerpendicularRadianes)
-        V4Y = Ycan + Largo_celda * NceldasColumna * Math.Cos(VectorPerpendicularRadianes)
+        V4X = Xorigen + Largo_celda * NceldasColumna * Math.Sin(VectorPerpendicularRadianes)
+        V4Y = Yorigen + Largo_celda * NceldasColumna * Math.Cos(VectorPerpendicularRadianes)
 
         ' Rellenamos el vector
         oMalla.mat_XYcentroCelda(0, 3) = V1X
@@ -498,20 +498,20 @@ Public Class cMalla
             For c = 1 To NceldasColumna
                 ' Each cell's V1..V4 go around its perimeter in the same order as the outer
                 ' corners, which the triangle-area tests require.
-                CentroX = Xcan + CentroCeldasX + (c - 1) * LargoX + (f - 1) * AnchoX
-                CentroY = Ycan + CentroCeldasY + (c - 1) * LargoY + (f - 1) * AnchoY
+                CentroX = Xorigen + CentroCeldasX + (c - 1) * LargoX + (f - 1) * AnchoX
+                CentroY = Yorigen + CentroCeldasY + (c - 1) * LargoY + (f - 1) * AnchoY
 
-                V1X = Xcan + (c - 1) * LargoX + (f - 1) * AnchoX
-                V1Y = Ycan + (c - 1) * LargoY + (f - 1) * AnchoY
+                V1X = Xorigen + (c - 1) * LargoX + (f - 1) * AnchoX
+                V1Y = Yorigen + (c - 1) * LargoY + (f - 1) * AnchoY
 
-                V2X = Xcan + (c - 1) * LargoX + f * AnchoX
-                V2Y = Ycan + (c - 1) * LargoY + f * AnchoY
+                V2X = Xorigen + (c - 1) * LargoX + f * AnchoX
+                V2Y = Yorigen + (c - 1) * LargoY + f * AnchoY
 
-                V3X = Xcan + c * LargoX + f * AnchoX
-                V3Y = Ycan + c * LargoY + f * AnchoY
+                V3X = Xorigen + c * LargoX + f * AnchoX
+                V3Y = Yorigen + c * LargoY + f * AnchoY
 
-                V4X = Xcan + c * LargoX + (f - 1) * AnchoX
-                V4Y = Ycan + c * LargoY + (f - 1) * AnchoY
+                V4X = Xorigen + c * LargoX + (f - 1) * AnchoX
+                V4Y = Yorigen + c * LargoY + (f - 1) * AnchoY
 
                 oMalla.totCeldas = oMalla.totCeldas + 1
                 ' Rellenamos el vector
