@@ -164,7 +164,7 @@ Public Class cMalla
         ' arguments above. Those project values must describe the same grid before this call, or
         ' the corners and cells will not match m_Filas/m_Columnas.
         CalcularCentroCeldas()
-        ' rutina que genera  v1,v2,v3,v4 de cantara
+        ' rutina que genera  v1,v2,v3,v4 de la malla
         m_X_V1 = mat_XYcentroCelda(0, 3) : m_Y_V1 = mat_XYcentroCelda(0, 4)
         m_X_V2 = mat_XYcentroCelda(0, 5) : m_Y_V2 = mat_XYcentroCelda(0, 6)
         m_X_V3 = mat_XYcentroCelda(0, 7) : m_Y_V3 = mat_XYcentroCelda(0, 8)
