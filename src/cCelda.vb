@@ -1,5 +1,3 @@
-Imports System.Math
-
 ''' <summary>
 ''' One cell of the placement area. It holds the cell's centre, four corner vertices, width and
 ''' length, and the drops recorded in it. m_Vertidos is a 1-based Collection of cVertido objects.
