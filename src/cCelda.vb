@@ -251,10 +251,10 @@ Public Class cCelda
 
         ' The given Distancia is stored as passed, and TotalVertidos is not increased.
         ' TotalVertidos can therefore differ from m_Vertidos.Count.
-        Dim V1 As New cVertido(Fecha, Hora, Distancia, Rumbo, Xcantara_UTM, Ycantara_UTM, X_UTM, Y_UTM, Lat_WGS84, _
+        Dim Vertido As New cVertido(Fecha, Hora, Distancia, Rumbo, Xcantara_UTM, Ycantara_UTM, X_UTM, Y_UTM, Lat_WGS84, _
                                 Lon_WGS84, Estado_GPS, Satelites_GPS, PDOP_GPS, TipoCarga, dCobertura)
 
-        Me.m_Vertidos.Add(V1)
+        Me.m_Vertidos.Add(Vertido)
     End Sub
     '---------------------------------------------------------------------------------------
     Public Sub GuardarVertido(ByVal Fecha As String, ByVal Hora As String, ByVal Distancia As Double, _
@@ -278,10 +278,10 @@ Public Class cCelda
         ' (103, 204) it is 5.
         distancia_C = CalcularDistancia(Xcantara_UTM, Ycantara_UTM, Me.m_Xcentro, Me.m_Ycentro)
 
-        Dim V1 As New cVertido(Fecha, Hora, distancia_C, Rumbo, Xcantara_UTM, Ycantara_UTM, X_UTM, Y_UTM, Lat_WGS84, _
+        Dim Vertido As New cVertido(Fecha, Hora, distancia_C, Rumbo, Xcantara_UTM, Ycantara_UTM, X_UTM, Y_UTM, Lat_WGS84, _
                                 Lon_WGS84, Estado_GPS, Satelites_GPS, PDOP_GPS, TipoCarga, dCobertura)
 
-        Me.m_Vertidos.Add(V1)
+        Me.m_Vertidos.Add(Vertido)
     End Sub
     '---------------------------------------------------------------------------------------
     Public Function InfoVertido(ByVal NumeroVertido As Integer) As String
