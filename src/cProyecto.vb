@@ -596,8 +596,7 @@ Public Class cProyecto
         'No se encontró alguno de los archivos
         If errorficheros = True Then
             txtmsg2 = leidoError14 & vbCrLf & leidoError15
-            Dim accio As String = "A"
-            mensaje(txtmsg2, accio, leidoError1, Espera)
+            mensaje(txtmsg2, "A", leidoError1, Espera)
         End If
 
 
