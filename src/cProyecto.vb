@@ -475,7 +475,7 @@ Public Class cProyecto
     ''' </summary>
     Public Sub CargarConfiguracion()
         Dim errorficheros As Boolean
-        Dim Espera As Integer
+        Dim respuesta As Integer
         ' The layer buffer has 2001 entries, indices 0 to 2000.
         Dim matrizcapas(2000) As String
         Dim i As Integer
@@ -596,7 +596,7 @@ Public Class cProyecto
         'No se encontró alguno de los archivos
         If errorficheros = True Then
             txtmsg2 = leidoError14 & vbCrLf & leidoError15
-            mensaje(txtmsg2, "A", leidoError1, Espera)
+            mensaje(txtmsg2, "A", leidoError1, respuesta)
         End If
 
 
