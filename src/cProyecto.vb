@@ -484,7 +484,7 @@ Public Class cProyecto
         Dim proyeccionpuntos As String
         Dim datumpuntos As String
         Dim totcargados As Integer
-        Dim buffer1 As String
+        Dim hemisferio As String
         Dim itotal As Integer
         Dim txtmsg2 As String
 
@@ -663,15 +663,15 @@ Public Class cProyecto
                 If Trim(mattabla(i, 9)) = "O" Or Trim(mattabla(i, 9)) = "W" Then
                     OrientaEW = "W"
                 End If
-                buffer1 = Trim(mattabla(i, 2))
-                If buffer1 <> "" Then
-                    buffer1 = Mid(buffer1, 1, 1)
+                hemisferio = Trim(mattabla(i, 2))
+                If hemisferio <> "" Then
+                    hemisferio = Mid(hemisferio, 1, 1)
                 End If
                 ' An empty hemisphere column is taken as north.
-                If buffer1 = "N" Or buffer1 = "" Then
+                If hemisferio = "N" Or hemisferio = "" Then
                     OrientaNS = "N"
                 End If
-                If buffer1 = "S" Then
+                If hemisferio = "S" Then
                     OrientaNS = "S"
                     Exit For
                 End If
