@@ -164,7 +164,7 @@ Public Class cMalla
         ' arguments above. Those project values must describe the same grid before this call, or
         ' the corners and cells will not match m_Filas/m_Columnas.
         CalcularCentroCeldas()
-        ' rutina que genera  v1,v2,v3,v4 de cantara
+        ' rutina que genera  v1,v2,v3,v4 de la malla
         m_X_V1 = mat_XYcentroCelda(0, 3) : m_Y_V1 = mat_XYcentroCelda(0, 4)
         m_X_V2 = mat_XYcentroCelda(0, 5) : m_Y_V2 = mat_XYcentroCelda(0, 6)
         m_X_V3 = mat_XYcentroCelda(0, 7) : m_Y_V3 = mat_XYcentroCelda(0, 8)
@@ -188,9 +188,6 @@ Public Class cMalla
     Public Function LeerMalla(ByVal FicheroMalla As String) As Boolean
         ' Por compatibilidad con versiones anteriores a la 1.27 de Cantara,
         ' estas van en el fichero ASC
-
-        Dim regPuntosGPS As regispuntosGPS ' declaro la variable para el vector del GPS
-
 
         Dim linea, Trozos(10) As String
 
@@ -233,7 +230,7 @@ Public Class cMalla
                     m_RemarcarCeldaActual = Val(Trozos(9))
                     m_ColorRemarcarCeldaActual = Val(Trozos(10))
 
-                    Dim i, f, c As Integer
+                    Dim f, c As Integer
                     Dim Celda As cCelda
                     ' The cells are created empty as soon as the header is read, so the later "c"
                     ' and "v" records can address them by number.
@@ -299,7 +296,7 @@ Public Class cMalla
     ''' sides. Opening for Output replaces any existing file.
     ''' </summary>
     Public Sub GuardarMalla(ByVal FicheroMalla As String)
-        Dim f, c As Integer
+        Dim c As Integer
         Dim linea As String = ""
         Dim numero As Integer
 
@@ -417,8 +414,8 @@ Public Class cMalla
     ''' </summary>
     Private Sub CalcularCentroCeldas()
         Dim PI As Double = 3.1415926535
-        Dim Xcan As Double = oProyecto.malla_origencoordenadaX
-        Dim Ycan As Double = oProyecto.malla_origencoordenadaY
+        Dim Xorigen As Double = oProyecto.malla_origencoordenadaX
+        Dim Yorigen As Double = oProyecto.malla_origencoordenadaY
         Dim Vector, VectorRadianes, VectorPerpendicular, VectorPerpendicularRadianes As Double
         Dim Distancia, Alfapivote, Largo_celda, Ancho_celda As Double
         Dim V1X, V1Y, V2X, V2Y, V3X, V3Y, V4X, V4Y As Double
@@ -446,12 +443,12 @@ Public Class cMalla
         VectorPerpendicularRadianes = VectorPerpendicular * PI / 180
 
         ' Vértice 1: origen de la malla
-        V1X = Xcan
-        V1Y = Ycan
+        V1X = Xorigen
+        V1Y = Yorigen
 
         ' Vértice 2: a lo largo del acimut
-        V2X = Xcan + Ancho_celda * NceldasFila * Math.Sin(VectorRadianes)
-        V2Y = Ycan + Ancho_celda * NceldasFila * Math.Cos(VectorRadianes)
+        V2X = Xorigen + Ancho_celda * NceldasFila * Math.Sin(VectorRadianes)
+        V2Y = Yorigen + Ancho_celda * NceldasFila * Math.Cos(VectorRadianes)
 
         ' Calculamos la distancia hasta el punto Alfapivote (vértice opuesto)
         Distancia = Math.Sqrt((Largo_celda * NceldasColumna) ^ 2 + (Ancho_celda * NceldasFila) ^ 2)
@@ -460,12 +457,12 @@ Public Class cMalla
         Alfapivote = Math.Asin(Largo_celda * NceldasColumna / Distancia)
 
         ' Vértice 3: opuesto al origen
-        V3X = Xcan + Distancia * Math.Sin(VectorRadianes + Alfapivote)
-        V3Y = Ycan + Distancia * Math.Cos(VectorRadianes + Alfapivote)
+        V3X = Xorigen + Distancia * Math.Sin(VectorRadianes + Alfapivote)
+        V3Y = Yorigen + Distancia * Math.Cos(VectorRadianes + Alfapivote)
 
         ' Vértice 4: en la perpendicular al acimut
-        V4X = Xcan + Largo_celda * NceldasColumna * Math.Sin(VectorPerpendicularRadianes)
-        V4Y = Ycan + Largo_celda * NceldasColumna * Math.Cos(VectorPerpendicularRadianes)
+        V4X = Xorigen + Largo_celda * NceldasColumna * Math.Sin(VectorPerpendicularRadianes)
+        V4Y = Yorigen + Largo_celda * NceldasColumna * Math.Cos(VectorPerpendicularRadianes)
 
         ' Rellenamos el vector
         oMalla.mat_XYcentroCelda(0, 3) = V1X
@@ -501,20 +498,20 @@ Public Class cMalla
             For c = 1 To NceldasColumna
                 ' Each cell's V1..V4 go around its perimeter in the same order as the outer
                 ' corners, which the triangle-area tests require.
-                CentroX = Xcan + CentroCeldasX + (c - 1) * LargoX + (f - 1) * AnchoX
-                CentroY = Ycan + CentroCeldasY + (c - 1) * LargoY + (f - 1) * AnchoY
+                CentroX = Xorigen + CentroCeldasX + (c - 1) * LargoX + (f - 1) * AnchoX
+                CentroY = Yorigen + CentroCeldasY + (c - 1) * LargoY + (f - 1) * AnchoY
 
-                V1X = Xcan + (c - 1) * LargoX + (f - 1) * AnchoX
-                V1Y = Ycan + (c - 1) * LargoY + (f - 1) * AnchoY
+                V1X = Xorigen + (c - 1) * LargoX + (f - 1) * AnchoX
+                V1Y = Yorigen + (c - 1) * LargoY + (f - 1) * AnchoY
 
-                V2X = Xcan + (c - 1) * LargoX + f * AnchoX
-                V2Y = Ycan + (c - 1) * LargoY + f * AnchoY
+                V2X = Xorigen + (c - 1) * LargoX + f * AnchoX
+                V2Y = Yorigen + (c - 1) * LargoY + f * AnchoY
 
-                V3X = Xcan + c * LargoX + f * AnchoX
-                V3Y = Ycan + c * LargoY + f * AnchoY
+                V3X = Xorigen + c * LargoX + f * AnchoX
+                V3Y = Yorigen + c * LargoY + f * AnchoY
 
-                V4X = Xcan + c * LargoX + (f - 1) * AnchoX
-                V4Y = Ycan + c * LargoY + (f - 1) * AnchoY
+                V4X = Xorigen + c * LargoX + (f - 1) * AnchoX
+                V4Y = Yorigen + c * LargoY + (f - 1) * AnchoY
 
                 oMalla.totCeldas = oMalla.totCeldas + 1
                 ' Rellenamos el vector
@@ -583,9 +580,6 @@ Public Class cMalla
     Public Function CeldaVertido(ByVal Xpoint As Double, ByVal Ypoint As Double) As Integer
 
         Dim f, c, numCelda As Integer
-        Dim EsCelda As Boolean
-
-        EsCelda = False
 
         ' recorremos las celdas de la malla
         For f = 1 To m_Filas
@@ -594,7 +588,6 @@ Public Class cMalla
                 ' The first cell in row-major order whose check passes is returned, so a point on
                 ' a shared edge goes to the lower number.
                 If m_Celdas.Item(numCelda).RectangleCheck(Xpoint, Ypoint) Then
-                    EsCelda = True
                     Return numCelda
                 End If
             Next c
@@ -612,13 +605,12 @@ Public Class cMalla
         ' polygon is built from the cell corners inside the barge, the barge corners inside the
         ' cell and the edge crossings, then measured with the shoelace formula.
         Dim i, npu_c, nr_c As Integer
-        Dim d, a, a1, a2, a3, a4, m_a, x0, y0, area_1, area_2 As Double
+        Dim d, a, a1, a2, a3, a4, x0, y0, area_1 As Double
         Dim Vcan(0 To 4, 0 To 2), Vcel(0 To 4, 0 To 2), Rcan(0 To 4, 0 To 6), Rcel(0 To 4, 0 To 6), Vcor(0 To 25, 0 To 3) As Double
-        Dim r1, r2, r3, r4, m1, m2, m3, m4, n1, n2, n3, n4, ang, angulo As Double
+        Dim m1, m2, n1, n2, ang, angulo As Double
         Dim m_m, m_n As Double
-        Dim xmin, xmax, ymin, ymax As Double
-        Dim indice_m, contador As Integer
-        Dim aux1, aux2, aux3, perimetro_area As Double
+        Dim xmin, ymin As Double
+        Dim aux1, aux2 As Double
         Dim ordenado_mayormenor As Boolean
 
         ordenado_mayormenor = False
@@ -736,7 +728,7 @@ Public Class cMalla
             hallar_area_comun = 0.0#
             Exit Function
         End If
-        xmin = 0 : xmax = 0 : ymin = 0 : ymax = 0
+        xmin = 0 : ymin = 0
 
         ''Hallar la coordenadas x e y media de los puntos
         For i = 1 To npu_c
@@ -775,7 +767,7 @@ ColocaPri:
         Vcor(npu_c, 2) = Vcor(1, 2)
         Vcor(npu_c, 3) = Vcor(1, 3)
 
-        aux1 = 0 : indice_m = 0
+        aux1 = 0
 
         For i = 1 To npu_c - 1 ' el primero no
             aux1 = aux1 + Vcor(i, 1) * Vcor(i + 1, 2)

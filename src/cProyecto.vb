@@ -475,7 +475,7 @@ Public Class cProyecto
     ''' </summary>
     Public Sub CargarConfiguracion()
         Dim errorficheros As Boolean
-        Dim Espera As Integer
+        Dim respuesta As Integer
         ' The layer buffer has 2001 entries, indices 0 to 2000.
         Dim matrizcapas(2000) As String
         Dim i As Integer
@@ -484,7 +484,7 @@ Public Class cProyecto
         Dim proyeccionpuntos As String
         Dim datumpuntos As String
         Dim totcargados As Integer
-        Dim buffer1 As String
+        Dim hemisferio As String
         Dim itotal As Integer
         Dim txtmsg2 As String
 
@@ -596,8 +596,7 @@ Public Class cProyecto
         'No se encontró alguno de los archivos
         If errorficheros = True Then
             txtmsg2 = leidoError14 & vbCrLf & leidoError15
-            Dim accio As String = "A"
-            mensaje(txtmsg2, accio, leidoError1, Espera)
+            mensaje(txtmsg2, "A", leidoError1, respuesta)
         End If
 
 
@@ -664,15 +663,15 @@ Public Class cProyecto
                 If Trim(mattabla(i, 9)) = "O" Or Trim(mattabla(i, 9)) = "W" Then
                     OrientaEW = "W"
                 End If
-                buffer1 = Trim(mattabla(i, 2))
-                If buffer1 <> "" Then
-                    buffer1 = Mid(buffer1, 1, 1)
+                hemisferio = Trim(mattabla(i, 2))
+                If hemisferio <> "" Then
+                    hemisferio = Mid(hemisferio, 1, 1)
                 End If
                 ' An empty hemisphere column is taken as north.
-                If buffer1 = "N" Or buffer1 = "" Then
+                If hemisferio = "N" Or hemisferio = "" Then
                     OrientaNS = "N"
                 End If
-                If buffer1 = "S" Then
+                If hemisferio = "S" Then
                     OrientaNS = "S"
                     Exit For
                 End If
