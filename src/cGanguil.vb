@@ -51,45 +51,24 @@ Public Class cGanguil
         Dim distcentros, coseno As Double
         Dim semidiferencia_distancias As Double
         Dim arco_GPS1_GPS2_desdeGanguil As Double
-        Dim azimut_GPS1_GPS2 As Double
         Dim angulo_aux1, angulo_aux2, angulo_aux3 As Double
-        Dim xe1, ye1, xe2, ye2 As Double
-        Dim coordenadaX_puntaGanguil2 As Double
-        Dim coordenadaY_puntaGanguil2 As Double
+        Dim xe1, ye1 As Double
         Dim centroPopaX_Ganguil As Double
         Dim centroPopaY_Ganguil As Double
-        Dim popa_DeX_aux, popa_DeX As Double
-        Dim popa_DeY_aux, popa_DeY As Double
-        Dim popa_IzX_aux, popa_IzX As Double
-        Dim popa_IzY_aux, popa_IzY As Double
         Dim angulo, angulo_centesimal As Double
-        Dim distancia1, distancia2 As Double
-        Dim sum_angulo As Double
-        Dim semieslora_Ganguil As Double
-        Dim semimanga_Ganguil As Double
         Dim manga_Ganguil_aux1, slora_Ganguil_aux1 As Double
         Dim coordenadaX_PopaDeGanguil2 As Double
         Dim coordenadaY_PopaDeGanguil2 As Double
         Dim coordenadaX_PopaIzGanguil2 As Double
         Dim coordenadaY_PopaIzGanguil2 As Double
-        Dim coordenadaX_PopaDeGanguil_aux1 As Double
-        Dim coordenadaY_PopaDeGanguil_aux1 As Double
         Dim coordenadaX_PopaIzGanguil_aux1 As Double
         Dim coordenadaY_PopaIzGanguil_aux1 As Double
-        Dim coordenadaX_Cantara_iz As Double
-        Dim coordenadaY_Cantara_iz As Double
-        Dim coordenadaX_Cantara_der As Double
-        Dim coordenadaY_Cantara_der As Double
-        Dim Xcorte_GPS1_2 As Double
-        Dim Ycorte_GPS1_2 As Double
         Dim Xcorte_GPS2_2 As Double
         Dim Ycorte_GPS2_2 As Double
-        Dim lateral As Double
         Dim Xcentro As Double
         Dim Ycentro As Double
         Dim angulo_eje As Double
         Dim GPSside As Integer
-        Dim distfrontal As Double
         Dim Xcorte As Double
         Dim Ycorte As Double
         Dim Yinicio As Double
