@@ -68,18 +68,13 @@ Public Class cGanguil
         Dim Xcentro As Double
         Dim Ycentro As Double
         Dim angulo_eje As Double
-        Dim GPSside As Integer
         Dim Xcorte As Double
         Dim Ycorte As Double
         Dim Yinicio As Double
         Dim Xinicio As Double
-        Dim Rumbo As Double
-        Dim rumbo2 As Double
-        Dim correccion_Heading As Double
         Dim eslora As Double
         Dim manga As Double
         Dim distprov, anguloprov As Double
-        Dim Heading As Double
         Dim modo As Integer
         Dim distfrontalGPS1, distfrontalGPS2 As Double
         Dim lateralGPS1, lateralGPS2 As Double
@@ -90,22 +85,17 @@ Public Class cGanguil
 
         Xinicio = oEquip.UTM_Este
         Yinicio = oEquip.UTM_Norte
-        Rumbo = oEquip.Rumbo_NorteV
         distfrontalGPS1 = Modul_variables.oProyecto.ganguil_distfrontalGPS1
         lateralGPS1 = Modul_variables.oProyecto.ganguil_distlateralGPS1
 
         Xcentro = oEquip2.UTM_Este
         Ycentro = oEquip2.UTM_Norte
-        rumbo2 = oEquip2.Rumbo_NorteV
         distfrontalGPS2 = Modul_variables.oProyecto.ganguil_distfrontalGPS2
         lateralGPS2 = Modul_variables.oProyecto.ganguil_distlateralGPS2
         centroPopaX_Ganguil = Modul_variables.oProyecto.ganguil_XcentroPopa
         centroPopaY_Ganguil = Modul_variables.oProyecto.ganguil_YcentroPopa
         manga = Modul_variables.oProyecto.ganguil_manga
         eslora = Modul_variables.oProyecto.ganguil_slora
-        Heading = oEquip.Heading
-        correccion_Heading = Modul_variables.oProyecto.ganguil_CorreccionHeading
-        GPSside = 0
 
         ' GPS1 position is recorded in every mode, before any connection check.
         Modul_variables.oGanguil.coordenadaX_GPS1 = Xinicio
