@@ -49,14 +49,14 @@ Public Class cGanguil
     ''' </summary>
     Public Sub calculos_GPS1_GPS2_Ganguil(ByRef oEquip As cEquipo, ByRef oEquip2 As cEquipo, ByRef oProyec As cProyecto)
         Dim distcentros, coseno As Double
-        Dim semidiferencia_distancias As Double
+        Dim diferencia_laterales As Double
         Dim arco_GPS1_GPS2_desdeGanguil As Double
         Dim angulo_aux1, angulo_aux2, angulo_aux3 As Double
         Dim xe1, ye1 As Double
         Dim centroPopaX_Ganguil As Double
         Dim centroPopaY_Ganguil As Double
         Dim angulo, angulo_centesimal As Double
-        Dim manga_Ganguil_aux1, slora_Ganguil_aux1 As Double
+        Dim semimangaX, semimangaY As Double
         Dim coordenadaX_PopaDeGanguil2 As Double
         Dim coordenadaY_PopaDeGanguil2 As Double
         Dim coordenadaX_PopaIzGanguil2 As Double
@@ -74,7 +74,7 @@ Public Class cGanguil
         Dim Xinicio As Double
         Dim eslora As Double
         Dim manga As Double
-        Dim distprov, anguloprov As Double
+        Dim distprov, distprovY As Double
         Dim modo As Integer
         Dim distfrontalGPS1, distfrontalGPS2 As Double
         Dim lateralGPS1, lateralGPS2 As Double
@@ -134,34 +134,34 @@ Public Class cGanguil
                 If angulo_aux2 > 400 Then angulo_aux2 = angulo_aux2 - 400
                 angulo_aux3 = angulo_aux2 * pi / 200
                 distprov = lateralGPS1 * Math.Sin(angulo_aux3)
-                anguloprov = lateralGPS1 * Math.Cos(angulo_aux3)
+                distprovY = lateralGPS1 * Math.Cos(angulo_aux3)
                 Xcorte = Xinicio - distprov
-                Ycorte = Yinicio - anguloprov
+                Ycorte = Yinicio - distprovY
             End If
             If lateralGPS1 > 0 Then
                 angulo_aux2 = Me.anguloeje_Ganguil - 100
                 If angulo_aux2 < 0 Then angulo_aux2 = angulo_aux2 + 400
                 angulo_aux3 = angulo_aux2 * pi / 200
                 distprov = lateralGPS1 * Math.Sin(angulo_aux3)
-                anguloprov = lateralGPS1 * Math.Cos(angulo_aux3)
+                distprovY = lateralGPS1 * Math.Cos(angulo_aux3)
                 Xcorte = Xinicio + distprov
-                Ycorte = Yinicio + anguloprov
+                Ycorte = Yinicio + distprovY
             End If
             ' Bow point: distfrontalGPS1 forward of the centreline point along the axis.
             angulo_eje = Me.anguloeje_Ganguil * pi / 200
             distprov = distfrontalGPS1 * Math.Sin(angulo_eje)
-            anguloprov = distfrontalGPS1 * Math.Cos(angulo_eje)
+            distprovY = distfrontalGPS1 * Math.Cos(angulo_eje)
             xe1 = Xcorte + distprov
-            ye1 = Ycorte + anguloprov
+            ye1 = Ycorte + distprovY
             ' Stern centre is a full eslora behind the bow, at axis + 200 gon. Example: eslora 60
             ' places it 60 m astern of the bow.
             angulo_aux2 = Me.anguloeje_Ganguil + 200
             If angulo_aux2 > 400 Then angulo_aux2 = angulo_aux2 - 400
             angulo_aux3 = angulo_aux2 * pi / 200
             distprov = eslora * Math.Sin(angulo_aux3)
-            anguloprov = eslora * Math.Cos(angulo_aux3)
+            distprovY = eslora * Math.Cos(angulo_aux3)
             centroPopaX_Ganguil = xe1 + distprov
-            centroPopaY_Ganguil = ye1 + anguloprov
+            centroPopaY_Ganguil = ye1 + distprovY
             Modul_variables.oGanguil.coordenadaX_puntaGanguil = xe1
             Modul_variables.oGanguil.coordenadaY_puntaGanguil = ye1
             Modul_variables.oGanguil.coordenadaX_centroPopa = centroPopaX_Ganguil
@@ -170,14 +170,14 @@ Public Class cGanguil
             ' either way from the axis, in radians here: the right one to starboard, as in mode 2.
             angulo_aux1 = angulo_eje + pi / 2
             If angulo_aux1 > (2 * pi) Then angulo_aux1 = angulo_aux1 - 2 * pi
-            manga_Ganguil_aux1 = manga / 2 * Math.Sin(angulo_aux1)
-            slora_Ganguil_aux1 = manga / 2 * Math.Cos(angulo_aux1)
+            semimangaX = manga / 2 * Math.Sin(angulo_aux1)
+            semimangaY = manga / 2 * Math.Cos(angulo_aux1)
             angulo_aux2 = angulo_eje - pi / 2
             If angulo_aux2 < 0 Then angulo_aux2 = angulo_aux2 + 2 * pi
             coordenadaX_PopaIzGanguil_aux1 = manga / 2 * Math.Sin(angulo_aux2)
             coordenadaY_PopaIzGanguil_aux1 = manga / 2 * Math.Cos(angulo_aux2)
-            coordenadaX_PopaDeGanguil2 = centroPopaX_Ganguil + manga_Ganguil_aux1
-            coordenadaY_PopaDeGanguil2 = centroPopaY_Ganguil + slora_Ganguil_aux1
+            coordenadaX_PopaDeGanguil2 = centroPopaX_Ganguil + semimangaX
+            coordenadaY_PopaDeGanguil2 = centroPopaY_Ganguil + semimangaY
             coordenadaX_PopaIzGanguil2 = centroPopaX_Ganguil + coordenadaX_PopaIzGanguil_aux1
             coordenadaY_PopaIzGanguil2 = centroPopaY_Ganguil + coordenadaY_PopaIzGanguil_aux1
             Modul_variables.oGanguil.coordenadaX_PopaDeGanguil = coordenadaX_PopaDeGanguil2
@@ -201,11 +201,11 @@ Public Class cGanguil
                 ' baseline with laterals 2 and 8 gives 6/10, Acos 59.03 gon, so angulo_aux1 is
                 ' 40.97 gon.
                 distcentros = Math.Sqrt((Xinicio - Xcentro) ^ 2 + (Yinicio - Ycentro) ^ 2)
-                semidiferencia_distancias = Math.Abs(lateralGPS2 - lateralGPS1)
+                diferencia_laterales = Math.Abs(lateralGPS2 - lateralGPS1)
                 ' If both receivers report the same point, or the offset difference exceeds their
                 ' distance, coseno is NaN or outside -1..1. Acos then returns NaN, and that NaN
                 ' carries into every position computed below.
-                coseno = semidiferencia_distancias / distcentros
+                coseno = diferencia_laterales / distcentros
                 arco_GPS1_GPS2_desdeGanguil = Math.Acos(coseno) * (200 / pi)
                 angulo_aux1 = 100 - arco_GPS1_GPS2_desdeGanguil
                 ' The receiver with the larger frontal distance is passed first to
@@ -277,8 +277,8 @@ Public Class cGanguil
                 distcentros = Math.Sqrt((Xinicio - Xcentro) ^ 2 + (Yinicio - Ycentro) ^ 2)
                 ' With receivers on opposite sides the absolute difference is the sum of the two
                 ' offsets, e.g. 3 and -4 give 7.
-                semidiferencia_distancias = Math.Abs(lateralGPS2 - lateralGPS1)
-                coseno = semidiferencia_distancias / distcentros
+                diferencia_laterales = Math.Abs(lateralGPS2 - lateralGPS1)
+                coseno = diferencia_laterales / distcentros
                 arco_GPS1_GPS2_desdeGanguil = Math.Acos(coseno) * (200 / pi)
                 angulo_aux1 = 100 - arco_GPS1_GPS2_desdeGanguil
                 If distfrontalGPS1 <> distfrontalGPS2 Then
@@ -345,10 +345,10 @@ Public Class cGanguil
             angulo_aux2 = Me.anguloeje_Ganguil - 100
             If angulo_aux2 < 0 Then angulo_aux2 = angulo_aux2 + 400
             angulo_aux1 = angulo_aux2 * pi / 200
-            manga_Ganguil_aux1 = manga / 2 * Math.Sin(angulo_aux1)
-            slora_Ganguil_aux1 = manga / 2 * Math.Cos(angulo_aux1)
-            coordenadaX_PopaIzGanguil2 = centroPopaX_Ganguil + manga_Ganguil_aux1
-            coordenadaY_PopaIzGanguil2 = centroPopaY_Ganguil + slora_Ganguil_aux1
+            semimangaX = manga / 2 * Math.Sin(angulo_aux1)
+            semimangaY = manga / 2 * Math.Cos(angulo_aux1)
+            coordenadaX_PopaIzGanguil2 = centroPopaX_Ganguil + semimangaX
+            coordenadaY_PopaIzGanguil2 = centroPopaY_Ganguil + semimangaY
 
             Modul_variables.oGanguil.coordenadaX_PopaIzGanguil = coordenadaX_PopaIzGanguil2
             Modul_variables.oGanguil.coordenadaY_PopaIzGanguil = coordenadaY_PopaIzGanguil2
@@ -356,10 +356,10 @@ Public Class cGanguil
             angulo_aux3 = Me.anguloeje_Ganguil + 100
             If angulo_aux3 > 400 Then angulo_aux3 = angulo_aux3 - 400
             angulo_aux1 = angulo_aux3 * pi / 200
-            manga_Ganguil_aux1 = manga / 2 * Math.Sin(angulo_aux1)
-            slora_Ganguil_aux1 = manga / 2 * Math.Cos(angulo_aux1)
-            coordenadaX_PopaDeGanguil2 = centroPopaX_Ganguil + manga_Ganguil_aux1
-            coordenadaY_PopaDeGanguil2 = centroPopaY_Ganguil + slora_Ganguil_aux1
+            semimangaX = manga / 2 * Math.Sin(angulo_aux1)
+            semimangaY = manga / 2 * Math.Cos(angulo_aux1)
+            coordenadaX_PopaDeGanguil2 = centroPopaX_Ganguil + semimangaX
+            coordenadaY_PopaDeGanguil2 = centroPopaY_Ganguil + semimangaY
 
             Modul_variables.oGanguil.coordenadaX_PopaDeGanguil = coordenadaX_PopaDeGanguil2
             Modul_variables.oGanguil.coordenadaY_PopaDeGanguil = coordenadaY_PopaDeGanguil2
