@@ -258,14 +258,14 @@ Public Class Form_configGanguil
 
     End Sub
 
-    Private Sub colGrua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colGanguil.Click
+    Private Sub colGanguil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colGanguil.Click
         ColorDialog1.Color = colGanguil.BackColor
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             colGanguil.BackColor = ColorDialog1.Color
         End If
     End Sub
 
-    Private Sub colTracking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colCantara.Click
+    Private Sub colCantara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colCantara.Click
         ColorDialog1.Color = colCantara.BackColor
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             colCantara.BackColor = ColorDialog1.Color
@@ -336,7 +336,7 @@ Public Class Form_configGanguil
     End Sub
 
 
-    Private Sub PictureGrua_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureGanguil.MouseMove
+    Private Sub PictureGanguil_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureGanguil.MouseMove
         Dim xpos, ypos As Double
         xpos = e.X
         ypos = e.Y
