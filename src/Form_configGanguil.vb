@@ -707,7 +707,7 @@ Public Class Form_configGanguil
 
         ' - Posición GPS
 
-        Dim olateralabsoluto1, olateralabsoluto2, hmanga, hmangagrua As Double
+        Dim olateralabsoluto1, olateralabsoluto2, hmangagrua As Double
 
 
         ' Lateral offsets are doubled because the hull is drawn symmetric about the centreline.
@@ -716,15 +716,14 @@ Public Class Form_configGanguil
         olateralabsoluto1 = Math.Abs(Val(txtDistLateralGPS1.Text) * 2)
         olateralabsoluto2 = Math.Abs(Val(txtDistLateralGPS2.Text) * 2)
 
-        hmanga = mangaganguil
         hmangagrua = mangaganguil
 
-        If olateralabsoluto1 > hmanga Then
+        If olateralabsoluto1 > mangaganguil Then
 
             hmangagrua = olateralabsoluto1
         End If
         ' GPS2 widens the fit only when modalidad is 3 ("2 GPS").
-        If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > hmanga Then
+        If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > mangaganguil Then
 
             hmangagrua = olateralabsoluto2
         End If
