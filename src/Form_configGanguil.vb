@@ -707,7 +707,7 @@ Public Class Form_configGanguil
 
         ' - Posición GPS
 
-        Dim olateralabsoluto1, olateralabsoluto2, hmangagrua As Double
+        Dim olateralabsoluto1, olateralabsoluto2, ancho_total As Double
 
 
         ' Lateral offsets are doubled because the hull is drawn symmetric about the centreline.
@@ -716,16 +716,16 @@ Public Class Form_configGanguil
         olateralabsoluto1 = Math.Abs(Val(txtDistLateralGPS1.Text) * 2)
         olateralabsoluto2 = Math.Abs(Val(txtDistLateralGPS2.Text) * 2)
 
-        hmangagrua = mangaganguil
+        ancho_total = mangaganguil
 
         If olateralabsoluto1 > mangaganguil Then
 
-            hmangagrua = olateralabsoluto1
+            ancho_total = olateralabsoluto1
         End If
         ' GPS2 widens the fit only when modalidad is 3 ("2 GPS").
         If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > mangaganguil Then
 
-            hmangagrua = olateralabsoluto2
+            ancho_total = olateralabsoluto2
         End If
 
 
@@ -791,14 +791,14 @@ Public Class Form_configGanguil
 
         ' - Escala de la imagen
         ' -----------------------
-        If anchoPantallaGanguil / altura_total < alturaPantallaGanguil / hmangagrua Then
+        If anchoPantallaGanguil / altura_total < alturaPantallaGanguil / ancho_total Then
 
             ' The smaller ratio is taken so both the span and the width fit. Example: 306/30 =
             ' 10.2 and 182/8 = 22.75, giving 10.2 px per metre.
             escalaGanguil = anchoPantallaGanguil / altura_total
         Else
 
-            escalaGanguil = alturaPantallaGanguil / hmangagrua
+            escalaGanguil = alturaPantallaGanguil / ancho_total
         End If
 
         ' Span in pixels. Below, it is centred vertically: (386 - 306) / 2 = 40 px from the top,
