@@ -637,8 +637,8 @@ Public Class Form_configGanguil
         Dim distFrontalGPS2 As Double
 
 
-        Dim anchoPantallaGanguil As Integer
-        Dim alturaPantallaGanguil As Integer
+        Dim alturaUtilPantalla As Integer
+        Dim anchoUtilPantalla As Integer
 
         Dim margen As Integer = 0
 
@@ -699,11 +699,10 @@ Public Class Form_configGanguil
 
         ' - Definimos tamaño Pantalla
         margen = 40
-        ' anchoPantallaGanguil takes the vertical budget (picture height) and
-        ' alturaPantallaGanguil the horizontal one, each less a 40 px margin per side. With the
-        ' designer size of 262 x 386, these are 306 and 182.
-        anchoPantallaGanguil = PictureGanguil.Height - (margen * 2)
-        alturaPantallaGanguil = PictureGanguil.Width - (margen * 2)
+        ' The picture's height and width, each less a 40 px margin per side. With the designer
+        ' size of 262 x 386, these are 306 and 182.
+        alturaUtilPantalla = PictureGanguil.Height - (margen * 2)
+        anchoUtilPantalla = PictureGanguil.Width - (margen * 2)
 
         ' - Posición GPS
 
@@ -791,14 +790,14 @@ Public Class Form_configGanguil
 
         ' - Escala de la imagen
         ' -----------------------
-        If anchoPantallaGanguil / altura_total < alturaPantallaGanguil / ancho_total Then
+        If alturaUtilPantalla / altura_total < anchoUtilPantalla / ancho_total Then
 
             ' The smaller ratio is taken so both the span and the width fit. Example: 306/30 =
             ' 10.2 and 182/8 = 22.75, giving 10.2 px per metre.
-            escalaGanguil = anchoPantallaGanguil / altura_total
+            escalaGanguil = alturaUtilPantalla / altura_total
         Else
 
-            escalaGanguil = alturaPantallaGanguil / ancho_total
+            escalaGanguil = anchoUtilPantalla / ancho_total
         End If
 
         ' Span in pixels. Below, it is centred vertically: (386 - 306) / 2 = 40 px from the top,
