@@ -17,15 +17,6 @@ Public Class Form_configGanguil
     ''' Keeps rut_dibuja_ganguil from drawing before the Load handler has filled every field.
     ''' </summary>
     Dim dibujoGanguilEnabled As Boolean = False
-    Dim minimoSloraGanguil As Double = 5
-    Dim maximoSloraGanguil As Double = 150
-    Dim minimoMangaGanguil As Double = 2
-    Dim maximoMangaGanguil As Double = 25
-
-    Dim minimolargocantara As Double = 1
-    Dim minimoanchocantara As Double = 1
-    Dim distminfrontalCantara As Double
-    Dim distmaxfrontalCantara As Double
     Dim frase0, frase1, frase2 As String
     ''' <summary>
     ''' Pixel position of the bow on the centreline in the preview.
