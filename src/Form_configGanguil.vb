@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Settings dialog for the barge. The Load handler fills the fields from oProyecto, and each edit
 ''' redraws the preview. Button_Aceptar_Click validates the values, writes oProyecto and oGanguil,
