@@ -147,10 +147,6 @@ Public Class Form_configCuadricula
         Dim col_des5 As Double, col_des6 As Double, col_des7 As Double, col_des8 As Double
         Dim col_des9 As Double, col_des10 As Double
 
-        Dim obj As New cMoviles
-        Dim equipo1 As New cEquipo
-        Dim equipo2 As New cEquipo
-
         rutpunto(txtLargocelda.Text)
         rutpunto(txtAnchocelda.Text)
 
