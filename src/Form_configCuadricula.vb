@@ -481,7 +481,7 @@ Public Class Form_configCuadricula
         End If
 
         ' Enter moves on to the next box. It is a control character, so it is not blocked below.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtAnchocelda.Focus()
         End If
 
@@ -515,7 +515,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenX.Focus()
         End If
 
@@ -545,7 +545,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenY.Focus()
         End If
 
@@ -570,7 +570,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenAcimut.Focus()
         End If
 

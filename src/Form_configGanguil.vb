@@ -344,7 +344,7 @@ Public Class Form_configGanguil
         ' control keys pass, so a length cannot be typed negative.
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtMangaGanguil.Focus()
         End If
         If txtSloraGanguil.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -369,7 +369,7 @@ Public Class Form_configGanguil
     Private Sub txtMangaGanguil_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMangaGanguil.KeyPress
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistProaCantara.Focus()
         End If
         If txtMangaGanguil.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -393,7 +393,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtAnchoCantara.Focus()
         End If
         If txtDistProaCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -418,7 +418,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtLargoCantara.Focus()
         End If
         If txtAnchoCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -439,7 +439,7 @@ Public Class Form_configGanguil
     Private Sub txtLargoCantara_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLargoCantara.KeyPress
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistFrontalGPS1.Focus()
         End If
         If txtLargoCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -463,7 +463,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistLateralGPS1.Focus()
         End If
         If txtDistFrontalGPS1.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -488,7 +488,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistFrontalGPS2.Focus()
         End If
         If txtDistLateralGPS1.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -511,7 +511,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistLateralGPS2.Focus()
         End If
         If txtDistFrontalGPS2.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -534,7 +534,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtCorreccionHeading.Focus()
         End If
 
