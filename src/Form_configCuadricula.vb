@@ -147,10 +147,6 @@ Public Class Form_configCuadricula
         Dim col_des5 As Double, col_des6 As Double, col_des7 As Double, col_des8 As Double
         Dim col_des9 As Double, col_des10 As Double
 
-        Dim obj As New cMoviles
-        Dim equipo1 As New cEquipo
-        Dim equipo2 As New cEquipo
-
         rutpunto(txtLargocelda.Text)
         rutpunto(txtAnchocelda.Text)
 
@@ -485,7 +481,7 @@ Public Class Form_configCuadricula
         End If
 
         ' Enter moves on to the next box. It is a control character, so it is not blocked below.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtAnchocelda.Focus()
         End If
 
@@ -519,7 +515,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenX.Focus()
         End If
 
@@ -549,7 +545,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenY.Focus()
         End If
 
@@ -574,7 +570,7 @@ Public Class Form_configCuadricula
             e.KeyChar = "."
         End If
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtOrigenAcimut.Focus()
         End If
 

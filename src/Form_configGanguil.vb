@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Settings dialog for the barge. The Load handler fills the fields from oProyecto, and each edit
 ''' redraws the preview. Button_Aceptar_Click validates the values, writes oProyecto and oGanguil,
@@ -17,15 +15,6 @@ Public Class Form_configGanguil
     ''' Keeps rut_dibuja_ganguil from drawing before the Load handler has filled every field.
     ''' </summary>
     Dim dibujoGanguilEnabled As Boolean = False
-    Dim minimoSloraGanguil As Double = 5
-    Dim maximoSloraGanguil As Double = 150
-    Dim minimoMangaGanguil As Double = 2
-    Dim maximoMangaGanguil As Double = 25
-
-    Dim minimolargocantara As Double = 1
-    Dim minimoanchocantara As Double = 1
-    Dim distminfrontalCantara As Double
-    Dim distmaxfrontalCantara As Double
     Dim frase0, frase1, frase2 As String
     ''' <summary>
     ''' Pixel position of the bow on the centreline in the preview.
@@ -258,14 +247,14 @@ Public Class Form_configGanguil
 
     End Sub
 
-    Private Sub colGrua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colGanguil.Click
+    Private Sub colGanguil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colGanguil.Click
         ColorDialog1.Color = colGanguil.BackColor
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             colGanguil.BackColor = ColorDialog1.Color
         End If
     End Sub
 
-    Private Sub colTracking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colCantara.Click
+    Private Sub colCantara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles colCantara.Click
         ColorDialog1.Color = colCantara.BackColor
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             colCantara.BackColor = ColorDialog1.Color
@@ -336,7 +325,7 @@ Public Class Form_configGanguil
     End Sub
 
 
-    Private Sub PictureGrua_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureGanguil.MouseMove
+    Private Sub PictureGanguil_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureGanguil.MouseMove
         Dim xpos, ypos As Double
         xpos = e.X
         ypos = e.Y
@@ -355,7 +344,7 @@ Public Class Form_configGanguil
         ' control keys pass, so a length cannot be typed negative.
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtMangaGanguil.Focus()
         End If
         If txtSloraGanguil.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -380,7 +369,7 @@ Public Class Form_configGanguil
     Private Sub txtMangaGanguil_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMangaGanguil.KeyPress
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistProaCantara.Focus()
         End If
         If txtMangaGanguil.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -404,7 +393,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtAnchoCantara.Focus()
         End If
         If txtDistProaCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -429,7 +418,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtLargoCantara.Focus()
         End If
         If txtAnchoCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -450,7 +439,7 @@ Public Class Form_configGanguil
     Private Sub txtLargoCantara_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLargoCantara.KeyPress
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistFrontalGPS1.Focus()
         End If
         If txtLargoCantara.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -474,7 +463,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistLateralGPS1.Focus()
         End If
         If txtDistFrontalGPS1.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -499,7 +488,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistFrontalGPS2.Focus()
         End If
         If txtDistLateralGPS1.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -522,7 +511,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtDistLateralGPS2.Focus()
         End If
         If txtDistFrontalGPS2.Text.IndexOf(".") <> -1 And e.KeyChar = "." Then
@@ -545,7 +534,7 @@ Public Class Form_configGanguil
 
         If e.KeyChar = "," Then e.KeyChar = "."
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             txtCorreccionHeading.Focus()
         End If
 
@@ -637,8 +626,8 @@ Public Class Form_configGanguil
         Dim distFrontalGPS2 As Double
 
 
-        Dim anchoPantallaGanguil As Integer
-        Dim alturaPantallaGanguil As Integer
+        Dim alturaUtilPantalla As Integer
+        Dim anchoUtilPantalla As Integer
 
         Dim margen As Integer = 0
 
@@ -699,15 +688,14 @@ Public Class Form_configGanguil
 
         ' - Definimos tamaño Pantalla
         margen = 40
-        ' anchoPantallaGanguil takes the vertical budget (picture height) and
-        ' alturaPantallaGanguil the horizontal one, each less a 40 px margin per side. With the
-        ' designer size of 262 x 386, these are 306 and 182.
-        anchoPantallaGanguil = PictureGanguil.Height - (margen * 2)
-        alturaPantallaGanguil = PictureGanguil.Width - (margen * 2)
+        ' The picture's height and width, each less a 40 px margin per side. With the designer
+        ' size of 262 x 386, these are 306 and 182.
+        alturaUtilPantalla = PictureGanguil.Height - (margen * 2)
+        anchoUtilPantalla = PictureGanguil.Width - (margen * 2)
 
         ' - Posición GPS
 
-        Dim olateralabsoluto1, olateralabsoluto2, hmanga, hmangagrua As Double
+        Dim olateralabsoluto1, olateralabsoluto2, ancho_total As Double
 
 
         ' Lateral offsets are doubled because the hull is drawn symmetric about the centreline.
@@ -716,17 +704,16 @@ Public Class Form_configGanguil
         olateralabsoluto1 = Math.Abs(Val(txtDistLateralGPS1.Text) * 2)
         olateralabsoluto2 = Math.Abs(Val(txtDistLateralGPS2.Text) * 2)
 
-        hmanga = mangaganguil
-        hmangagrua = mangaganguil
+        ancho_total = mangaganguil
 
-        If olateralabsoluto1 > hmanga Then
+        If olateralabsoluto1 > mangaganguil Then
 
-            hmangagrua = olateralabsoluto1
+            ancho_total = olateralabsoluto1
         End If
         ' GPS2 widens the fit only when modalidad is 3 ("2 GPS").
-        If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > hmanga Then
+        If modalidad = 3 And olateralabsoluto2 > olateralabsoluto1 And olateralabsoluto2 > mangaganguil Then
 
-            hmangagrua = olateralabsoluto2
+            ancho_total = olateralabsoluto2
         End If
 
 
@@ -792,14 +779,14 @@ Public Class Form_configGanguil
 
         ' - Escala de la imagen
         ' -----------------------
-        If anchoPantallaGanguil / altura_total < alturaPantallaGanguil / hmangagrua Then
+        If alturaUtilPantalla / altura_total < anchoUtilPantalla / ancho_total Then
 
             ' The smaller ratio is taken so both the span and the width fit. Example: 306/30 =
             ' 10.2 and 182/8 = 22.75, giving 10.2 px per metre.
-            escalaGanguil = anchoPantallaGanguil / altura_total
+            escalaGanguil = alturaUtilPantalla / altura_total
         Else
 
-            escalaGanguil = alturaPantallaGanguil / hmangagrua
+            escalaGanguil = anchoUtilPantalla / ancho_total
         End If
 
         ' Span in pixels. Below, it is centred vertically: (386 - 306) / 2 = 40 px from the top,
