@@ -317,8 +317,7 @@ Public Class Form_configArchivos
 
             If Not IO.File.Exists(oproyecto.nomASC_cuadricula) Then
                 mensaje(frase9, "SN", frase0, respuesta)
-                ' 6 and 7 are the Yes and No values of MsgBoxResult.
-                If respuesta = 6 Then
+                If respuesta = MsgBoxResult.Yes Then
                     f = New Form_configCuadricula
                     Malla_activaDefinicionGrafica = False
                     If f.ShowDialog() = DialogResult.OK Then
@@ -329,7 +328,7 @@ Public Class Form_configArchivos
                         oProyecto.nomASC_cuadricula = ""
                     End If
                 End If
-                If respuesta = 7 Then
+                If respuesta = MsgBoxResult.No Then
                     txtFicheroCuadricula.Text = ""
                     oProyecto.nomASC_cuadricula = ""
                 End If
