@@ -268,15 +268,12 @@ Public Class Form_Informe
         Dim numlinea, numvertidos, totalceldas, ncol_lista As Integer
         Dim horainiciot As String
         Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
-        Dim nombre, tipoGPS, estadoGPS As String
+        Dim tipoGPS, estadoGPS As String
         Dim satelitest As String
-        Dim numceldasconvertido As Integer
         Dim coberturadt As Double
         Dim tipocargat As String
 
-        nombre = ""
         tipoGPS = ""
-        numceldasconvertido = 0
 
 
         If comprobar_fichero_abierto(nomInformetot) = True Then
@@ -524,8 +521,6 @@ Public Class Form_Informe
         ficherodxfbase = oProyecto.direccionbase & "\DXFBASE_2.dxf"
         colbasedxf = FreeFile()
         FileOpen(colbasedxf, ficherodxfbase, OpenMode.Input)
-
-        Dim numele As Integer = 3
 
         arraypropiedadesdxf(1, 1) = "MALLA"
         arraypropiedadesdxf(2, 1) = "TEXTO"
