@@ -221,7 +221,7 @@ Public Class Form_Informe
     ''' handler returns.
     ''' </summary>
     Private Sub Button_generarInforme_Click(sender As Object, e As EventArgs) Handles Button_generarInforme.Click
-        Dim nombre As String = ""
+        Dim terminacion As String = ""
         'se borra toda la configuracion del form seleccionar nombre de fichero
         dialogoInforme.Reset()
         dialogoInforme.InitialDirectory = oProyecto.ruta_ficherosLOG
@@ -230,16 +230,16 @@ Public Class Form_Informe
         dialogoInforme.Filter = frase1 & " (.doc)|*.doc|" & frase36 & " (.asc)|*.asc|" & frase2 & " (.dxf)|*.dxf"
         If dialogoInforme.ShowDialog() = DialogResult.OK Then
             Dim nomInforme As String = dialogoInforme.FileName
-            halla_terminacion(nomInforme, nombre)
+            halla_terminacion(nomInforme, terminacion)
             ' Only DOC, ASC and DXF, in any letter case, produce a file. Any other extension in
-            ' nombre writes nothing and shows no message.
-            If UCase(nombre) = "DOC" Then
+            ' terminacion writes nothing and shows no message.
+            If UCase(terminacion) = "DOC" Then
                 rut_generaInforme_DOC(nomInforme)
             End If
-            If UCase(nombre) = "ASC" Then
+            If UCase(terminacion) = "ASC" Then
                 rut_generaInforme_ASC(nomInforme)
             End If
-            If UCase(nombre) = "DXF" Then
+            If UCase(terminacion) = "DXF" Then
                 rut_generaCuadricula_DXF(nomInforme)
             End If
         End If
