@@ -61,7 +61,7 @@ Public Class Form_Informe
         Dim nompais, nomproyeccion, nomdatum As String
         Dim difrumbo, valor_rumbo, valor1, valor2 As Double
         Dim feciniciot As String
-        Dim numvertidos, x_vertido, y_vertido As Double
+        Dim numvertidos, distancia_vertido, rumbo_vertido As Double
         Dim numlinea, numvertidos_total, numceldasconvertido As Integer
         Dim horainiciot As String
         Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
@@ -124,10 +124,8 @@ Public Class Form_Informe
                 For j = 1 To numvertidos
                     feciniciot = oMalla.m_Celdas.Item(i).m_vertidos(j).m_fecha
                     horainiciot = oMalla.m_Celdas.Item(i).m_vertidos(j).m_hora
-                    ' x_vertido holds the distance and y_vertido the heading. They fill columns 6
-                    ' and 4 respectively.
-                    x_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_distancia
-                    y_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_rumbo
+                    distancia_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_distancia
+                    rumbo_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_rumbo
                     x_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_xcantara_utm
                     y_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_ycantara_UTM
                     estadoGPSt = oMalla.m_Celdas.Item(i).m_vertidos(j).m_EstadoGPS
@@ -145,10 +143,10 @@ Public Class Form_Informe
                     If valor2 > 360 Then valor2 = valor2 - 360
                     ' The heading difference is taken against the nearer of the two opposite
                     ' reference headings, across north as well, as in the ASC export.
-                    If Math.Abs(y_vertido - valor1) < Math.Abs(y_vertido - valor2) Then
-                        difrumbo = y_vertido - valor1
+                    If Math.Abs(rumbo_vertido - valor1) < Math.Abs(rumbo_vertido - valor2) Then
+                        difrumbo = rumbo_vertido - valor1
                     Else
-                        difrumbo = y_vertido - valor2
+                        difrumbo = rumbo_vertido - valor2
                     End If
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' estadoGPSt is text compared with numbers, so it must be numeric text.
@@ -175,13 +173,13 @@ Public Class Form_Informe
                     gridVertidos(numcol, numfil).Value = Trim(horainiciot)
                     numfil = numlinea
                     numcol = 4
-                    gridVertidos(numcol, numfil).Value = Format(y_vertido, "0.000")
+                    gridVertidos(numcol, numfil).Value = Format(rumbo_vertido, "0.000")
                     numfil = numlinea
                     numcol = 5
                     gridVertidos(numcol, numfil).Value = Format(difrumbo, "0.000")
                     numfil = numlinea
                     numcol = 6
-                    gridVertidos(numcol, numfil).Value = Format(x_vertido, "0.000")
+                    gridVertidos(numcol, numfil).Value = Format(distancia_vertido, "0.000")
                     numfil = numlinea
                     numcol = 7
                     gridVertidos(numcol, numfil).Value = Format(difXt, "0.000")
@@ -262,7 +260,7 @@ Public Class Form_Informe
         Dim estado As Integer
         Dim listasinf(0 To 13) As String
         Dim listas As String
-        Dim difrumbo, valor_rumbo, valor1, valor2, ValYin, vardisinf, difX, difY As Double
+        Dim difrumbo, valor_rumbo, valor1, valor2, rumbo_vertido, distancia_vertido, difX, difY As Double
         Dim feciniciot As String
         Dim ficheroinf As Integer
         Dim numlinea, numvertidos, totalceldas, ncol_lista As Integer
@@ -323,8 +321,8 @@ Public Class Form_Informe
                 For i = 1 To numvertidos
                     feciniciot = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_fecha
                     horainiciot = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_hora
-                    vardisinf = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_distancia
-                    ValYin = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_rumbo
+                    distancia_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_distancia
+                    rumbo_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_rumbo
                     x_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_xcantara_utm
                     y_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_ycantara_UTM
                     estadoGPS = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_EstadoGPS
@@ -342,10 +340,10 @@ Public Class Form_Informe
                     ' headings is nearer, across north as well. For example, with references 30
                     ' and 210, a heading of 200 gives 200 - 210 = -10, and a heading of 5 with
                     ' references 120 and 300 gives 65.
-                    If Math.Abs(ValYin - valor1) < Math.Abs(ValYin - valor2) Then
-                        difrumbo = ValYin - valor1
+                    If Math.Abs(rumbo_vertido - valor1) < Math.Abs(rumbo_vertido - valor2) Then
+                        difrumbo = rumbo_vertido - valor1
                     Else
-                        difrumbo = ValYin - valor2
+                        difrumbo = rumbo_vertido - valor2
                     End If
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' The status is held as text and compared with numbers. It must therefore be
@@ -362,9 +360,9 @@ Public Class Form_Informe
                     listasinf(2) = Format(i, "0")
                     listasinf(3) = Trim(feciniciot)
                     listasinf(4) = Trim(horainiciot)
-                    listasinf(5) = Format(ValYin, "0.000")
+                    listasinf(5) = Format(rumbo_vertido, "0.000")
                     listasinf(6) = Format(difrumbo, "0.000")
-                    listasinf(7) = Format(vardisinf, "0.000")
+                    listasinf(7) = Format(distancia_vertido, "0.000")
                     listasinf(8) = Format(difX, "0.000")
                     listasinf(9) = Format(difY, "0.000")
                     listasinf(10) = Trim(tipoGPS)
