@@ -64,7 +64,7 @@ Public Class Form_Informe
         Dim numvertidos, distancia_vertido, rumbo_vertido As Double
         Dim numlinea, numvertidos_total, numceldasconvertido As Integer
         Dim horainiciot As String
-        Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
+        Dim x_cantara, y_cantara, xcentro_celda, ycentro_celda As Double
         Dim estadoGPSt, tipoGPS1 As String
         Dim satelitest As String
         Dim difXt, difYt As Double
@@ -126,8 +126,8 @@ Public Class Form_Informe
                     horainiciot = oMalla.m_Celdas.Item(i).m_vertidos(j).m_hora
                     distancia_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_distancia
                     rumbo_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_rumbo
-                    x_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_xcantara_utm
-                    y_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_ycantara_UTM
+                    x_cantara = oMalla.m_Celdas.Item(i).m_vertidos(j).m_xcantara_utm
+                    y_cantara = oMalla.m_Celdas.Item(i).m_vertidos(j).m_ycantara_UTM
                     estadoGPSt = oMalla.m_Celdas.Item(i).m_vertidos(j).m_EstadoGPS
                     satelitest = oMalla.m_Celdas.Item(i).m_vertidos(j).m_Satelites_GPS
                     xcentro_celda = oMalla.m_Celdas.Item(i).xcentro
@@ -136,8 +136,8 @@ Public Class Form_Informe
                     coberturadt = oMalla.m_Celdas.Item(i).m_vertidos(j).m_Cobertura
                     ' Offsets are the drop position minus the cell centre. A drop at X 1012.5 in a
                     ' cell centred at 1010.0 gives a Dif. X of 2.500.
-                    difXt = x_centro_celda - xcentro_celda
-                    difYt = y_centro_celda - ycentro_celda
+                    difXt = x_cantara - xcentro_celda
+                    difYt = y_cantara - ycentro_celda
                     valor1 = valor_rumbo
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
@@ -265,7 +265,7 @@ Public Class Form_Informe
         Dim ficheroinf As Integer
         Dim numlinea, numvertidos, totalceldas, ncol_lista As Integer
         Dim horainiciot As String
-        Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
+        Dim x_cantara, y_cantara, xcentro_celda, ycentro_celda As Double
         Dim tipoGPS, estadoGPS As String
         Dim satelitest As String
         Dim coberturadt As Double
@@ -323,16 +323,16 @@ Public Class Form_Informe
                     horainiciot = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_hora
                     distancia_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_distancia
                     rumbo_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_rumbo
-                    x_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_xcantara_utm
-                    y_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_ycantara_UTM
+                    x_cantara = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_xcantara_utm
+                    y_cantara = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_ycantara_UTM
                     estadoGPS = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_EstadoGPS
                     satelitest = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_Satelites_GPS
                     xcentro_celda = oMalla.m_Celdas.Item(numlinea).xcentro
                     ycentro_celda = oMalla.m_Celdas.Item(numlinea).ycentro
                     coberturadt = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_cobertura
                     tipocargat = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_tipocarga
-                    difX = x_centro_celda - xcentro_celda
-                    difY = y_centro_celda - ycentro_celda
+                    difX = x_cantara - xcentro_celda
+                    difY = y_cantara - ycentro_celda
                     valor1 = valor_rumbo
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
