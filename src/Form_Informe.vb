@@ -475,7 +475,7 @@ Public Class Form_Informe
 
         Dim x1rec, y1rec, z1rec As Double
         Dim arraypropiedadesdxf(0 To 12, 0 To 2) As String
-        Dim pi, valcolor As Double
+        Dim inclinacion, valcolor As Double
         Dim azacimut, angulo As Single
         Dim i, j, k, numceld As Integer
         Dim lin_dxf0, lin_dxf1, escribe As String
@@ -496,7 +496,7 @@ Public Class Form_Informe
         nomfich = ""
         numvertidos = 0
         valcolor = 0
-        pi = 0
+        inclinacion = 0
         textoite = ""
         des_Itx = 0
         heigthpto = 1
@@ -822,12 +822,12 @@ Public Class Form_Informe
                         z1rec = 0
                         colorcelda = 0
                         textoite = Str(numceld)
-                        pi = azacimut
+                        inclinacion = azacimut
                         heigthpto = 1.4
                         ' Justification 1 centres the cell number on the cell centre. The legend
                         ' texts use 0, which is left-aligned.
                         des_Itx = 1
-                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
 
                         'VERTICES DE LA MALLA
                         nomfich = "MALLA"
@@ -893,10 +893,10 @@ Public Class Form_Informe
                 'titulo
                 nomfich = "TEXTO"
                 textoite = frase34
-                pi = 0
+                inclinacion = 0
                 heigthpto = 1.4
                 des_Itx = 0
-                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
                 ' Ten legend boxes are drawn, each 4 wide (incremfil) and 2 high (des_it),
                 ' stepping down 6 (3 * des_it) each time. With ymax 100, box 1 spans 98 to 100,
                 ' box 2 spans 92 to 94 and box 10 spans 44 to 46. Each number is placed 8 units
@@ -946,11 +946,11 @@ Public Class Form_Informe
                     nomfich = "TEXTO"
                     textoite = Str(i)
 
-                    pi = 0
+                    inclinacion = 0
                     heigthpto = 1.4
                     des_Itx = 0
 
-                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
 
                     nomfich = "MALLA"
                     numvert = 4
