@@ -489,7 +489,7 @@ Public Class Form_Informe
         Dim numvertidos As Integer
         Dim colorcelda As Integer
         Dim ymax1 As Double
-        Dim incremfil, des_it, des_Itx, xx As Integer
+        Dim incremfil, des_it, justificacion, xx As Integer
         Dim textoite As String
         Dim heigthpto As Single
 
@@ -498,7 +498,7 @@ Public Class Form_Informe
         valcolor = 0
         inclinacion = 0
         textoite = ""
-        des_Itx = 0
+        justificacion = 0
         heigthpto = 1
 
         ' When comprobar_fichero_abierto reports the file as open, the routine shows frase37 and
@@ -826,8 +826,8 @@ Public Class Form_Informe
                         heigthpto = 1.4
                         ' Justification 1 centres the cell number on the cell centre. The legend
                         ' texts use 0, which is left-aligned.
-                        des_Itx = 1
-                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
+                        justificacion = 1
+                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
 
                         'VERTICES DE LA MALLA
                         nomfich = "MALLA"
@@ -895,8 +895,8 @@ Public Class Form_Informe
                 textoite = frase34
                 inclinacion = 0
                 heigthpto = 1.4
-                des_Itx = 0
-                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
+                justificacion = 0
+                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
                 ' Ten legend boxes are drawn, each 4 wide (incremfil) and 2 high (des_it),
                 ' stepping down 6 (3 * des_it) each time. With ymax 100, box 1 spans 98 to 100,
                 ' box 2 spans 92 to 94 and box 10 spans 44 to 46. Each number is placed 8 units
@@ -948,9 +948,9 @@ Public Class Form_Informe
 
                     inclinacion = 0
                     heigthpto = 1.4
-                    des_Itx = 0
+                    justificacion = 0
 
-                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, inclinacion, heigthpto, des_Itx, xx)
+                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
 
                     nomfich = "MALLA"
                     numvert = 4
