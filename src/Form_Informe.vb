@@ -479,7 +479,7 @@ Public Class Form_Informe
         Dim azacimut, angulo As Single
         Dim i, j, k, numceld As Integer
         Dim lin_dxf0, lin_dxf1, escribe As String
-        Dim z As Integer
+        Dim respuesta As Integer
         Dim numvert As Integer
         Dim colout, colbasedxf As Integer
         Dim nomfich, ficherodxfbase As String
@@ -505,7 +505,7 @@ Public Class Form_Informe
         ' leaves without writing.
         If comprobar_fichero_abierto(nomCuadriculatot) = True Then
             Cursor.Current = Cursors.Default
-            mensaje(frase37, "A", frase0, z)
+            mensaje(frase37, "A", frase0, respuesta)
             Exit Sub
         End If
 
