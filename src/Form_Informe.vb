@@ -992,12 +992,12 @@ siguientedat:
     ''' in the list leaves the current colour. espacioLF is the space after the paragraph, in
     ''' points.
     ''' </summary>
-    Private Sub parametros_Doc(ByVal oPara2 As Microsoft.Office.Interop.Word.Paragraph, ByVal oDoc As Microsoft.Office.Interop.Word.Document, ByVal texto As String, ByVal fuente As String, ByVal tamaño As Integer, ByVal modelo As String, ByVal negrita As String, ByVal subrayado As String, ByVal color As String, ByVal espacioLF As Integer)
+    Private Sub parametros_Doc(ByVal oPara2 As Microsoft.Office.Interop.Word.Paragraph, ByVal oDoc As Microsoft.Office.Interop.Word.Document, ByVal texto As String, ByVal fuente As String, ByVal tamaño As Integer, ByVal cursiva As String, ByVal negrita As String, ByVal subrayado As String, ByVal color As String, ByVal espacioLF As Integer)
 
         oPara2.Range.Text = texto
         oPara2.Range.Font.Name = fuente
         oPara2.Range.Font.Size = tamaño
-        If modelo = "Italic" Then
+        If cursiva = "Italic" Then
             oPara2.Range.Font.Italic = True
         Else
             oPara2.Range.Font.Italic = False
