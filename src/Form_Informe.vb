@@ -61,10 +61,10 @@ Public Class Form_Informe
         Dim nompais, nomproyeccion, nomdatum As String
         Dim difrumbo, valor_rumbo, valor1, valor2 As Double
         Dim feciniciot As String
-        Dim numvertidos, x_vertido, y_vertido As Double
+        Dim numvertidos, distancia_vertido, rumbo_vertido As Double
         Dim numlinea, numvertidos_total, numceldasconvertido As Integer
         Dim horainiciot As String
-        Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
+        Dim x_cantara, y_cantara, xcentro_celda, ycentro_celda As Double
         Dim estadoGPSt, tipoGPS1 As String
         Dim satelitest As String
         Dim difXt, difYt As Double
@@ -124,12 +124,10 @@ Public Class Form_Informe
                 For j = 1 To numvertidos
                     feciniciot = oMalla.m_Celdas.Item(i).m_vertidos(j).m_fecha
                     horainiciot = oMalla.m_Celdas.Item(i).m_vertidos(j).m_hora
-                    ' x_vertido holds the distance and y_vertido the heading. They fill columns 6
-                    ' and 4 respectively.
-                    x_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_distancia
-                    y_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_rumbo
-                    x_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_xcantara_utm
-                    y_centro_celda = oMalla.m_Celdas.Item(i).m_vertidos(j).m_ycantara_UTM
+                    distancia_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_distancia
+                    rumbo_vertido = oMalla.m_Celdas.Item(i).m_vertidos(j).m_rumbo
+                    x_cantara = oMalla.m_Celdas.Item(i).m_vertidos(j).m_xcantara_utm
+                    y_cantara = oMalla.m_Celdas.Item(i).m_vertidos(j).m_ycantara_UTM
                     estadoGPSt = oMalla.m_Celdas.Item(i).m_vertidos(j).m_EstadoGPS
                     satelitest = oMalla.m_Celdas.Item(i).m_vertidos(j).m_Satelites_GPS
                     xcentro_celda = oMalla.m_Celdas.Item(i).xcentro
@@ -138,17 +136,17 @@ Public Class Form_Informe
                     coberturadt = oMalla.m_Celdas.Item(i).m_vertidos(j).m_Cobertura
                     ' Offsets are the drop position minus the cell centre. A drop at X 1012.5 in a
                     ' cell centred at 1010.0 gives a Dif. X of 2.500.
-                    difXt = x_centro_celda - xcentro_celda
-                    difYt = y_centro_celda - ycentro_celda
+                    difXt = x_cantara - xcentro_celda
+                    difYt = y_cantara - ycentro_celda
                     valor1 = valor_rumbo
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
                     ' The heading difference is taken against the nearer of the two opposite
                     ' reference headings, across north as well, as in the ASC export.
-                    If Math.Abs(y_vertido - valor1) < Math.Abs(y_vertido - valor2) Then
-                        difrumbo = y_vertido - valor1
+                    If Math.Abs(rumbo_vertido - valor1) < Math.Abs(rumbo_vertido - valor2) Then
+                        difrumbo = rumbo_vertido - valor1
                     Else
-                        difrumbo = y_vertido - valor2
+                        difrumbo = rumbo_vertido - valor2
                     End If
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' estadoGPSt is text compared with numbers, so it must be numeric text.
@@ -175,13 +173,13 @@ Public Class Form_Informe
                     gridVertidos(numcol, numfil).Value = Trim(horainiciot)
                     numfil = numlinea
                     numcol = 4
-                    gridVertidos(numcol, numfil).Value = Format(y_vertido, "0.000")
+                    gridVertidos(numcol, numfil).Value = Format(rumbo_vertido, "0.000")
                     numfil = numlinea
                     numcol = 5
                     gridVertidos(numcol, numfil).Value = Format(difrumbo, "0.000")
                     numfil = numlinea
                     numcol = 6
-                    gridVertidos(numcol, numfil).Value = Format(x_vertido, "0.000")
+                    gridVertidos(numcol, numfil).Value = Format(distancia_vertido, "0.000")
                     numfil = numlinea
                     numcol = 7
                     gridVertidos(numcol, numfil).Value = Format(difXt, "0.000")
@@ -221,7 +219,7 @@ Public Class Form_Informe
     ''' handler returns.
     ''' </summary>
     Private Sub Button_generarInforme_Click(sender As Object, e As EventArgs) Handles Button_generarInforme.Click
-        Dim nombre As String = ""
+        Dim terminacion As String = ""
         'se borra toda la configuracion del form seleccionar nombre de fichero
         dialogoInforme.Reset()
         dialogoInforme.InitialDirectory = oProyecto.ruta_ficherosLOG
@@ -230,16 +228,16 @@ Public Class Form_Informe
         dialogoInforme.Filter = frase1 & " (.doc)|*.doc|" & frase36 & " (.asc)|*.asc|" & frase2 & " (.dxf)|*.dxf"
         If dialogoInforme.ShowDialog() = DialogResult.OK Then
             Dim nomInforme As String = dialogoInforme.FileName
-            halla_terminacion(nomInforme, nombre)
+            halla_terminacion(nomInforme, terminacion)
             ' Only DOC, ASC and DXF, in any letter case, produce a file. Any other extension in
-            ' nombre writes nothing and shows no message.
-            If UCase(nombre) = "DOC" Then
+            ' terminacion writes nothing and shows no message.
+            If UCase(terminacion) = "DOC" Then
                 rut_generaInforme_DOC(nomInforme)
             End If
-            If UCase(nombre) = "ASC" Then
+            If UCase(terminacion) = "ASC" Then
                 rut_generaInforme_ASC(nomInforme)
             End If
-            If UCase(nombre) = "DXF" Then
+            If UCase(terminacion) = "DXF" Then
                 rut_generaCuadricula_DXF(nomInforme)
             End If
         End If
@@ -262,21 +260,18 @@ Public Class Form_Informe
         Dim estado As Integer
         Dim listasinf(0 To 13) As String
         Dim listas As String
-        Dim difrumbo, valor_rumbo, valor1, valor2, ValYin, vardisinf, difX, difY As Double
+        Dim difrumbo, valor_rumbo, valor1, valor2, rumbo_vertido, distancia_vertido, difX, difY As Double
         Dim feciniciot As String
         Dim ficheroinf As Integer
         Dim numlinea, numvertidos, totalceldas, ncol_lista As Integer
         Dim horainiciot As String
-        Dim x_centro_celda, y_centro_celda, xcentro_celda, ycentro_celda As Double
-        Dim nombre, tipoGPS, estadoGPS As String
+        Dim x_cantara, y_cantara, xcentro_celda, ycentro_celda As Double
+        Dim tipoGPS, estadoGPS As String
         Dim satelitest As String
-        Dim numceldasconvertido As Integer
         Dim coberturadt As Double
         Dim tipocargat As String
 
-        nombre = ""
         tipoGPS = ""
-        numceldasconvertido = 0
 
 
         If comprobar_fichero_abierto(nomInformetot) = True Then
@@ -326,18 +321,18 @@ Public Class Form_Informe
                 For i = 1 To numvertidos
                     feciniciot = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_fecha
                     horainiciot = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_hora
-                    vardisinf = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_distancia
-                    ValYin = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_rumbo
-                    x_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_xcantara_utm
-                    y_centro_celda = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_ycantara_UTM
+                    distancia_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_distancia
+                    rumbo_vertido = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_rumbo
+                    x_cantara = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_xcantara_utm
+                    y_cantara = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_ycantara_UTM
                     estadoGPS = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_EstadoGPS
                     satelitest = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_Satelites_GPS
                     xcentro_celda = oMalla.m_Celdas.Item(numlinea).xcentro
                     ycentro_celda = oMalla.m_Celdas.Item(numlinea).ycentro
                     coberturadt = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_cobertura
                     tipocargat = oMalla.m_Celdas.Item(numlinea).m_vertidos(i).m_tipocarga
-                    difX = x_centro_celda - xcentro_celda
-                    difY = y_centro_celda - ycentro_celda
+                    difX = x_cantara - xcentro_celda
+                    difY = y_cantara - ycentro_celda
                     valor1 = valor_rumbo
                     valor2 = valor_rumbo + 180
                     If valor2 > 360 Then valor2 = valor2 - 360
@@ -345,10 +340,10 @@ Public Class Form_Informe
                     ' headings is nearer, across north as well. For example, with references 30
                     ' and 210, a heading of 200 gives 200 - 210 = -10, and a heading of 5 with
                     ' references 120 and 300 gives 65.
-                    If Math.Abs(ValYin - valor1) < Math.Abs(ValYin - valor2) Then
-                        difrumbo = ValYin - valor1
+                    If Math.Abs(rumbo_vertido - valor1) < Math.Abs(rumbo_vertido - valor2) Then
+                        difrumbo = rumbo_vertido - valor1
                     Else
-                        difrumbo = ValYin - valor2
+                        difrumbo = rumbo_vertido - valor2
                     End If
                     difrumbo = difrumbo - 180 * Math.Round(difrumbo / 180)
                     ' The status is held as text and compared with numbers. It must therefore be
@@ -365,9 +360,9 @@ Public Class Form_Informe
                     listasinf(2) = Format(i, "0")
                     listasinf(3) = Trim(feciniciot)
                     listasinf(4) = Trim(horainiciot)
-                    listasinf(5) = Format(ValYin, "0.000")
+                    listasinf(5) = Format(rumbo_vertido, "0.000")
                     listasinf(6) = Format(difrumbo, "0.000")
-                    listasinf(7) = Format(vardisinf, "0.000")
+                    listasinf(7) = Format(distancia_vertido, "0.000")
                     listasinf(8) = Format(difX, "0.000")
                     listasinf(9) = Format(difY, "0.000")
                     listasinf(10) = Trim(tipoGPS)
@@ -480,11 +475,11 @@ Public Class Form_Informe
 
         Dim x1rec, y1rec, z1rec As Double
         Dim arraypropiedadesdxf(0 To 12, 0 To 2) As String
-        Dim pi, valcolor As Double
+        Dim inclinacion, valcolor As Double
         Dim azacimut, angulo As Single
         Dim i, j, k, numceld As Integer
         Dim lin_dxf0, lin_dxf1, escribe As String
-        Dim z As Integer
+        Dim respuesta As Integer
         Dim numvert As Integer
         Dim colout, colbasedxf As Integer
         Dim nomfich, ficherodxfbase As String
@@ -494,23 +489,23 @@ Public Class Form_Informe
         Dim numvertidos As Integer
         Dim colorcelda As Integer
         Dim ymax1 As Double
-        Dim incremfil, des_it, des_Itx, xx As Integer
+        Dim incremfil, des_it, justificacion, xx As Integer
         Dim textoite As String
         Dim heigthpto As Single
 
         nomfich = ""
         numvertidos = 0
         valcolor = 0
-        pi = 0
+        inclinacion = 0
         textoite = ""
-        des_Itx = 0
+        justificacion = 0
         heigthpto = 1
 
         ' When comprobar_fichero_abierto reports the file as open, the routine shows frase37 and
         ' leaves without writing.
         If comprobar_fichero_abierto(nomCuadriculatot) = True Then
             Cursor.Current = Cursors.Default
-            mensaje(frase37, "A", frase0, z)
+            mensaje(frase37, "A", frase0, respuesta)
             Exit Sub
         End If
 
@@ -524,8 +519,6 @@ Public Class Form_Informe
         ficherodxfbase = oProyecto.direccionbase & "\DXFBASE_2.dxf"
         colbasedxf = FreeFile()
         FileOpen(colbasedxf, ficherodxfbase, OpenMode.Input)
-
-        Dim numele As Integer = 3
 
         arraypropiedadesdxf(1, 1) = "MALLA"
         arraypropiedadesdxf(2, 1) = "TEXTO"
@@ -829,12 +822,12 @@ Public Class Form_Informe
                         z1rec = 0
                         colorcelda = 0
                         textoite = Str(numceld)
-                        pi = azacimut
+                        inclinacion = azacimut
                         heigthpto = 1.4
                         ' Justification 1 centres the cell number on the cell centre. The legend
                         ' texts use 0, which is left-aligned.
-                        des_Itx = 1
-                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                        justificacion = 1
+                        RUTINA_TEXTO(colout, nomfich, xtexto, ytexto, z1rec, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
 
                         'VERTICES DE LA MALLA
                         nomfich = "MALLA"
@@ -900,10 +893,10 @@ Public Class Form_Informe
                 'titulo
                 nomfich = "TEXTO"
                 textoite = frase34
-                pi = 0
+                inclinacion = 0
                 heigthpto = 1.4
-                des_Itx = 0
-                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                justificacion = 0
+                RUTINA_TEXTO(colout, nomfich, x1rec, y1rec + (des_it * 2), 0, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
                 ' Ten legend boxes are drawn, each 4 wide (incremfil) and 2 high (des_it),
                 ' stepping down 6 (3 * des_it) each time. With ymax 100, box 1 spans 98 to 100,
                 ' box 2 spans 92 to 94 and box 10 spans 44 to 46. Each number is placed 8 units
@@ -953,11 +946,11 @@ Public Class Form_Informe
                     nomfich = "TEXTO"
                     textoite = Str(i)
 
-                    pi = 0
+                    inclinacion = 0
                     heigthpto = 1.4
-                    des_Itx = 0
+                    justificacion = 0
 
-                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, pi, heigthpto, des_Itx, xx)
+                    RUTINA_TEXTO(colout, nomfich, x1rec + (2 * incremfil), ymax1 - des_it, 0, colorcelda, textoite, inclinacion, heigthpto, justificacion, xx)
 
                     nomfich = "MALLA"
                     numvert = 4
@@ -999,12 +992,12 @@ siguientedat:
     ''' in the list leaves the current colour. espacioLF is the space after the paragraph, in
     ''' points.
     ''' </summary>
-    Private Sub parametros_Doc(ByVal oPara2 As Microsoft.Office.Interop.Word.Paragraph, ByVal oDoc As Microsoft.Office.Interop.Word.Document, ByVal texto As String, ByVal fuente As String, ByVal tamaño As Integer, ByVal modelo As String, ByVal negrita As String, ByVal subrayado As String, ByVal color As String, ByVal espacioLF As Integer)
+    Private Sub parametros_Doc(ByVal oPara2 As Microsoft.Office.Interop.Word.Paragraph, ByVal oDoc As Microsoft.Office.Interop.Word.Document, ByVal texto As String, ByVal fuente As String, ByVal tamaño As Integer, ByVal cursiva As String, ByVal negrita As String, ByVal subrayado As String, ByVal color As String, ByVal espacioLF As Integer)
 
         oPara2.Range.Text = texto
         oPara2.Range.Font.Name = fuente
         oPara2.Range.Font.Size = tamaño
-        If modelo = "Italic" Then
+        If cursiva = "Italic" Then
             oPara2.Range.Font.Italic = True
         Else
             oPara2.Range.Font.Italic = False
