@@ -206,8 +206,8 @@ Partial Public Class Form1
         ' A middle press starts a pan anchored at the plan point under the cursor.
         If MouseButtons = Windows.Forms.MouseButtons.Middle Then
             accion = 1009
-            cxx4 = coordenadax
-            cyy4 = coordenaday
+            anclaPanX = coordenadax
+            anclaPanY = coordenaday
             ventaplan.Cursor = Cursors.Hand
 
         End If
@@ -243,9 +243,9 @@ Partial Public Class Form1
                 Do
                     ' The pan offset is the anchor from the middle-button press minus the point
                     ' now under the cursor, in plan units. An anchor of 100.0 with the cursor at
-                    ' 97.5 gives xxxx2 = 2.5.
-                    xxxx2 = cxx4 - coordenadax
-                    yyyy2 = cyy4 - coordenaday
+                    ' 97.5 gives desplazX = 2.5.
+                    desplazX = anclaPanX - coordenadax
+                    desplazY = anclaPanY - coordenaday
                     zoom = 4 'PASAMOS UNA ENTRADA DE PAN
                     dibuja_fondo(oMoviles, oEquipo, oEquipo2, oGanguil, True, "tot")
 
@@ -263,18 +263,18 @@ Partial Public Class Form1
                 ventaplan.Refresh()
 
             Else
-                xxxx2 = cxx4 - coordenadax
-                yyyy2 = cyy4 - coordenaday
+                desplazX = anclaPanX - coordenadax
+                desplazY = anclaPanY - coordenaday
                 ' Moving the anchor to the current point makes the next offset an increment from
                 ' here, not from the original press.
-                cxx4 = coordenadax
-                cyy4 = coordenaday
+                anclaPanX = coordenadax
+                anclaPanY = coordenaday
                 ventaplan.Cursor = Cursors.Cross
                 accion = 0
                 ' And binds tighter than Or, so this redraws when both offsets are non-zero, or
-                ' while dibujocompletado is False. A purely horizontal drag (yyyy2 = 0) is not
+                ' while dibujocompletado is False. A purely horizontal drag (desplazY = 0) is not
                 ' redrawn here once drawing has completed.
-                If xxxx2 <> 0 And yyyy2 <> 0 Or dibujocompletado = False Then
+                If desplazX <> 0 And desplazY <> 0 Or dibujocompletado = False Then
                     accion = 0
                     zoom = 4 'PASAMOS UNA ENTRADA DE PAN
                     dibuja_fondo(oMoviles, oEquipo, oEquipo2, oGanguil, True, "tot")
@@ -319,15 +319,15 @@ Partial Public Class Form1
         If accion = 1009 Then
             conversion_pixel_coordenada(e.X, e.Y, centroXvp, centroYvp, angulogiroRad, coordenadax, coordenaday)
 
-            xxxx2 = cxx4 - coordenadax
-            yyyy2 = cyy4 - coordenaday
-            cxx4 = coordenadax
-            cyy4 = coordenaday
+            desplazX = anclaPanX - coordenadax
+            desplazY = anclaPanY - coordenaday
+            anclaPanX = coordenadax
+            anclaPanY = coordenaday
             ventaplan.Cursor = Cursors.Cross
             accion = 0
             ' This is the same end-of-pan test as in MouseMove: both offsets non-zero, or
             ' dibujocompletado False.
-            If xxxx2 <> 0 And yyyy2 <> 0 Or dibujocompletado = False Then
+            If desplazX <> 0 And desplazY <> 0 Or dibujocompletado = False Then
                 accion = 0
                 zoom = 4 'PASAMOS UNA ENTRADA DE PAN
                 dibuja_fondo(oMoviles, oEquipo, oEquipo2, oGanguil, True, "tot")

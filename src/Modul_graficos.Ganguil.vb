@@ -65,9 +65,9 @@ Partial Module Modul_graficos
                 If xtest1 < 0 Or xtest1 > Form1.ventaplan.Width Or ytest1 < 0 Or ytest1 > Form1.ventaplan.Height Then
                     ' The offset moves the centre of the fixed extent onto the hopper centre. For
                     ' example, a fixed x range of 1000 to 2000 has centre 1500, and a hopper at x
-                    ' 1720 gives xxxx2 = 220. Zoom is reset to 4 whenever this happens.
-                    xxxx2 = -((xmaxfijo + xminfijo) / 2 - xcentroCantara)
-                    yyyy2 = -((ymaxfijo + yminfijo) / 2 - ycentroCantara)
+                    ' 1720 gives desplazX = 220. Zoom is reset to 4 whenever this happens.
+                    desplazX = -((xmaxfijo + xminfijo) / 2 - xcentroCantara)
+                    desplazY = -((ymaxfijo + yminfijo) / 2 - ycentroCantara)
                     zoom = 4
                     Call dibuja_fondo(oMov, oEquip, oEquip2, oGang, True, "tot")
                 End If
@@ -82,8 +82,8 @@ Partial Module Modul_graficos
                 ' of up to 3 screen units on either axis is tolerated, and anything larger shifts
                 ' the view and redraws the background.
                 If xtest1 + 3 < xtest11 Or xtest11 < xtest1 - 3 Or ytest1 + 3 < ytest11 Or ytest11 < ytest1 - 3 Then
-                    xxxx2 = -(xcentro_vista - xcentroCantara)
-                    yyyy2 = -(ycentro_vista - ycentroCantara)
+                    desplazX = -(xcentro_vista - xcentroCantara)
+                    desplazY = -(ycentro_vista - ycentroCantara)
                     zoom = 4
                     Call dibuja_fondo(oMov, oEquip, oEquip2, oGang, True, "tot")
                 End If

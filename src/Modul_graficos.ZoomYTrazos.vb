@@ -113,10 +113,10 @@ Partial Module Modul_graficos
             End If
 
         ElseIf zoom = 4 Then
-            xmin = xmin + xxxx2
-            xmax = xmax + xxxx2
-            ymin = ymin + yyyy2
-            ymax = ymax + yyyy2
+            xmin = xmin + desplazX
+            xmax = xmax + desplazX
+            ymin = ymin + desplazY
+            ymax = ymax + desplazY
 
             calculo_tamaño_proporcional()
             xminfijo = xminventa

@@ -16,7 +16,7 @@ Partial Module Modul_graficos
     Public increx, increy As Double
     Public escala As Double 'Guarda el valor del #Pixel entre 1m. aprox. (4500 -el valor max- significa que visualizo 'INFINITAMENTE' -en realidad no- muy de cerca y veo con max. detalle)
     Public zoom As Int32
-    Public xxxx2, yyyy2 As Double
+    Public desplazX, desplazY As Double
     Public cxxmin As Double
     Public cyymin As Double
     Public cxxmax As Double
@@ -27,7 +27,7 @@ Partial Module Modul_graficos
     Public accionmom As Int32
     Public coorXant As Double
     Public coorYant As Double
-    Public cxx2mom, cyy2mom, cxx4, cyy4 As Double
+    Public cxx2mom, cyy2mom, anclaPanX, anclaPanY As Double
     Public coordenadaX_UTM, coordenadaY_UTM As Double 'Coordenadas delraton en UTM
     Public increxant, increyant, escalaant As Double
     Public xminant, yminant As Double
