@@ -488,7 +488,7 @@ Partial Public Class Form1
             End If
         End If
         'salida velocidad en nudos/kmh
-        If oProyecto.ganguil_medidaValocidad = 1 Then
+        If oProyecto.ganguil_medidaVelocidad = 1 Then
             tlp7Velocidad.Text = frase20 'Nudos
         Else
             tlp7Velocidad.Text = frase21 'Km/h

@@ -28,9 +28,9 @@ Module Modul_variables
     Public mat_listaProyecciones() As String
     Public mat_listaDatums() As String
 
-    Public Hemi11 As String
+    Public LetraHemisferio As String
     Public Huso1 As Integer
-    Public usocen As Integer
+    Public HusoCentral As Integer
     Public OrientaEW As String
     Public OrientaNS As String
     Public LatitudPositiva As String

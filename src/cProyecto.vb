@@ -117,7 +117,7 @@ Public Class cProyecto
     Public ganguil_CorreccionHeading As Double
     Public ganguil_decimalRumbo As Integer
     Public ganguil_decimalVelocidad As Integer
-    Public ganguil_medidaValocidad As Integer
+    Public ganguil_medidaVelocidad As Integer
     Public grosorlinea_ganguil_orientaCelda As Integer
     Public color_ganguil_orientacelda As Double
 
@@ -258,7 +258,7 @@ Public Class cProyecto
         ganguil_CorreccionHeading = Val(mINI.IniGet(iniFile, "Ganguil", "ganguil_CorreccionHeading", "0"))
         ganguil_decimalRumbo = Val(mINI.IniGet(iniFile, "Ganguil", "ganguil_decimalRumbo", "2"))
         ganguil_decimalVelocidad = Val(mINI.IniGet(iniFile, "Ganguil", "ganguil_decimalVelocidad", "2"))
-        ganguil_medidaValocidad = Val(mINI.IniGet(iniFile, "Ganguil", "ganguil_medidaValocidad", "1"))
+        ganguil_medidaVelocidad = Val(mINI.IniGet(iniFile, "Ganguil", "ganguil_medidaValocidad", "1"))
         grosorlinea_ganguil_orientaCelda = Val(mINI.IniGet(iniFile, "Ganguil", "grosorlinea_ganguil_orientaCelda", "2"))
         color_ganguil_orientacelda = Val(mINI.IniGet(iniFile, "Ganguil", "color_ganguil_orientacelda", "-65536"))
 
@@ -409,7 +409,7 @@ Public Class cProyecto
         mINI.IniWrite(iniFile, "Ganguil", "ganguil_CorreccionHeading", Str(ganguil_CorreccionHeading))
         mINI.IniWrite(iniFile, "Ganguil", "ganguil_decimalRumbo", Str(ganguil_decimalRumbo))
         mINI.IniWrite(iniFile, "Ganguil", "ganguil_decimalVelocidad", Str(ganguil_decimalVelocidad))
-        mINI.IniWrite(iniFile, "Ganguil", "ganguil_medidaValocidad", Str(ganguil_medidaValocidad))
+        mINI.IniWrite(iniFile, "Ganguil", "ganguil_medidaValocidad", Str(ganguil_medidaVelocidad))
         mINI.IniWrite(iniFile, "Ganguil", "grosorlinea_ganguil_orientaCelda", grosorlinea_ganguil_orientaCelda)
         mINI.IniWrite(iniFile, "Ganguil", "color_ganguil_orientacelda", color_ganguil_orientacelda)
         '[CÁNTARA]-----------------------------------------
@@ -683,23 +683,23 @@ Public Class cProyecto
         Call busca_LongitudCentral(codigoPais, proyeccionpuntos, datumpuntos, LongitudCentral)
         ' Six-degree zone number from the central meridian. With a longitude of 3 the result is
         ' Truncate(183 / 6) + 1 = 30 + 1 = 31. With -3 it is Truncate(177 / 6) + 1 = 29 + 1 = 30.
-        usocen = Math.Truncate((180 + LongitudCentral) / 6) + 1
+        HusoCentral = Math.Truncate((180 + LongitudCentral) / 6) + 1
 
-        Huso1 = usocen
+        Huso1 = HusoCentral
 
-        ' Hemi11 gets the first character of column 2, or "N" when that column is blank. If no row
-        ' matches, Hemi11 keeps its previous value.
+        ' LetraHemisferio gets the first character of column 2, or "N" when that column is blank.
+        ' If no row matches, LetraHemisferio keeps its previous value.
         For i = 1 To totmattabla        '----------------------Buscamos proyección fila i==> 1a1 (E ó O)------
             codigoPais = Trim(mattabla(i, 1))           'Estaría en listaPaises
             validardatum1 = Trim(mattabla(i, 5)) & "/" & Trim(mattabla(i, 18)) 'le2 Datum
             If codigoPais = Trim(geo_txtPais) And validardatum1 = Trim(geo_txtDatum) Then
                 HEMI = Trim(mattabla(i, 2)) 'El hemisferio
                 If HEMI <> "" Then
-                    Hemi11 = Mid(HEMI, 1, 1)
+                    LetraHemisferio = Mid(HEMI, 1, 1)
                     Exit For
                 End If
                 'Vacío puede ser N
-                Hemi11 = "N"
+                LetraHemisferio = "N"
                 Exit For
             End If
         Next i
