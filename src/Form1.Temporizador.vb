@@ -49,8 +49,8 @@ Partial Public Class Form1
             If SimulacionContador > oSimula.Lista.Count Then SimulacionContador = 1
             ' Empty sentences in a record are skipped. GPS2 gets sentences only in modality 2, and
             ' there is no HDT for GPS2.
-            If oSimula.Lista(SimulacionContador).GPS1_NMEA <> "" Then
-                oEquipo.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).GPS1_NMEA)
+            If oSimula.Lista(SimulacionContador).GGA1_NMEA <> "" Then
+                oEquipo.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).GGA1_NMEA)
             End If
             If oSimula.Lista(SimulacionContador).VTG1_NMEA <> "" Then
                 oEquipo.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).VTG1_NMEA)
@@ -62,8 +62,8 @@ Partial Public Class Form1
                 oEquipo.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).HDT1_NMEA)
             End If
             If oProyecto.ganguil_Modalidad = 2 Then
-                If oSimula.Lista(SimulacionContador).GPS2_NMEA <> "" Then
-                    oEquipo2.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).GPS2_NMEA)
+                If oSimula.Lista(SimulacionContador).GGA2_NMEA <> "" Then
+                    oEquipo2.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).GGA2_NMEA)
                 End If
                 If oSimula.Lista(SimulacionContador).VTG2_NMEA <> "" Then
                     oEquipo2.Cargar_NMEA_Buffer(oSimula.Lista(SimulacionContador).VTG2_NMEA)

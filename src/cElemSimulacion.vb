@@ -2,8 +2,8 @@
 ''' One replay record: the sentences from both receivers plus the PC time, all kept as text.
 ''' </summary>
 Public Class cElemSimulacion
-    Private m_GPS1 As String = "" 'Tipo cadena
-    Private m_GPS2 As String = ""
+    Private m_GGA1 As String = "" 'Tipo cadena
+    Private m_GGA2 As String = ""
     Private m_VTG1 As String
     Private m_HDT1 As String
     Private m_VTG2 As String
@@ -12,21 +12,21 @@ Public Class cElemSimulacion
     Private m_Time_PC As String = ""
 
 
-    Public Property GPS1_NMEA() As String
+    Public Property GGA1_NMEA() As String
         Get
-            Return m_GPS1
+            Return m_GGA1
         End Get
         Set(ByVal Value As String)
-            m_GPS1 = Value
+            m_GGA1 = Value
         End Set
     End Property
 
-    Public Property GPS2_NMEA() As String
+    Public Property GGA2_NMEA() As String
         Get
-            Return m_GPS2
+            Return m_GGA2
         End Get
         Set(ByVal Value As String)
-            m_GPS2 = Value
+            m_GGA2 = Value
         End Set
     End Property
 
@@ -85,15 +85,15 @@ Public Class cElemSimulacion
     End Property
 
     ''' <summary>
-    ''' GPS1, GPS2 and Time_PC start as "". VTG1, VTG2, HDT1, GST1 and GST2 are not set here and
+    ''' GGA1, GGA2 and Time_PC start as "". VTG1, VTG2, HDT1, GST1 and GST2 are not set here and
     ''' stay Nothing until assigned.
     ''' </summary>
     Public Sub New()
         ''''''''''''''''''''''''GPS1''''''''''''''''''''''''
-        m_GPS1 = ""
+        m_GGA1 = ""
 
         ''''''''''''''''''''''''GPS2''''''''''''''''''''''''
-        m_GPS2 = ""
+        m_GGA2 = ""
 
         ''''''''''''''''''''''''Hora PC''''''''''''''''''''''''
         m_Time_PC = ""

@@ -28,11 +28,11 @@ Public Class cSimula
                 sSentencia = campos(3)
                 ' "$GPGGA" and "$GNGGA" both give "GGA".
                 Select Case campos(2) & Mid(sSentencia, 4, 3)
-                    Case "GPS1GGA" : oElem.GPS1_NMEA = sSentencia
+                    Case "GPS1GGA" : oElem.GGA1_NMEA = sSentencia
                     Case "GPS1VTG" : oElem.VTG1_NMEA = sSentencia
                     Case "GPS1GST" : oElem.GST1_NMEA = sSentencia
                     Case "GPS1HDT" : oElem.HDT1_NMEA = sSentencia
-                    Case "GPS2GGA" : oElem.GPS2_NMEA = sSentencia
+                    Case "GPS2GGA" : oElem.GGA2_NMEA = sSentencia
                     Case "GPS2VTG" : oElem.VTG2_NMEA = sSentencia
                     Case "GPS2GST" : oElem.GST2_NMEA = sSentencia
                 End Select

@@ -20,13 +20,13 @@ Public Class EquipoTests
         oSim.Importar(f)
         Assert.Equal(2, oSim.Lista.Count)
         Assert.Equal("10:00:01", oSim.Lista(2).Time_PC)
-        Assert.Equal(GGA_SO, oSim.Lista(2).GPS1_NMEA)
+        Assert.Equal(GGA_SO, oSim.Lista(2).GGA1_NMEA)
         Assert.Null(oSim.Lista(2).VTG1_NMEA)
 
         ' As the window's timer plays record 1.
         Dim eq As New cEquipo
         Dim r As cElemSimulacion = oSim.Lista(1)
-        For Each s As String In {r.GPS1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA}
+        For Each s As String In {r.GGA1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA}
             eq.Cargar_NMEA_Buffer(s)
         Next
         eq.CopiarDatos()
@@ -44,7 +44,7 @@ Public Class EquipoTests
         Assert.Equal(HDT, eq.HDT_NMEA)
 
         ' Record 2 has only a GGA: the log of that tick gets no VTG again, the speed stays.
-        eq.Cargar_NMEA_Buffer(oSim.Lista(2).GPS1_NMEA)
+        eq.Cargar_NMEA_Buffer(oSim.Lista(2).GGA1_NMEA)
         eq.CopiarDatos()
         Assert.Equal(GGA_SO, eq.GGA_NMEA)
         Assert.Equal("", eq.VTG_NMEA)
@@ -93,7 +93,7 @@ Public Class EquipoTests
         oSim.Importar(grabado)
         Assert.InRange(oSim.Lista.Count, 3, 40)
         For Each r As cElemSimulacion In oSim.Lista
-            Assert.Equal({GGA, VTG, GST, HDT}, {r.GPS1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA})
+            Assert.Equal({GGA, VTG, GST, HDT}, {r.GGA1_NMEA, r.VTG1_NMEA, r.GST1_NMEA, r.HDT1_NMEA})
         Next
     End Sub
 
