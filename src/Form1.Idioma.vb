@@ -1,11 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-
-    Public Delegate Sub StringArgReturningVoidDelegate(ByVal datos As String)
-
-#End Region
 #Region "Idioma"
 
     ''' <summary>
